@@ -1,0 +1,9 @@
+''' <summary>
+''' Values run 0 to 3 in declaration order; reordering changes them.
+''' </summary>
+Public Enum TipoAcaoGerente
+    ExclusoesAlteracoes
+    GerenteGeral
+    OperadorCaixa
+    TransferMesa
+End Enum

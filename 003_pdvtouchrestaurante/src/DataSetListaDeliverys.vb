@@ -1,0 +1,2 @@
+Partial Class DataSetListaDeliverys
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frm_config
+    Inherits System.Windows.Forms.Form
+
+End Class
