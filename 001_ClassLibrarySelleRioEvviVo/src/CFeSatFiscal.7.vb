@@ -158,6 +158,23 @@ Partial Public Class CFeSatFiscal
         Return RetornoConsultaStatusOperacional
     End Function
 
+    ''' <summary>
+    ''' "OK" when the device answers its status query with code 10000; otherwise the device's
+    ''' message, its raw reply, or the error that kept the driver from answering.
+    ''' </summary>
+    Private Function verificaComunicacaoSATPrivate() As String
+        Try
+            Dim retorno As String = ConsultarStatusOperacionalPrivate()
+            If retorno Is Nothing Then Return ""
+            Dim campos() As String = retorno.Split("|")
+            If campos.Length > 1 AndAlso campos(1) = "10000" Then Return "OK"
+            Return IIf(campos.Length > 3, campos(1) & " - " & campos(3), retorno)
+        Catch ex As Exception
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO NA COMUNICAÇÃO COM O SAT: " & ex.ToString)
+            Return ex.Message
+        End Try
+    End Function
+
     Public Class ItensCupom
         Private _codigo As String
         Private _sku As Integer

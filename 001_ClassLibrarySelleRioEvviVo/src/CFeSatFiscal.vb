@@ -445,5 +445,183 @@ Partial Public Class CFeSatFiscal
         Return geraXmlPrivate(itensMC, itensDelivery, idRegistroRelacionamentoFinalizadoras_IdControle_OU_IdPedido, tipoVenda, cpfCnpjVenda, GTINInvalido, totalTaxaServico, infoAdicionais)
     End Function
 
+    ''' <summary>
+    ''' Builds the CF-e SAT sale data (dados de venda, sent to EnviarDadosVenda) for a table/tab
+    ''' (tipoVenda "MC", payments by id_controle) or a delivery (tipoVenda "DL", payments by
+    ''' id_pedido). Charged add-ons are folded into the unit price of their main item. Numbers use
+    ''' "." as decimal separator whatever the current culture. Returns the XML as a String, or ""
+    ''' after logging when there is no item, no payment or an error.
+    ''' </summary>
+    Private Function geraXmlPrivate(itensMC As List(Of pedidoMesasComandas), itensDelivery As List(Of pedidoItem), idRegistroRelacionamentoFinalizadoras_IdControle_OU_IdPedido As Integer, tipoVenda As String, cpfCnpjVenda As String, GTINInvalido As Boolean, totalTaxaServico As Double, infoAdicionais As String) As Object
+        Dim inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
+        Dim tipo As String = UCase(Trim(tipoVenda & ""))
+        Dim idRelacionamento As Integer = idRegistroRelacionamentoFinalizadoras_IdControle_OU_IdPedido
+
+        Try
+            ' Without a valid type and id the payment listing below would have no filter at all.
+            If (tipo <> "MC" And tipo <> "DL") Or idRelacionamento <= 0 Then
+                configSistemaPDVSelleRioEvviVo.gravaLogLocal("SAT - GERA XML VENDA: TIPO DE VENDA/ID INVALIDO (" & tipo & "/" & idRelacionamento & ")")
+                Return ""
+            End If
+
+            'ITENS - as duas origens viram ItensCupom (o nome fica na lista paralela nomesItens)
+            Dim itens As New List(Of ItensCupom)
+            Dim nomesItens As New List(Of String)
+            Dim adicionaItem = Sub(ean As String, sku As Integer, qtd As Decimal, preco As Decimal, totalAdicionais As Decimal, adicionais As List(Of PedidoAdicionais), nome As String)
+                                   ' When the total is not filled in, it is taken from the add-ons
+                                   ' themselves (quantity 0 counts as 1, as in the listings).
+                                   If totalAdicionais <= 0 AndAlso adicionais IsNot Nothing Then totalAdicionais = adicionais.Sum(Function(a) a.Preco * If(a.Qtd = 0, 1, a.Qtd))
+                                   Dim ic As New ItensCupom
+                                   ic.Codigo = Trim(ean & "")
+                                   ic.SKU = sku
+                                   ic.Qtd = qtd.ToString(inv)
+                                   ic.Preco = preco.ToString(inv)
+                                   ic.TotalAdicionais = totalAdicionais
+                                   itens.Add(ic)
+                                   nomesItens.Add(Trim(nome & ""))
+                               End Sub
+            ' Status 3 is a deleted table item, or a cancelled delivery order.
+            If itensMC IsNot Nothing Then
+                For Each it As pedidoMesasComandas In itensMC.Where(Function(i) i.Status <> 3)
+                    adicionaItem(it.EanProduto, it.SkuProduto, it.Qtd, it.PrecoProduto, it.ValorTotalAdicionais, it.Adicionais, it.NomeProduto)
+                Next
+            End If
+            If itensDelivery IsNot Nothing Then
+                For Each it As pedidoItem In itensDelivery.Where(Function(i) i.Status <> 3)
+                    adicionaItem(it.EanProduto, it.IdSku, it.Qtd, it.PrecoProduto, it.TotalAdicionais, it.Adicionais, it.NomeProduto)
+                Next
+            End If
+
+            'PAGAMENTOS - MC por id_controle, DL por id_pedido; só as linhas do próprio tipo
+            Dim todosPagamentos As List(Of finalizadorasPagamentoPedido) = New finalizadorasPagamentoPedido().listaFinalizadoras(0, "", "", "", 0, "", 0,
+                                                                                 If(tipo = "MC", idRelacionamento, 0), If(tipo = "DL", idRelacionamento, 0), 0, 0, 0, 0, 0, 0)
+            todosPagamentos = todosPagamentos.Where(Function(f) f.Tipo = "" OrElse UCase(f.Tipo) = tipo).ToList
+            Dim pagamentos As List(Of finalizadorasPagamentoPedido) = todosPagamentos.Where(Function(f) f.ValorPagoFinalizadora > 0).ToList
+            If pagamentos.Count = 0 Then
+                configSistemaPDVSelleRioEvviVo.gravaLogLocal("SAT - GERA XML VENDA: NENHUM PAGAMENTO ENCONTRADO (" & tipo & "/" & idRelacionamento & ")")
+                Return ""
+            End If
+            ' Every payment row of a sale repeats the same order discount, so it is taken once.
+            Dim desconto As Decimal = todosPagamentos.Max(Function(f) f.Desconto)
+
+            ' The property is only filled by the copy constructor; otherwise the configured register
+            ' is used, the same number gravaRetornoEnviaVenda stores with the coupon.
+            Dim numeroCaixaVenda As Integer = If(Me.NumeroCaixa > 0, CInt(Me.NumeroCaixa), New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC().NumeroCaixa)
+            Dim optanteSimples As Boolean = (Me.SatFiscalEmpresaOptantePeloSimples = "1")
+            Dim pisCofinsSimples As Boolean = (Me.AtivaPIS_COFINS_SimplesNacional = "1")
+
+            Dim xmlDoc As New XmlDocument
+            Dim addTag = Function(pai As XmlNode, nome As String, valor As String) As XmlElement
+                             Dim el As XmlElement = xmlDoc.CreateElement(nome)
+                             If valor IsNot Nothing Then el.InnerText = valor
+                             pai.AppendChild(el)
+                             Return el
+                         End Function
+
+            Dim infCFe As XmlElement = addTag(addTag(xmlDoc, "CFe", Nothing), "infCFe", Nothing)
+            infCFe.SetAttribute("versaoDadosEnt", If(Trim(Me.SatFiscalVersaoDadosEnt & "") <> "", Trim(Me.SatFiscalVersaoDadosEnt), "0.07"))
+
+            Dim ide As XmlElement = addTag(infCFe, "ide", Nothing)
+            addTag(ide, "CNPJ", configSistemaPDVSelleRioEvviVo.ExtractNumbers(Me.SatFiscalCNPJSoftwareHouse & ""))
+            addTag(ide, "signAC", Trim(Me.SatFiscalSignACSoftwareHouse & ""))
+            addTag(ide, "numeroCaixa", numeroCaixaVenda.ToString("000"))
+
+            Dim emit As XmlElement = addTag(infCFe, "emit", Nothing)
+            addTag(emit, "CNPJ", configSistemaPDVSelleRioEvviVo.ExtractNumbers(Me.SatFiscalEmitenteCNPJ & ""))
+            addTag(emit, "IE", configSistemaPDVSelleRioEvviVo.ExtractNumbers(Me.SatFiscalEmitenteIE & ""))
+            addTag(emit, "indRatISSQN", "N")
+
+            ' 11 digits is a CPF, 14 a CNPJ; anything else leaves dest empty.
+            Dim dest As XmlElement = addTag(infCFe, "dest", Nothing)
+            Dim docDestino As String = configSistemaPDVSelleRioEvviVo.ExtractNumbers(cpfCnpjVenda & "")
+            If docDestino.Length = 11 Then
+                addTag(dest, "CPF", docDestino)
+            ElseIf docDestino.Length = 14 Then
+                addTag(dest, "CNPJ", docDestino)
+            End If
+
+            'DET - um por item; adicionais cobrados somados ao valor unitário
+            Dim nItem As Integer = 0
+            For i As Integer = 0 To itens.Count - 1
+                Dim qtd As Decimal = Decimal.Parse(itens(i).Qtd, inv)
+                ' Zero quantity or zero value lines (free items) are not fiscal items.
+                If qtd <= 0 Then Continue For
+                Dim valorUnitario As Decimal = Math.Round(Decimal.Parse(itens(i).Preco, inv) + CDec(itens(i).TotalAdicionais) / qtd, 3, MidpointRounding.AwayFromZero)
+                If valorUnitario <= 0 Then Continue For
+                nItem += 1
+
+                Dim det As XmlElement = addTag(infCFe, "det", Nothing)
+                det.SetAttribute("nItem", nItem.ToString)
+                Dim prod As XmlElement = addTag(det, "prod", Nothing)
+                Dim ean As String = itens(i).Codigo
+                addTag(prod, "cProd", If(itens(i).SKU > 0, itens(i).SKU.ToString, If(ean <> "", ean, nItem.ToString)))
+                ' cEAN only for a GTIN-8/12/13/14 made of digits, and never when GTINInvalido.
+                If Not GTINInvalido AndAlso ean <> "" AndAlso configSistemaPDVSelleRioEvviVo.ExtractNumbers(ean) = ean AndAlso {8, 12, 13, 14}.Contains(ean.Length) Then
+                    addTag(prod, "cEAN", ean)
+                End If
+                addTag(prod, "xProd", Left(If(nomesItens(i) <> "", nomesItens(i), "PRODUTO " & itens(i).SKU), 120))
+                addTag(prod, "CFOP", "5102")
+                addTag(prod, "uCom", "UN")
+                addTag(prod, "qCom", qtd.ToString("0.0000", inv))
+                addTag(prod, "vUnCom", valorUnitario.ToString("0.00#", inv))
+                addTag(prod, "indRegra", "A")
+
+                ' Simples Nacional: ICMSSN102 (CSOSN 102); otherwise ICMS40 (CST 40), which needs
+                ' no rate. PIS/COFINS: PISSN/COFINSSN CST 49 when activated, else PISNT/COFINSNT 07.
+                Dim imposto As XmlElement = addTag(det, "imposto", Nothing)
+                Dim icms As XmlElement = addTag(addTag(imposto, "ICMS", Nothing), If(optanteSimples, "ICMSSN102", "ICMS40"), Nothing)
+                addTag(icms, "Orig", "0")
+                addTag(icms, If(optanteSimples, "CSOSN", "CST"), If(optanteSimples, "102", "40"))
+                addTag(addTag(addTag(imposto, "PIS", Nothing), If(pisCofinsSimples, "PISSN", "PISNT"), Nothing), "CST", If(pisCofinsSimples, "49", "07"))
+                addTag(addTag(addTag(imposto, "COFINS", Nothing), If(pisCofinsSimples, "COFINSSN", "COFINSNT"), Nothing), "CST", If(pisCofinsSimples, "49", "07"))
+            Next
+            If nItem = 0 Then
+                configSistemaPDVSelleRioEvviVo.gravaLogLocal("SAT - GERA XML VENDA: NENHUM ITEM VALIDO (" & tipo & "/" & idRelacionamento & ")")
+                Return ""
+            End If
+
+            'TOTAL - DescAcrEntr holds either vAcresSubtot or vDescSubtot, so the service fee and
+            ' the discount are netted into one value.
+            Dim total As XmlElement = addTag(infCFe, "total", Nothing)
+            Dim acrescimoLiquido As Decimal = Math.Round(CDec(totalTaxaServico) - desconto, 2, MidpointRounding.AwayFromZero)
+            If acrescimoLiquido <> 0 Then
+                Dim descAcr As XmlElement = addTag(total, "DescAcrEntr", Nothing)
+                addTag(descAcr, If(acrescimoLiquido > 0, "vAcresSubtot", "vDescSubtot"), Math.Abs(acrescimoLiquido).ToString("0.00", inv))
+            End If
+
+            'PGTO - a SAT calcula o troco (vTroco) quando os pagamentos passam do total
+            Dim pgto As XmlElement = addTag(infCFe, "pgto", Nothing)
+            Dim formas As List(Of formasPagamento) = New formasPagamento().listaFormasPagamento()
+            For Each pag As finalizadorasPagamentoPedido In pagamentos
+                ' A display name ("CARTÃO DE CRÉDITO") is turned into its system name first.
+                Dim nomeForma As String = UCase(Trim(pag.NomeFinalizadora & ""))
+                Dim forma As formasPagamento = formas.FirstOrDefault(Function(f) f.NomeExibicaoFormaPagamento = nomeForma)
+                If forma IsNot Nothing Then nomeForma = forma.NomePadraoSistemaFormaPagamento
+                Dim cMP As String
+                Select Case nomeForma
+                    Case "DINHEIRO" : cMP = "01"
+                    Case "CHEQUE" : cMP = "02"
+                    Case "CARTAO_CREDITO" : cMP = "03"
+                    Case "CARTAO_DEBITO" : cMP = "04"
+                    Case "FIDELIDADE" : cMP = "05" 'conta do cliente = crédito loja
+                    Case "TICKET" : cMP = "11" 'vale refeição
+                    Case Else : cMP = "99" 'CORTESIA, ONLINE1, PIX e outros
+                End Select
+                Dim mp As XmlElement = addTag(pgto, "MP", Nothing)
+                addTag(mp, "cMP", cMP)
+                addTag(mp, "vMP", pag.ValorPagoFinalizadora.ToString("0.00", inv))
+            Next
+
+            If Trim(infoAdicionais & "") <> "" Then
+                addTag(addTag(infCFe, "infAdic", Nothing), "infCpl", Left(Trim(infoAdicionais), 5000))
+            End If
+
+            Return xmlDoc.OuterXml
+
+        Catch ex As Exception
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO GERAR XML DE VENDA SAT: " & ex.ToString)
+            Return ""
+        End Try
+    End Function
 
 End Class
