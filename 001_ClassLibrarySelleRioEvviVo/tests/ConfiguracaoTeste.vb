@@ -6,9 +6,44 @@ Imports ClassLibrarySelleRioEvviVo
 
 ''' <summary>Writes the configuration file that the library reads beside the test assembly.</summary>
 Public Module ConfiguracaoTeste
+
     Public Sub grava(cfg As configSistemaPDVSelleRioEvviVo)
         Using w As New StreamWriter(AppDomain.CurrentDomain.BaseDirectory + "config_sellerio_evvivo.xml")
             Call New XmlSerializer(GetType(configSistemaPDVSelleRioEvviVo)).Serialize(w, cfg)
         End Using
     End Sub
+
+    ''' <summary>The settings of this machine: the database on the SQL Server stand-in.</summary>
+    Public Function padrao() As configSistemaPDVSelleRioEvviVo
+        Dim cfg As New configSistemaPDVSelleRioEvviVo
+        cfg.IdOrganizacao = 1
+        cfg.IdFilial = 1
+        cfg.NumeroCaixa = 1
+        cfg.SQLLocalouRede = "REDE"
+        cfg.ServidorBanco = "127.0.0.1"
+        cfg.NomeInstanciaSqlServer = "SQLEXPRESS"
+        cfg.PortaSQLServer = ""
+        cfg.UsuarioSqlServer = "sa"
+        cfg.SenhaSqlServer = "sa"
+        Return cfg
+    End Function
+
+    Private bancoCriado As Boolean
+
+    ''' <summary>
+    ''' Writes the default settings and, the first time, creates the database and its tables as the
+    ''' program's settings screen does.
+    ''' </summary>
+    Public Sub preparaBanco()
+        grava(padrao())
+        If bancoCriado Then Return
+        Dim c = padrao()
+        Assert.Contains("Tabelas Atualizadas com Sucesso", criaBanco(c))
+        bancoCriado = True
+    End Sub
+
+    Public Function criaBanco(c As configSistemaPDVSelleRioEvviVo) As String
+        Return c.criaAtualiazaBancoDados("REDE", c.ServidorBanco, c.NomeInstanciaSqlServer, c.UsuarioSqlServer, c.SenhaSqlServer, c.PortaSQLServer)
+    End Function
+
 End Module

@@ -1,0 +1,20 @@
+SET NOCOUNT ON;
+
+IF COL_LENGTH('delivery_pedidos', 'ifood_pedido_referencia') IS NULL ALTER TABLE delivery_pedidos ADD ifood_pedido_referencia NVARCHAR(100) NULL;
+IF COL_LENGTH('delivery_pedidos', 'ifood_inico_preparacao') IS NULL ALTER TABLE delivery_pedidos ADD ifood_inico_preparacao INT NULL;
+IF COL_LENGTH('delivery_pedidos', 'ifood_preparacao_data_registro_bd') IS NULL ALTER TABLE delivery_pedidos ADD ifood_preparacao_data_registro_bd DATETIME NULL;
+IF COL_LENGTH('delivery_pedidos', 'ifood_pick_preparacao') IS NULL ALTER TABLE delivery_pedidos ADD ifood_pick_preparacao INT NULL;
+IF COL_LENGTH('delivery_pedidos', 'ifood_pick_data_registro_bd') IS NULL ALTER TABLE delivery_pedidos ADD ifood_pick_data_registro_bd DATETIME NULL;
+IF COL_LENGTH('delivery_pedidos', 'ifood_request_cancel_failed') IS NULL ALTER TABLE delivery_pedidos ADD ifood_request_cancel_failed INT NULL;
+IF COL_LENGTH('delivery_pedidos', 'ifood_request_cancel_failed_data_bd') IS NULL ALTER TABLE delivery_pedidos ADD ifood_request_cancel_failed_data_bd DATETIME NULL;
+IF COL_LENGTH('delivery_pedidos', 'id_referencia_envia_pedido') IS NULL ALTER TABLE delivery_pedidos ADD id_referencia_envia_pedido NVARCHAR(100) NULL;
+IF COL_LENGTH('delivery_pedidos', 'envia_pedido_origem') IS NULL ALTER TABLE delivery_pedidos ADD envia_pedido_origem INT NULL;
+IF COL_LENGTH('delivery_pedidos', 'envia_pedido_confirmado') IS NULL ALTER TABLE delivery_pedidos ADD envia_pedido_confirmado INT NULL;
+IF COL_LENGTH('delivery_pedidos', 'envia_pedido_confirmado_data') IS NULL ALTER TABLE delivery_pedidos ADD envia_pedido_confirmado_data DATETIME NULL;
+IF COL_LENGTH('delivery_pedidos', 'envia_pedido_deletado') IS NULL ALTER TABLE delivery_pedidos ADD envia_pedido_deletado INT NULL;
+IF COL_LENGTH('delivery_pedidos', 'envia_pedido_deletado_data') IS NULL ALTER TABLE delivery_pedidos ADD envia_pedido_deletado_data DATETIME NULL;
+IF COL_LENGTH('delivery_pedidos', 'envia_pedido_concluido') IS NULL ALTER TABLE delivery_pedidos ADD envia_pedido_concluido INT NULL;
+IF COL_LENGTH('delivery_pedidos', 'envia_pedido_concluido_data') IS NULL ALTER TABLE delivery_pedidos ADD envia_pedido_concluido_data DATETIME NULL;
+IF COL_LENGTH('delivery_pedidos', 'envia_pedido_status_final') IS NULL ALTER TABLE delivery_pedidos ADD envia_pedido_status_final NVARCHAR(100) NULL;
+IF COL_LENGTH('delivery_pedidos', 'hub_delivery_numero') IS NULL ALTER TABLE delivery_pedidos ADD hub_delivery_numero NVARCHAR(100) NULL;
+IF COL_LENGTH('delivery_pedidos', 'hub_delivery_order_id') IS NULL ALTER TABLE delivery_pedidos ADD hub_delivery_order_id NVARCHAR(100) NULL;
