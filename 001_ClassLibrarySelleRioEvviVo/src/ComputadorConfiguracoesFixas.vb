@@ -34,6 +34,9 @@ Public Class ComputadorConfiguracoesFixas
     ''' The setter upper-cases the name, so the stored value is always upper-case whatever the
     ''' caller passed. Assigning Nothing throws NullReferenceException.
     ''' </summary>
+    ''' <summary>The number of the computer's tab in the settings screen; its two entries share it.</summary>
+    Public Property NumeroPC As Integer
+
     Public Property NomeCumputador() As String
         Get
             Return _NomeCumputador

@@ -15,6 +15,9 @@ Public Class ComputadorImpressao
     ''' Stored upper-case, the same way as ComputadorConfiguracoesFixas.NomeCumputador. Assigning
     ''' Nothing throws NullReferenceException.
     ''' </summary>
+    ''' <summary>The number of the computer's tab in the settings screen; its two entries share it.</summary>
+    Public Property NumeroPC As Integer
+
     Public Property NomeComputador() As String
         Get
             Return _NomeComputador

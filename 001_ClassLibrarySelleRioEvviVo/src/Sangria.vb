@@ -223,4 +223,32 @@ Public Class Sangria
 
     End Function
 
+    ''' <summary>The sangrias not yet sent to the web service; empty on error.</summary>
+    Public Function listaSangriasIntegrar() As List(Of Sangria)
+        Dim sqlcmd As SqlCommand = conn.CreateCommand
+        Dim lista As New List(Of Sangria)
+        Try
+            conn.Open()
+            sqlcmd.CommandText = "SELECT * FROM mister_sangrias WHERE status_integrado =0 OR status_integrado IS NULL"
+            Dim dr As SqlDataReader = sqlcmd.ExecuteReader
+            While dr.Read
+                Dim sg As New Sangria
+                sg.IdSangria = dr("IdSangria")
+                sg.IdOperador = dr("IdOperador")
+                sg.Motivo = dr("Motivo").ToString
+                sg.Valor = dr("Valor")
+                sg.NomePC = dr("NomePC").ToString
+                sg.Data = dr("Data")
+                sg.idAberturaFechamento = dr("idAberturaFechamento")
+                lista.Add(sg)
+            End While
+        Catch ex As Exception
+            lista.Clear()
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO LISTAR SANGRIAS A INTEGRAR: " & ex.ToString)
+        Finally
+            conn.Close()
+        End Try
+        Return lista
+    End Function
+
 End Class

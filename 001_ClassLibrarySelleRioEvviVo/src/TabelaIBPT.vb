@@ -1,3 +1,4 @@
+Imports Newtonsoft.Json
 Imports System.Linq
 Imports System.Data.SqlClient
 
@@ -238,6 +239,37 @@ Public Class TabelaIBPT
 
         Return listaTBIPT
 
+    End Function
+
+    ''' <summary>
+    ''' The IBPT rates from the web service (listaNCMTabelaIBPT) replace the local table. The
+    ''' result of atualizaTabelaIBTP, or -1 when the service can't be read.
+    ''' </summary>
+    Public Function importaTabelaIBPTWS() As Integer
+        Dim cfg = New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC()
+        If Not (cfg.IdOrganizacao > 0 And cfg.IdFilial > 0) Then Return 0
+        Try
+            Dim ws As New ServiceReferenceProdutos.produtosSoapClient
+            Dim lista = JsonConvert.DeserializeObject(Of List(Of TabelaIBPT))(ws.listaNCMTabelaIBPT(cfg.IdOrganizacao, cfg.UsuarioWS, cfg.SenhaWS))
+            For Each t In lista
+                ' The rates are written into the SQL as text in the current culture, as the code
+                ' has always read them (e.g. '4,20').
+                t.AliquotaFederal = formataAliquota(t.AliquotaFederal)
+                t.AliquotaEstadual = formataAliquota(t.AliquotaEstadual)
+                t.AliquotaImportado = formataAliquota(t.AliquotaImportado)
+                t.AliquotaMunicipal = formataAliquota(t.AliquotaMunicipal)
+            Next
+            Return atualizaTabelaIBTP(lista)
+        Catch ex As Exception
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO IMPORTAR TABELA IBPT: " & ex.ToString)
+            Return -1
+        End Try
+    End Function
+
+    Private Shared Function formataAliquota(aliquota As String) As String
+        Dim valor As Decimal
+        If Decimal.TryParse(aliquota, Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, valor) Then Return valor.ToString
+        Return aliquota
     End Function
 
 End Class

@@ -6,4 +6,6 @@ Public Enum TipoAcaoGerente
     GerenteGeral
     OperadorCaixa
     TransferMesa
+    ABRE_FECHA_MOVIMENTO
+    Nenhum
 End Enum

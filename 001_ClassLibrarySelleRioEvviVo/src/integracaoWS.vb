@@ -1626,4 +1626,30 @@ Public Class integracaoWS
     End Function
 #End Region
 
+    ''' <summary>
+    ''' One sync with the maker's server, as the program's timer runs it: the sales, payments,
+    ''' deletions and the till go up, then the catalogue (products, operators, IBPT rates) comes
+    ''' down. The text for the footer.
+    ''' </summary>
+    Public Function sincroniza() As String
+        Dim erros As New List(Of String)
+        Dim envios As New List(Of Func(Of Object)) From {
+            Function() integraMC(), Function() integraDL(), Function() integraFinalizadoras(), Function() integraFinalizadorasExcluidas(),
+            Function() integraItensExcluidosDelivery(), Function() New OperadorCaixa().integraAberturasFechamentosWS()}
+        For Each envio In envios
+            Try
+                Dim retorno As String = Convert.ToString(envio())
+                If retorno.StartsWith("ERRO") Then erros.Add(retorno)
+            Catch ex As Exception
+                erros.Add(ex.Message)
+                configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO NA SINCRONIZAÇÃO:" & vbNewLine & ex.ToString)
+            End Try
+        Next
+        If New produtoPDVTouchRestaurante().importaProdutosWS() < 0 Then erros.Add("ERRO AO IMPORTAR PRODUTOS")
+        If New OperadorCaixa().importaOperadoresWS() < 0 Then erros.Add("ERRO AO IMPORTAR OPERADORES")
+        If New TabelaIBPT().importaTabelaIBPTWS() < 0 Then erros.Add("ERRO AO IMPORTAR TABELA IBPT")
+        If erros.Count = 0 Then Return "SINCRONIZADO ÀS " & Date.Now.ToString("HH:mm")
+        Return "SINCRONIZAÇÃO COM ERROS ÀS " & Date.Now.ToString("HH:mm") & ": " & erros(0)
+    End Function
+
 End Class

@@ -330,4 +330,50 @@ Public Class pedidoMesasComandas
         Return lista
     End Function
 
+    Public Function transfereMesaComanda(numeroMesaComandaNova As Integer, idGerente As Integer, pedidosIN As String, motivo As String, idControleAnterior As Integer) As Integer
+        Return transfereMesaComandaPrivate(numeroMesaComandaNova, idGerente, pedidosIN, motivo, idControleAnterior)
+    End Function
+
+    ''' <summary>
+    ''' Moves the items whose ids are listed ("12,13") from their control to the open control of
+    ''' the other table or tab, opened if needed, keeping where they came from. The rows moved, or
+    ''' -1 on error. The manager and the reason go to the local log.
+    ''' </summary>
+    Private Function transfereMesaComandaPrivate(numeroMesaComandaNova As Integer, idGerente As Integer, pedidosIN As String, motivo As String, idControleAnterior As Integer) As Integer
+        Dim anterior = New mesaComanda().listaMesasComandas(0, "", "", "", idControleAnterior, 0, "ASC", "")
+        Dim idControleNovo As Integer = New mesaComanda().controleAberto(numeroMesaComandaNova, 0)
+        If idControleNovo <= 0 Or anterior.Count = 0 Then Return -1
+        Dim cmd As SqlCommand = conn.CreateCommand
+        Dim retorno As Integer
+        Dim listaIds() As String = pedidosIN.Split(",")
+        Dim nomesIds As New List(Of String)
+        For indice As Integer = 0 To listaIds.Length - 1
+            cmd.Parameters.AddWithValue("@id" & indice, listaIds(indice).Trim)
+            nomesIds.Add("@id" & indice)
+        Next
+        cmd.Parameters.AddWithValue("@numeroNovo", numeroMesaComandaNova)
+        cmd.Parameters.AddWithValue("@controleNovo", idControleNovo)
+        cmd.Parameters.AddWithValue("@numeroAnterior", anterior(0).NumeroMesaComanda)
+        cmd.Parameters.AddWithValue("@controleAnterior", idControleAnterior)
+        Dim sql As String = "UPDATE mister_pedidos_mesas_comandas SET numero_mesa_comanda =@numeroNovo, id_controle =@controleNovo, numero_mc_anterior_uniao =@numeroAnterior, "
+        sql += "numero_controle_anterior_mc =@controleAnterior, data_uniao_mc =GETDATE(), status_integrado =0 "
+        sql += "WHERE id_controle =@controleAnterior AND id_pedido IN(" & String.Join(", ", nomesIds) & ")"
+        Try
+            conn.Open()
+            cmd.CommandText = sql
+            retorno = cmd.ExecuteNonQuery
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("@controleNovo", idControleNovo)
+            cmd.CommandText = "UPDATE mister_pedidos_adicionais SET controle_mc =@controleNovo WHERE tipo_pedido ='MC' AND id_pedido IN(SELECT id_pedido FROM mister_pedidos_mesas_comandas WHERE id_controle =@controleNovo)"
+            cmd.ExecuteNonQuery()
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("TRANSFERÊNCIA DE ITENS " & pedidosIN & " DA MESA/COMANDA " & anterior(0).NumeroMesaComanda & " PARA " & numeroMesaComandaNova & " - GERENTE " & idGerente & " - MOTIVO: " & motivo)
+        Catch ex As Exception
+            retorno = -1
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO TRANSFERIR ITENS DE MESA/COMANDA: " & ex.ToString)
+        Finally
+            conn.Close()
+        End Try
+        Return retorno
+    End Function
+
 End Class

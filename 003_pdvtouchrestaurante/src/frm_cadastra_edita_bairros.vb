@@ -29,14 +29,14 @@ Public Class frm_cadastra_edita_bairros
 
         Try
             Dim lista As New List(Of bairroCidade)
-            lista = (New bairroCidade).listaBairros(cidade)
+            lista = (New bairroCidade).listaBairros(cidade, 0, "")
             Me.BindingSourceBairros.DataSource = lista.OrderBy(Function(i) i.CodigoCidade)
             ' SalvarBairros does nothing, and shows no message, while this count is zero.
             Me.qtdBairros = lista.Count
             Me.lblTitulo.Text = "CADASTRO E EDIÇÃO DE BAIRROS [" & lista.Count.ToString & "]"
 
             Dim listaCidades As New List(Of cidade)
-            listaCidades = (New cidade).listaCidade()
+            listaCidades = (New cidade).listaCidade(0, "")
             ' The grid's Cidade column looks up names in this list, so a city code missing from it
             ' cannot be shown as a name.
             Me.BindingSourceCidades.DataSource = listaCidades
@@ -119,7 +119,7 @@ Public Class frm_cadastra_edita_bairros
 
     Private Sub bindCidades()
 
-        Dim lista As List(Of cidade) = (New cidade).listaCidade()
+        Dim lista As List(Of cidade) = (New cidade).listaCidade(0, "")
         Me.dropCidades.DisplayMember = "NomeCidade"
         Me.dropCidades.ValueMember = "CodigoCidade"
         Me.dropCidades.DataSource = lista

@@ -26,16 +26,16 @@ Partial Public Class frm_principal
     Dim coresBtAdicionais As New List(Of ClassLibrarySelleRioEvviVo.Adicionais)
     Dim adicionaisObrigatorios As New List(Of ClassLibrarySelleRioEvviVo.Adicionais)
     Dim obsvenda As String = ""
-    Dim addMaisPedidos As Boolean = False
-    Dim tipoFechamentoTotalParcial As Integer = 0
-    Dim confirmPagamentoFinalizadoras As Boolean = False
+    Public addMaisPedidos As Boolean = False
+    Public tipoFechamentoTotalParcial As Integer = 0
+    Public confirmPagamentoFinalizadoras As Boolean = False
     Dim idControleMCPagar As Integer = 0
     Dim DesativaPerguntaAdicionarProximoItem As Integer = 0
     Dim btADComparar As New Button
     Dim naoCobraAdicional As String = ""
     Dim enviaPedidoCozinha As Integer = 0
     Dim valorExtraAdicional As String = ""
-    Dim confirmFecharSelleRio As Boolean = False
+    Public confirmFecharSelleRio As Boolean = False
     Dim paginalAtualMC As Integer = 1
     Dim paginalAtualMCHistorico As Integer = 1
 
@@ -265,14 +265,14 @@ Partial Public Class frm_principal
 
     End Sub
 
-    Private Sub montaProdutosPainelDireitaInicial()
+    Private Sub montaProdutosPainelDireitaInicial(Optional idDepartamento As Integer = 0)
         panelMesasComandasAbertasProdutos.Controls.Clear()
         ' A setting of zero or less falls back to 41 px buttons.
         Dim larguraBotoes As Integer = IIf(configSistema.LarguraBotoes > 0, configSistema.LarguraBotoes, 41)
         Dim alturaBotoes As Integer = IIf(configSistema.AlturaBotoes > 0, configSistema.AlturaBotoes, 41)
 
         Dim ListaProdutos As New List(Of ClassLibrarySelleRioEvviVo.produtoPDVTouchRestaurante)
-        ListaProdutos = New ClassLibrarySelleRioEvviVo.produtoPDVTouchRestaurante().listaProdutos("", "", 0, 2, 0, 0, 0, 0, -1)
+        ListaProdutos = New ClassLibrarySelleRioEvviVo.produtoPDVTouchRestaurante().listaProdutos("", "", 0, 2, idDepartamento, 0, 0, 1, IIf(configSistema.OcultaProdutoSemEstoquePraVenda = 1, 1, -1))
         'definir quantos produtos cabe na linha
         Dim posicoPXL As Integer = 0
         Dim posicaoPYT As Integer = 0

@@ -18,3 +18,4 @@ IF COL_LENGTH('delivery_pedidos', 'envia_pedido_concluido_data') IS NULL ALTER T
 IF COL_LENGTH('delivery_pedidos', 'envia_pedido_status_final') IS NULL ALTER TABLE delivery_pedidos ADD envia_pedido_status_final NVARCHAR(100) NULL;
 IF COL_LENGTH('delivery_pedidos', 'hub_delivery_numero') IS NULL ALTER TABLE delivery_pedidos ADD hub_delivery_numero NVARCHAR(100) NULL;
 IF COL_LENGTH('delivery_pedidos', 'hub_delivery_order_id') IS NULL ALTER TABLE delivery_pedidos ADD hub_delivery_order_id NVARCHAR(100) NULL;
+IF COL_LENGTH('mister_sangrias', 'status_integrado') IS NULL ALTER TABLE mister_sangrias ADD status_integrado INT NULL;

@@ -377,3 +377,47 @@ CREATE TABLE TabelaIBPT (
     AliquotaImportado VARCHAR(10) NULL,
     AliquotaMunicipal VARCHAR(10) NULL
 );
+
+IF OBJECT_ID('dbo.mister_mesas_comandas', 'U') IS NULL
+CREATE TABLE mister_mesas_comandas (
+    id_controle INT IDENTITY(1,1) PRIMARY KEY,
+    numero_mesa_comanda INT NOT NULL,
+    status INT NOT NULL DEFAULT 1,
+    data_abertura DATETIME NULL,
+    data_fechamento DATETIME NULL,
+    data_pagamento DATETIME NULL,
+    nome_cliente NVARCHAR(200) NULL,
+    id_movimento INT NULL
+);
+
+IF OBJECT_ID('dbo.mister_movimentos', 'U') IS NULL
+CREATE TABLE mister_movimentos (
+    id_movimento INT IDENTITY(1,1) PRIMARY KEY,
+    data_abertura DATETIME NULL,
+    id_gerente_abertura INT NULL,
+    data_fechamento DATETIME NULL,
+    id_gerente_fechamento INT NULL,
+    status INT NOT NULL DEFAULT 1
+);
+
+IF OBJECT_ID('dbo.mister_operadores', 'U') IS NULL
+CREATE TABLE mister_operadores (
+    codigo_operador INT NOT NULL PRIMARY KEY,
+    nome_operador NVARCHAR(200) NULL,
+    senha_operador NVARCHAR(100) NULL,
+    status INT NOT NULL DEFAULT 1
+);
+
+IF OBJECT_ID('dbo.mister_abertura_fechamento_operador', 'U') IS NULL
+CREATE TABLE mister_abertura_fechamento_operador (
+    id_abertura_fechamento INT IDENTITY(1,1) PRIMARY KEY,
+    codigo_operador INT NOT NULL,
+    data_abertura DATETIME NULL,
+    data_fechamento DATETIME NULL,
+    suprimento_inicial DECIMAL(12,2) NULL,
+    transporte DECIMAL(12,2) NULL,
+    status INT NOT NULL DEFAULT 1,
+    computador NVARCHAR(100) NULL,
+    mac NVARCHAR(40) NULL,
+    status_integrado INT NULL
+);

@@ -1,0 +1,48 @@
+#!/usr/bin/env bash
+# Starts the program as its users run it, with the stand-ins of what can't be had here:
+# SQL Server (stubs/SqlServer), the maker's web services (stubs/WebServices), the licence server
+# (stubs/Licenca; SEM_LICENCA=1 leaves it out, and the program then logs that the check can't be
+# made and goes on), and the printers (CUPS with cups-pdf, one queue a printer name of the
+# configuration; pages land as PDF files in /var/spool/cups-pdf/ANONYMOUS). The program runs under
+# Xvfb (or the DISPLAY given), as the computer PDV01, in pt-BR.
+#   bash stubs/start.sh            PDV_DADOS=/tmp/pdv (default) keeps the stand-ins' data
+set -euo pipefail
+cd "$(dirname "$0")/.."
+raiz=$PWD
+dados=${PDV_DADOS:-/tmp/pdv}
+mkdir -p "$dados"
+
+dotnet build pdvtouchrestaurante.slnx -nologo -v q -clp:ErrorsOnly
+dotnet build 003_pdvtouchrestaurante/src/pdvtouchrestaurante.vbproj -nologo -v q -clp:ErrorsOnly
+exe=$raiz/003_pdvtouchrestaurante/src/bin/Debug/net48
+mkdir -p stubs/IoMap/bin
+gcc -shared -fPIC -O2 -o stubs/IoMap/bin/libiomap.so stubs/IoMap/iomap.c -ldl
+export LANG=pt_BR.UTF-8 LD_PRELOAD=$raiz/stubs/IoMap/bin/libiomap.so
+
+pids=()
+trap 'kill "${pids[@]}" 2>/dev/null || true' EXIT
+espera() { for i in $(seq 100); do (echo > /dev/tcp/127.0.0.1/$1) 2>/dev/null && return; sleep 0.2; done; echo "porta $1 não abriu" >&2; exit 1; }
+
+novo=0; [ -f "$dados/sql/sellerio_evvivo.db" ] || novo=1
+dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll --port 1433 --data "$dados/sql" > "$dados/sql.log" 2>&1 & pids+=($!)
+dotnet stubs/WebServices/bin/Debug/net10.0/WebServices.dll --port 8085 --data "$dados/ws" > "$dados/ws.log" 2>&1 & pids+=($!)
+if [ "${SEM_LICENCA:-0}" != 1 ]; then
+  dotnet stubs/Licenca/bin/Debug/net10.0/Licenca.dll --port 8086 > "$dados/licenca.log" 2>&1 & pids+=($!)
+  espera 8086
+fi
+espera 1433; espera 8085
+bash stubs/Impressoras/impressoras.sh 003_pdvtouchrestaurante/src/config_sellerio_evvivo.xml
+
+# A first start creates the database through the program's own table scripts.
+if [ $novo = 1 ]; then
+  mcs -nologo -out:"$dados/CriaBanco.exe" -r:"$exe/ClassLibrarySelleRioEvviVo.dll" -r:System.Data.dll stubs/CriaBanco.cs
+  cp "$dados/CriaBanco.exe" "$exe/"
+  (cd "$exe" && mono CriaBanco.exe)
+fi
+
+if [ -z "${DISPLAY:-}" ]; then
+  Xvfb :77 -screen 0 1280x800x24 > "$dados/xvfb.log" 2>&1 & pids+=($!)
+  export DISPLAY=:77
+  sleep 1
+fi
+unshare --uts bash -c "hostname PDV01 && cd '$exe' && mono pdv_touch_restaurante.exe"
