@@ -16,4 +16,17 @@ Public Class BancoDadosTests
         Assert.NotEqual("OK", c.testaConexaoBanco("REDE", "127.0.0.1", "", "sa", "sa", "1"))
     End Sub
 
+    ' The settings screen's backup: a real file where the returned path says.
+    <Fact>
+    Public Sub BackupGeraArquivo()
+        ConfiguracaoTeste.preparaBanco()
+
+        Dim resultado = New acessaDadosBD().gerarAquivoBackup(ConfiguracaoTeste.padrao())
+
+        Assert.EndsWith(".bak", resultado(0))
+        Assert.True(File.Exists(resultado(0)))
+        Assert.True(New FileInfo(resultado(0)).Length > 0)
+        Assert.Equal(Environment.MachineName, resultado(1))
+    End Sub
+
 End Class

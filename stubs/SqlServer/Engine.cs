@@ -298,7 +298,7 @@ sealed class Session
         var db = Sql.BareName(t[2].Text);
         if (!Exists(db)) throw new SqlError(911, $"Database '{db}' does not exist. Make sure that the name is entered correctly.");
         var v = t[k + 2];
-        var path = Path.GetFullPath(v.Kind == K.Param ? Conv.Str(Var(v).Value) : v.Text);
+        var path = Path.GetFullPath((v.Kind == K.Param ? Conv.Str(Var(v).Value) : v.Text).Replace('\\', '/'));   // the client's Windows path
         Directory.CreateDirectory(Path.GetDirectoryName(path)!);
         if (File.Exists(path)) File.Delete(path);
         using var src = Connect(PathOf(db));
