@@ -384,6 +384,7 @@ Public Class pedidoDelivery
                 pedido.StatusEntrega = readerPedido("status_entrega").ToString
                 pedido.PontoReferencia = readerPedido("ponto_referencia").ToString.ToUpper
                 pedido.ValorTroco = readerPedido("valor_troco_solicitado").ToString
+                pedido.Desconto = IIf(IsNumeric(readerPedido("desconto").ToString), readerPedido("desconto").ToString, 0)
                 ' A NULL or non-numeric courier becomes "0", so the ticket's IdEntregador > 0
                 ' check skips it instead of failing on "".
                 pedido.IdEntregador = IIf(IsNumeric(readerPedido("id_entregador").ToString), readerPedido("id_entregador").ToString, "0")
