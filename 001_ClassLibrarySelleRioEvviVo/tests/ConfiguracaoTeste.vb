@@ -46,4 +46,34 @@ Public Module ConfiguracaoTeste
         Return c.criaAtualiazaBancoDados("REDE", c.ServidorBanco, c.NomeInstanciaSqlServer, c.UsuarioSqlServer, c.SenhaSqlServer, c.PortaSQLServer)
     End Function
 
+    ''' <summary>
+    ''' Runs SQL on the database directly, for what the library never writes (the products, which
+    ''' come with the sync) or never reads back; @p0, @p1... are the values. Returns the first
+    ''' column of the first row.
+    ''' </summary>
+    Public Function executa(sql As String, ParamArray valores() As Object) As Object
+        Dim c = padrao()
+        Using conexao As New SqlClient.SqlConnection("Data Source=" & c.ServidorBanco & "\" & c.NomeInstanciaSqlServer & ";Initial Catalog=sellerio_evvivo;User ID=" & c.UsuarioSqlServer & ";Password=" & c.SenhaSqlServer)
+            Dim cmd = conexao.CreateCommand()
+            For i = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valores(i))
+            Next
+            cmd.CommandText = sql
+            conexao.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ' Numbers and names that no other test, nor an earlier run on the same database, has used.
+    Private ultimoNumero As Integer = CInt(DateTime.Now.Ticks \ TimeSpan.TicksPerSecond Mod 100000) * 1000
+
+    Public Function numeroUnico() As Integer
+        ultimoNumero += 1
+        Return ultimoNumero
+    End Function
+
+    Public Function nomeUnico(prefixo As String) As String
+        Return (prefixo & " " & Guid.NewGuid().ToString("N").Substring(0, 8)).ToUpper()
+    End Function
+
 End Module
