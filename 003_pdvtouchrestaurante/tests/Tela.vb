@@ -1,0 +1,71 @@
+Imports ClassLibrarySelleRioEvviVo
+
+' Every test shares the configuration file and the database.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's screens as a user would: the configuration beside the program (the one it
+''' ships, changed as a test needs), its database on the SQL Server stand-in, and the answers a
+''' user gives to the modal dialogs.
+''' </summary>
+Public Module Tela
+
+    Private ReadOnly original As String = File.ReadAllText(AppDomain.CurrentDomain.BaseDirectory & "config_original.xml")
+    Private bancoCriado As Boolean
+
+    ''' <summary>The shipped configuration, changed by ajuste, written beside the program.</summary>
+    Public Function configura(Optional ajuste As Action(Of configSistemaPDVSelleRioEvviVo) = Nothing) As configSistemaPDVSelleRioEvviVo
+        File.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "config_sellerio_evvivo.xml", original)
+        Dim cfg = New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC()
+        If ajuste IsNot Nothing Then ajuste(cfg)
+        cfg.atualizaXml(cfg)
+        If Not bancoCriado Then
+            Assert.Contains("Tabelas Atualizadas com Sucesso", cfg.criaAtualiazaBancoDados(cfg.SQLLocalouRede, cfg.ServidorBanco, cfg.NomeInstanciaSqlServer, cfg.UsuarioSqlServer, cfg.SenhaSqlServer, cfg.PortaSQLServer))
+            bancoCriado = True
+        End If
+        Return cfg
+    End Function
+
+    Private respostas As New Queue(Of String())
+    Private WithEvents relogio As Timer
+
+    ''' <summary>The texts of the dialogs answered so far.</summary>
+    Public ReadOnly mensagens As New List(Of String)
+
+    ''' <summary>When the dialog named nomeForm shows, the user presses its button nomeBotao.</summary>
+    Public Sub responde(nomeForm As String, nomeBotao As String)
+        respostas.Enqueue({nomeForm, nomeBotao})
+        If relogio Is Nothing Then
+            relogio = New Timer With {.Interval = 100}
+            relogio.Start()
+        End If
+    End Sub
+
+    Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
+        If respostas.Count = 0 Then Return
+        Dim esperada = respostas.Peek()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Name = esperada(0) And f.Visible Then
+                mensagens.Add(String.Join(" ", f.Controls.Find("lblTT", True).Concat(f.Controls.OfType(Of Control).Where(Function(c) TypeOf c Is Label)).Select(Function(c) c.Text)))
+                respostas.Dequeue()
+                CType(f.Controls.Find(esperada(1), True)(0), Button).PerformClick()
+                Return
+            End If
+        Next
+    End Sub
+
+    ''' <summary>A control of a form by its name.</summary>
+    Public Function controle(Of T As Control)(f As Form, nome As String) As T
+        Return CType(f.Controls.Find(nome, True)(0), T)
+    End Function
+
+    ''' <summary>Lets the screen handle what is pending (painting, timers, dialogs).</summary>
+    Public Sub processa(Optional milissegundos As Integer = 300)
+        Dim fim = Date.Now.AddMilliseconds(milissegundos)
+        While Date.Now < fim
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+End Module
