@@ -376,4 +376,99 @@ Public Class pedidoMesasComandas
         Return retorno
     End Function
 
+    Public Function insereItemMesaComanda(ped As pedidoMesasComandas, idMovimento As Integer) As Integer
+        Return insereItemMesaComandaPrivate(ped, idMovimento)
+    End Function
+
+    ''' <summary>
+    ''' Adds an item to the table or tab ped.NumeroMesaComanda, in its open control (opened now if
+    ''' there is none), as the control's next item, with its add-ons (ped.Adicionais). Sets and
+    ''' returns the new IdPedido (IdControle and Item too), or -1 on error.
+    ''' </summary>
+    Private Function insereItemMesaComandaPrivate(ped As pedidoMesasComandas, idMovimento As Integer) As Integer
+        ped.IdControle = New mesaComanda().controleAberto(ped.NumeroMesaComanda, idMovimento)
+        If ped.IdControle <= 0 Then Return -1
+        Dim cmd As SqlCommand = conn.CreateCommand
+        cmd.Parameters.AddWithValue("@idControle", ped.IdControle)
+        cmd.Parameters.AddWithValue("@numero", ped.NumeroMesaComanda)
+        cmd.Parameters.AddWithValue("@sku", ped.SkuProduto)
+        cmd.Parameters.AddWithValue("@ean", If(ped.EanProduto, ""))
+        cmd.Parameters.AddWithValue("@qtd", ped.Qtd)
+        cmd.Parameters.AddWithValue("@preco", ped.PrecoProduto)
+        cmd.Parameters.AddWithValue("@idGarcom", ped.IdGarcom)
+        cmd.Parameters.AddWithValue("@garcom", If(ped.GarcomAtendimento, ""))
+        cmd.Parameters.AddWithValue("@descricao", If(ped.DescricaoAdicional, ""))
+        cmd.Parameters.AddWithValue("@pagaTaxa", ped.PagaTaxaServicoSIMNAO)
+        cmd.Parameters.AddWithValue("@taxa", ped.TaxaServico)
+        cmd.Parameters.AddWithValue("@valorTaxa", ped.ValorTaxaServico)
+        cmd.Parameters.AddWithValue("@cozinha", ped.EnviaPedidoCozinha)
+        cmd.Parameters.AddWithValue("@viagem", ped.ParaViagem)
+        cmd.Parameters.AddWithValue("@idMovimento", idMovimento)
+        cmd.Parameters.Add("@id", SqlDbType.Int).Direction = ParameterDirection.Output
+        Dim sql As String = "INSERT INTO mister_pedidos_mesas_comandas (id_controle, numero_mesa_comanda, item, sku_produto, ean_produto, qtd, preco_produto, status, id_garcom, garcom_atendimento, "
+        sql += "data_pedido, descricao_adicional, paga_taxa_servico, taxa_servico, valor_taxa_servico, envia_pedido_cozinha, para_viagem, id_movimento, status_integrado) "
+        sql += "VALUES (@idControle, @numero, (SELECT COUNT(*) + 1 FROM mister_pedidos_mesas_comandas WHERE id_controle =@idControle), @sku, @ean, @qtd, @preco, 1, @idGarcom, @garcom, "
+        sql += "GETDATE(), @descricao, @pagaTaxa, @taxa, @valorTaxa, @cozinha, @viagem, @idMovimento, 0) SET @id = SCOPE_IDENTITY()"
+        Try
+            conn.Open()
+            cmd.CommandText = sql
+            cmd.ExecuteNonQuery()
+            ped.IdPedido = cmd.Parameters("@id").Value
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("@id", ped.IdPedido)
+            cmd.CommandText = "SELECT item FROM mister_pedidos_mesas_comandas WHERE id_pedido =@id"
+            ped.Item = cmd.ExecuteScalar
+        Catch ex As Exception
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO INSERIR ITEM DE MESA/COMANDA: " & ex.ToString)
+            Return -1
+        Finally
+            conn.Close()
+        End Try
+        For Each ad In ped.Adicionais
+            ad.IdPedido = ped.IdPedido
+            ad.TipoPedido = "MC"
+            ad.SequenciaItemPrincipal = ped.Item
+            ad.SkuItemPrincipal = ped.SkuProduto
+            If New PedidoAdicionais().insereAdicionalPedido(ad, idMovimento, ped.IdControle) < 0 Then Return -1
+        Next
+        Return ped.IdPedido
+    End Function
+
+    Public Function alteraStatusItens(idsPedidos As String, status As Integer) As Integer
+        Return alteraStatusItensPrivate(idsPedidos, status)
+    End Function
+
+    ''' <summary>
+    ''' Sets the status of the items listed ("12,13") with the date that goes with it: 3 deleted,
+    ''' 4 paid. The rows changed, or -1 on error.
+    ''' </summary>
+    Private Function alteraStatusItensPrivate(idsPedidos As String, status As Integer) As Integer
+        Dim cmd As SqlCommand = conn.CreateCommand
+        Dim retorno As Integer
+        Dim listaIds() As String = idsPedidos.Split(",")
+        Dim nomesIds As New List(Of String)
+        For indice As Integer = 0 To listaIds.Length - 1
+            cmd.Parameters.AddWithValue("@id" & indice, listaIds(indice).Trim)
+            nomesIds.Add("@id" & indice)
+        Next
+        cmd.Parameters.AddWithValue("@status", status)
+        Dim sql As String = "UPDATE mister_pedidos_mesas_comandas SET status =@status, status_integrado =0"
+        Select Case status
+            Case 3 : sql += ", data_exclusao =GETDATE()"
+            Case 4 : sql += ", data_pagamento =GETDATE()"
+        End Select
+        sql += " WHERE id_pedido IN(" & String.Join(", ", nomesIds) & ")"
+        Try
+            conn.Open()
+            cmd.CommandText = sql
+            retorno = cmd.ExecuteNonQuery
+        Catch ex As Exception
+            retorno = -1
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO ALTERAR STATUS DE ITENS DE MESA/COMANDA: " & ex.ToString)
+        Finally
+            conn.Close()
+        End Try
+        Return retorno
+    End Function
+
 End Class
