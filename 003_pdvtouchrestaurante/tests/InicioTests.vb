@@ -10,16 +10,17 @@ Public Class InicioTests
         Tela.configura(Sub(c) c.AtivaMovimento = "0")
         Dim mc As New mesaComanda
         Dim idControle = mc.controleAberto(7, 0)
-        Using frm As New frm_principal
-            frm.Show()
-            Tela.processa()
+        Dim frm = Tela.principal()
+        Try
             Assert.Equal("V 30.10.329 BD REDE", Tela.controle(Of Label)(frm, "lblVersaoSistema").Text)
             Assert.Equal("CxPdv 1 C/Cx C/Fiscal", Tela.controle(Of Label)(frm, "lblInfoImpressoraFiscal").Text)
             Assert.Equal("INTEGRAÇÃO WS ONLINE", Tela.controle(Of Label)(frm, "lblMsgUsuarioRodape").Text)
             Assert.Contains(Tela.controle(Of Panel)(frm, "panelMesasComandasAbertasProdutos").Controls.Cast(Of Control), Function(b) b.Name = "mesaComanda#7")
             Assert.True(Tela.controle(Of Button)(frm, "btFuncoes").Enabled)
-        End Using
-        mc.alteraStatus(idControle, 3)
+        Finally
+            Tela.fechaPrincipal()
+            mc.alteraStatus(idControle, 3)
+        End Try
     End Sub
 
     ' The per-PC settings are picked by the machine's name: on a PC the configuration doesn't
@@ -32,22 +33,21 @@ Public Class InicioTests
                            c.ComputadoresFuncaoLiberada(0) = "PDV02"
                            c.ComputadorConfiguracoesFixas(0).NomeCumputador = "PDV02"
                        End Sub)
-        Using frm As New frm_principal
-            frm.Show()
-            Tela.processa()
+        Dim frm = Tela.principal()
+        Try
             Assert.Equal("CxPdv 1 S/Cx S/Fiscal", Tela.controle(Of Label)(frm, "lblInfoImpressoraFiscal").Text)
             Assert.False(Tela.controle(Of Button)(frm, "btFuncoes").Enabled)
             Assert.False(Tela.controle(Of Button)(frm, "btAberturaFechamentoOperador").Enabled)
-        End Using
+        Finally
+            Tela.fechaPrincipal()
+        End Try
     End Sub
 
     ' J2: closing asks first; No keeps the program open, Yes closes it.
     <Fact>
     Public Sub FecharPerguntaAntes()
         Tela.configura(Sub(c) c.AtivaMovimento = "0")
-        Dim frm As New frm_principal
-        frm.Show()
-        Tela.processa()
+        Dim frm = Tela.principal()
         Tela.responde("frm_confirm_padrao_geral_mc", "btNao")
         frm.Close()
         Assert.True(frm.Visible)
@@ -55,6 +55,7 @@ Public Class InicioTests
         frm.Close()
         Assert.True(frm.IsDisposed)
         Assert.Contains("Deseja realmente fechar o sistema?", Tela.mensagens.Last)
+        Tela.fechaPrincipal()
     End Sub
 
 End Class

@@ -26,15 +26,38 @@ Public Module Tela
         Return cfg
     End Function
 
-    Private respostas As New Queue(Of String())
+    ''' <summary>
+    ''' The main screen as the program opens it: frm_principal's default instance, the one the
+    ''' other forms write to. Shown and ready.
+    ''' </summary>
+    Public Function principal() As Form
+        Dim frm As Form = formsPadrao().GetValue(Nothing).frm_principal
+        frm.Show()
+        processa()
+        Return frm
+    End Function
+
+    ''' <summary>Closes the main screen without asking, as the end of a test.</summary>
+    Public Sub fechaPrincipal()
+        formsPadrao().GetValue(Nothing).frm_principal = Nothing
+    End Sub
+
+    Private Function formsPadrao() As Reflection.PropertyInfo
+        Return GetType(frm_principal).Assembly.GetType("pdv_touch_restaurante.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+    End Function
+
+    Private respostas As New Queue(Of Object())
     Private WithEvents relogio As Timer
 
     ''' <summary>The texts of the dialogs answered so far.</summary>
     Public ReadOnly mensagens As New List(Of String)
 
-    ''' <summary>When the dialog named nomeForm shows, the user presses its button nomeBotao.</summary>
-    Public Sub responde(nomeForm As String, nomeBotao As String)
-        respostas.Enqueue({nomeForm, nomeBotao})
+    ''' <summary>
+    ''' When the dialog named nomeForm shows, the user fills it (preenche) and presses its button
+    ''' nomeBotao.
+    ''' </summary>
+    Public Sub responde(nomeForm As String, nomeBotao As String, Optional preenche As Action(Of Form) = Nothing)
+        respostas.Enqueue({nomeForm, nomeBotao, preenche})
         If relogio Is Nothing Then
             relogio = New Timer With {.Interval = 100}
             relogio.Start()
@@ -48,6 +71,7 @@ Public Module Tela
             If f.Name = esperada(0) And f.Visible Then
                 mensagens.Add(String.Join(" ", f.Controls.Find("lblTT", True).Concat(f.Controls.OfType(Of Control).Where(Function(c) TypeOf c Is Label)).Select(Function(c) c.Text)))
                 respostas.Dequeue()
+                If esperada(2) IsNot Nothing Then CType(esperada(2), Action(Of Form))(f)
                 CType(f.Controls.Find(esperada(1), True)(0), Button).PerformClick()
                 Return
             End If

@@ -1,0 +1,106 @@
+Imports ClassLibrarySelleRioEvviVo
+
+Public Class CaixaTests
+
+    ' J4: with the business day required and none open, the start warns; a manager opens it from the
+    ' administrative menu with the password (a wrong one is refused first).
+    <Fact>
+    Public Sub GerenteAbreMovimentoPeloMenu()
+        Tela.configura(Sub(c) c.AtivaMovimento = "1")
+        Dim ativo = New Movimento().listaMovimentoAtivo()
+        If ativo > 0 Then Call New Movimento().insereFechamentoMovimento(1, ativo)
+        Dim g As New gerente With {.NomeGerente = "GERENTE MOVIMENTO", .Senha = "4321", .Perfil = "GERENTE"}
+        g.insereEditaGerente(g)
+        Tela.responde("frm_alert_exclamation", "btFechar")
+        Dim frm = Tela.principal()
+        Try
+            Assert.Contains("MOVIMENTO AINDA NÃO ABERTO!", Tela.mensagens.Last)
+            Tela.controle(Of Button)(frm, "btFuncoes").PerformClick()
+            Dim menu As Form = Application.OpenForms("frm_funcoes")
+            Tela.responde("frm_abertura_movimento", "btOK")
+            Tela.responde("frm_pede_senha_gerente", "btOk", Sub(f) Tela.controle(Of TextBox)(f, "textSenhaGerente").Text = "9999")
+            Tela.responde("frm_alert_exclamation", "btFechar")
+            Tela.responde("frm_pede_senha_gerente", "btOk", Sub(f) Tela.controle(Of TextBox)(f, "textSenhaGerente").Text = "4321")
+            Tela.responde("frm_success", "btFechar")
+            Tela.controle(Of Button)(menu, "btMovimento").PerformClick()
+            Assert.Contains("Senha inválida!", Tela.mensagens(Tela.mensagens.Count - 2))
+            Assert.Contains("MOVIMENTO ABERTO!", Tela.mensagens.Last)
+            Dim idMovimento = New Movimento().listaMovimentoAtivo()
+            Assert.True(idMovimento > 0)
+            Assert.Equal(idMovimento, CType(frm, frm_principal).idMovimento)
+            menu.Close()
+        Finally
+            Tela.fechaPrincipal()
+        End Try
+    End Sub
+
+    ' J5 and J6: an operator (from the catalogue sync) opens the till with a float, after a wrong
+    ' password and an empty float are refused; a sangria is made and its receipt printed; the till
+    ' is closed leaving cash for the next opening, its summary printed, and the row shows in the
+    ' list; the next opening starts with that cash.
+    <Fact>
+    Public Sub OperadorAbreFazSangriaEFechaCaixa()
+        Tela.configura(Sub(c) c.AtivaMovimento = "0")
+        Assert.True(New OperadorCaixa().importaOperadoresWS() > 0)
+        Dim frm As frm_principal = Tela.principal()
+        Try
+            Dim abre = Sub(senha As String, suprimento As String) Tela.responde("frm_efetua_abertura_caixa", "btOk", Sub(f)
+                                                                                                                       Tela.controle(Of TextBox)(f, "textCodigoOperador").Text = "1"
+                                                                                                                       Tela.controle(Of TextBox)(f, "textSenhaOperador").Text = senha
+                                                                                                                       Tela.controle(Of TextBox)(f, "textSuprimento").Text = suprimento
+                                                                                                                   End Sub)
+            abre("0000", "100,00")
+            Tela.responde("frm_alert_exclamation", "btFechar")
+            abre("1234", "")
+            Tela.responde("frm_alert_exclamation", "btFechar")
+            abre("1234", "100,00")
+            Tela.controle(Of Button)(frm, "btAberturaFechamentoOperador").PerformClick()
+            Assert.Contains("Operador inválido", Tela.mensagens(Tela.mensagens.Count - 2))
+            Assert.Contains("Suprimento inválido", Tela.mensagens.Last)
+            Assert.Equal(1, frm.statusAberturaCaixa)
+            Dim idAbertura = frm.idAberturaFechamento
+            Assert.Equal(idAbertura, New OperadorCaixa().listaUltimaAberturaAtiva("PDV01").IdAberturaFechamento)
+
+            Dim antes = Impressao.paginas()
+            Tela.responde("frm_efetua_fechamento_operador", "btSangria")
+            Tela.responde("frm_efetua_sangria", "btOk", Sub(f)
+                                                            Tela.controle(Of TextBox)(f, "textValor").Text = "30,00"
+                                                            Tela.controle(Of TextBox)(f, "textMotivo").Text = "troco"
+                                                        End Sub)
+            Tela.responde("frm_confirm_padrao_geral_mc", "btSim")
+            Tela.responde("frm_success", "btFechar")
+            Tela.responde("frm_efetua_sangria", "btFechar")
+            Tela.responde("frm_efetua_fechamento_operador", "btOk", Sub(f) Tela.controle(Of TextBox)(f, "textTransporte").Text = "70,00")
+            Tela.responde("frm_confirm_padrao_geral_mc", "btSim")
+            Tela.responde("frm_success", "btFechar")
+            Tela.controle(Of Button)(frm, "btAberturaFechamentoOperador").PerformClick()
+            Assert.Equal(0, frm.statusAberturaCaixa)
+            Assert.Equal(30D, New Sangria().listaSangrias(idAbertura, "", "", 0).Single().Valor)
+
+            Dim impressos = Impressao.novas(antes, 2)
+            Assert.Contains(impressos, Function(t) t.Contains("COMPROVANTE DE SANGRIA") And t.Contains("TROCO"))
+            Assert.Contains(impressos, Function(t) t.Contains("FECHAMENTO DE CAIXA") And t.Contains("TRANSPORTE") And t.Contains("70,00"))
+            Dim linha = New OperadorCaixa().listaAbertuasFechamentosAtiva(idAbertura, 0, 0, "", "").Single()
+            Assert.Equal("FECHADO", linha.DescricacaoStatusAbertura)
+            Assert.Equal("70,00", New frm_efetua_abertura_caixa().Controls.Find("textSuprimento", True)(0).Text)
+        Finally
+            Tela.fechaPrincipal()
+        End Try
+    End Sub
+
+    ' The till's summary: what each payment method took since the opening, cash net of change.
+    <Fact>
+    Public Sub FechamentoTotalizaPorFormaDePagamento()
+        Tela.configura()
+        Dim id = New OperadorCaixa().insereAberturaFechamento_ABERTURA(2, 50D, "PDV09", "")
+        Dim pagamentos As New List(Of finalizadorasPagamentoPedido) From {
+            New finalizadorasPagamentoPedido With {.NomeFinalizadora = "DINHEIRO", .ValorPagoFinalizadora = 50D},
+            New finalizadorasPagamentoPedido With {.NomeFinalizadora = "CARTAO_DEBITO", .ValorPagoFinalizadora = 12.5D}}
+        Call New pedidoDelivery().registraPagamentoDelivery(0, 0, 57.5D, 0D, pagamentos, 5D, 0, id, 2, 0, 0, 0D, 1, 0, "")
+        Dim resumo = New OperadorCaixa().imprimeFinalizadoras(id)
+        Assert.Matches("DINHEIRO\s+45,00", resumo)
+        Assert.Matches("CARTÃO DE DÉBITO\s+12,50", resumo)
+        Assert.Matches("TOTAL RECEBIDO\s+57,50", resumo)
+    End Sub
+
+End Class
