@@ -13,7 +13,10 @@ Public Module ConfiguracaoTeste
         End Using
     End Sub
 
-    ''' <summary>The settings of this machine: the database on the SQL Server stand-in.</summary>
+    ''' <summary>
+    ''' The settings of this machine: the database on the SQL Server stand-in; the web services'
+    ''' user and the ERP API's address and key as stubs/WebServices/catalogo.json has them.
+    ''' </summary>
     Public Function padrao() As configSistemaPDVSelleRioEvviVo
         Dim cfg As New configSistemaPDVSelleRioEvviVo
         cfg.IdOrganizacao = 1
@@ -25,6 +28,11 @@ Public Module ConfiguracaoTeste
         cfg.PortaSQLServer = ""
         cfg.UsuarioSqlServer = "sa"
         cfg.SenhaSqlServer = "sa"
+        cfg.UsuarioWS = "pdv"
+        cfg.SenhaWS = "pdv123"
+        cfg.IntegraWS = 1
+        cfg.URL_API_ERP = "http://127.0.0.1:8085"
+        cfg.CLIENT_KEY_API_ERP = "chave-erp-teste"
         Return cfg
     End Function
 
