@@ -269,12 +269,17 @@ static class Sql
             }
         }
         Top(t);
-        for (int i = 0; i < t.Count; i++)   // string concatenation: '+' -> '||' (the client has no arithmetic '+')
+        // '+' is string concatenation ('||') unless a number or a numeric column is beside it
+        // (estoque + @qtd adds).
+        var tabelas = t.Where(x => x.IsName && sc.Tables.ContainsKey(x.Text)).Select(x => x.Text).Distinct().ToList();
+        bool ColunaNumerica(int k) => k >= 0 && k < t.Count && t[k].IsName && sc.Col(t[k].Text, tabelas)?.ToUpperInvariant() is { } d
+            && new[] { "INT", "BIGINT", "SMALLINT", "TINYINT", "DECIMAL", "NUMERIC", "MONEY", "FLOAT", "REAL" }.Any(n => d.StartsWith(n));
+        for (int i = 0; i < t.Count; i++)
         {
             if (!t[i].IsOp("+")) continue;
             bool unary = i == 0 || (t[i - 1].Kind == K.Op && t[i - 1].Text != ")");
             bool str = t[i - (i > 0 ? 1 : 0)].Kind == K.Str || (i + 1 < t.Count && t[i + 1].Kind == K.Str);
-            bool num = (i > 0 && t[i - 1].Kind == K.Num) || (i + 1 < t.Count && t[i + 1].Kind == K.Num);
+            bool num = (i > 0 && t[i - 1].Kind == K.Num) || (i + 1 < t.Count && t[i + 1].Kind == K.Num) || ColunaNumerica(i - 1) || ColunaNumerica(i + 1);
             if (!unary && (str || !num)) t[i] = Tok.Op("||");
         }
         return Wrap(t, sc);
