@@ -26,6 +26,7 @@ Public Class OperadorCaixa
         Public Property Status As Integer
         Public Property DescricacaoStatusAbertura As String
         Public Property Computador As String
+        Public Property Mac As String
     End Class
 
     Public Function listaOperadoresCaixa(codigoOperador As Integer, senha As String) As List(Of OperadorCaixa)
@@ -174,6 +175,7 @@ Public Class OperadorCaixa
                 ab.Status = dr("status")
                 ab.DescricacaoStatusAbertura = IIf(ab.Status = 1, "ABERTO", "FECHADO")
                 ab.Computador = dr("computador").ToString
+                ab.Mac = dr("mac").ToString
                 lista.Add(ab)
             End While
         Catch ex As Exception
@@ -314,7 +316,7 @@ Public Class OperadorCaixa
         Next
         For Each sg In New Sangria().listaSangriasIntegrar()
             Dim abertura = listaAbertuasFechamentosAtivaPrivate(sg.idAberturaFechamento, 0, 0, "", "", "").FirstOrDefault
-            If ws.insereSangria(sg.IdSangria, sg.idAberturaFechamento, sg.IdOperador, CDec(sg.Valor), sg.Motivo, sg.Data.ToString("dd/MM/yyyy HH:mm:ss"), cfg.IdFilial, cfg.IdOrganizacao, 0, cfg.NumeroCaixa, sg.NomePC, "", If(abertura IsNot Nothing, abertura.Computador, "")) > 0 Then
+            If ws.insereSangria(sg.IdSangria, sg.idAberturaFechamento, sg.IdOperador, CDec(sg.Valor), sg.Motivo, sg.Data.ToString("dd/MM/yyyy HH:mm:ss"), cfg.IdFilial, cfg.IdOrganizacao, 0, cfg.NumeroCaixa, sg.NomePC, "", If(abertura IsNot Nothing, abertura.Mac, "")) > 0 Then
                 enviados += marcaIntegrado("UPDATE mister_sangrias SET status_integrado =1 WHERE IdSangria =@id", sg.IdSangria)
             End If
         Next
