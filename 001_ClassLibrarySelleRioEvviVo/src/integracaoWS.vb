@@ -1639,7 +1639,7 @@ Public Class integracaoWS
         For Each envio In envios
             Try
                 Dim retorno As String = Convert.ToString(envio())
-                If retorno.StartsWith("ERRO") Then erros.Add(retorno)
+                If retorno.StartsWith("ERRO", StringComparison.OrdinalIgnoreCase) Then erros.Add(retorno)
             Catch ex As Exception
                 erros.Add(ex.Message)
                 configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO NA SINCRONIZAÇÃO:" & vbNewLine & ex.ToString)
