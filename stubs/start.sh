@@ -3,7 +3,8 @@
 # SQL Server (stubs/SqlServer), the maker's web services (stubs/WebServices), the licence server
 # (stubs/Licenca; SEM_LICENCA=1 leaves it out, and the program then logs that the check can't be
 # made and goes on), and the printers (CUPS with cups-pdf, one queue a printer name of the
-# configuration; pages land as PDF files in /var/spool/cups-pdf/ANONYMOUS). The program runs under
+# configuration; pages land as PDF files in /var/spool/cups-pdf/ANONYMOUS) and the SAT device
+# (stubs/Sat, libsatstub.so beside the exe). The program runs under
 # Xvfb (or the DISPLAY given), as the computer PDV01, in pt-BR.
 #   bash stubs/start.sh            PDV_DADOS=/tmp/pdv (default) keeps the stand-ins' data
 set -euo pipefail
@@ -17,6 +18,7 @@ dotnet build 003_pdvtouchrestaurante/src/pdvtouchrestaurante.vbproj -nologo -v q
 exe=$raiz/003_pdvtouchrestaurante/src/bin/Debug/net48
 mkdir -p stubs/IoMap/bin
 gcc -shared -fPIC -O2 -o stubs/IoMap/bin/libiomap.so stubs/IoMap/iomap.c -ldl
+gcc -shared -fPIC -O2 -o "$exe/libsatstub.so" stubs/Sat/sat.c
 export LANG=pt_BR.UTF-8 LD_PRELOAD=$raiz/stubs/IoMap/bin/libiomap.so
 
 pids=()
