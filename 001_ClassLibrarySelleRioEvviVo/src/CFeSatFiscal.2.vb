@@ -228,4 +228,118 @@ Partial Public Class CFeSatFiscal
         imprimeExtratoVendaPrivate(xmlCFEAutorizado, assinturaQRCODE)
     End Sub
 
+#Region "ENVIO DE VENDA"
+    Private Shared ReadOnly modelosSAT() As String = {"SAT-BEMATECH", "SAT-ELGIN", "SAT-DIMEP", "SAT-KRYPTUS", "SAT-TANCA", "SAT-CONTROLID",
+                                                     "SAT-SWEDA", "SAT-NITERE", "SAT-EPSON", "SAT-URANO", "SAT-JETWAY", "SAT-GERTEC"}
+
+    ''' <summary>
+    ''' Sends a sale (table items or delivery items, with the payments of idControle/idPedido) to
+    ''' the SAT. Returns "OK" when the SAT authorised it: the coupon is then stored (CuponsSatFiscal,
+    ''' mister_cupom_fiscais_emitidos), its XML and reply kept in files and its receipt printed.
+    ''' Otherwise the SAT's code and message ("06010 - ..."), its reply as is when it has no "|",
+    ''' or the error that kept the sale from being sent. With NomeImpressoraFiscal "TICKET" (or any
+    ''' name that is no SAT model) nothing is done and "" is returned.
+    ''' </summary>
+    Public Function enviaVendaSAT(itensMC As List(Of pedidoMesasComandas), itensDelivery As List(Of pedidoItem), idRegistroRelacionamentoFinalizadoras_IdControle_OU_IdPedido As Integer,
+                                  tipoVenda As String, cpfCnpjVenda As String, totalTaxaServico As Double, infoAdicionais As String, idPedidoDelivery As Integer,
+                                  idControleMesa As Integer, idGerente As Integer, Optional GTINInvalido As Boolean = False) As String
+        Return enviaVendaSATPrivate(itensMC, itensDelivery, idRegistroRelacionamentoFinalizadoras_IdControle_OU_IdPedido, tipoVenda, cpfCnpjVenda, totalTaxaServico,
+                                    infoAdicionais, idPedidoDelivery, idControleMesa, idGerente, GTINInvalido)
+    End Function
+
+    Private Function enviaVendaSATPrivate(itensMC As List(Of pedidoMesasComandas), itensDelivery As List(Of pedidoItem), idRegistroRelacionamentoFinalizadoras_IdControle_OU_IdPedido As Integer,
+                                          tipoVenda As String, cpfCnpjVenda As String, totalTaxaServico As Double, infoAdicionais As String, idPedidoDelivery As Integer,
+                                          idControleMesa As Integer, idGerente As Integer, GTINInvalido As Boolean) As String
+        If Not modelosSAT.Contains(Me.NomeImpressoraFiscal) Then Return ""
+
+        Dim retorno As String
+        Try
+            Dim xmlVenda As String = geraXml(itensMC, itensDelivery, idRegistroRelacionamentoFinalizadoras_IdControle_OU_IdPedido, tipoVenda, cpfCnpjVenda, GTINInvalido, totalTaxaServico, infoAdicionais)
+            If xmlVenda = "" Then Return "NÃO FOI POSSÍVEL GERAR O XML DA VENDA, VER LOG"
+
+            gravaXMLParaEnviar(xmlVenda)
+            ' A new session number for each sale, as for each cancellation.
+            retorno = enviaDadosVendaPrivate(CInt(New configSistemaPDVSelleRioEvviVo().geraNumeroSessaoSatFiscal()), xmlVenda)
+            gravaXmlUltimoXMLEnviado(xmlVenda)
+        Catch ex As Exception
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO ENVIAR VENDA AO SAT: " & ex.ToString)
+            Return "ERRO NA COMUNICAÇÃO COM O SAT: " & ex.Message
+        End Try
+
+        ' A reply with no "|" comes from the driver, not the SAT, and goes back as is.
+        If retorno Is Nothing OrElse retorno.IndexOf("|") < 0 Then Return retorno & ""
+        Dim campos() As String = retorno.Split("|"c)
+        If campos(1) <> "06000" Then
+            Return IIf(campos.Length > 3, campos(1) & " - " & campos(3), retorno)
+        End If
+
+        ' Authorised: the coupon exists on the SAT whatever happens below, so an error from here on
+        ' is logged and the sale still counts as done (sending it again would issue a second one).
+        Try
+            Dim cupomCriptografado As String = campos(6)
+            Dim cupomAutorizado As String = System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(cupomCriptografado))
+            Dim chave As String = campos(8)
+            gravaXmlLocalXmlCupomAutorizado(cupomAutorizado, chave)
+            gravaTXTRetornoEnviaVenda(chave, retorno)
+            gravaRetornoEnviaVenda(tipoVenda, cupomCriptografado, cupomAutorizado, retorno, idPedidoDelivery, idControleMesa, idGerente)
+            imprimeExtratoVenda(cupomAutorizado, campos(11))
+        Catch ex As Exception
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("CUPOM SAT AUTORIZADO, ERRO AO GRAVAR OU IMPRIMIR: " & vbCrLf & retorno & vbCrLf & ex.ToString)
+        End Try
+        Return "OK"
+    End Function
+
+    ''' <summary>
+    ''' Chooses the maker library from NomeImpressoraFiscal, loads it from its folder and sends the
+    ''' sale data. Returns the device's raw reply, or "" for a name that matches no case.
+    ''' </summary>
+    Private Function enviaDadosVendaPrivate(numeroSessao As Integer, dadosVenda As String) As String
+        ' base\DLL_IMPRESSORAS_FISCAIS\[SATCaminho\]<maker folder>\<library>, as for the cancellation.
+        Dim caminho As String = AppDomain.CurrentDomain.BaseDirectory + "\DLL_IMPRESSORAS_FISCAIS\" + Me.SATCaminho & IIf(Me.SATCaminho <> "", "\", "")
+        Dim sRetorno As IntPtr
+        Select Case Me.NomeImpressoraFiscal
+            Case "SAT-BEMATECH"
+                BemaSatDLL.LoadLibrary(caminho & "SAT_FISCAL\BemaSAT32.dll")
+                sRetorno = BemaSatDLL.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-ELGIN"
+                ElginSAT.LoadLibrary(caminho & "SAT_ELGIN\dllsat.dll")
+                sRetorno = ElginSAT.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-DIMEP"
+                DimepSAT.LoadLibrary(caminho & "SAT_DIMEP\dllsat.dll")
+                sRetorno = DimepSAT.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-KRYPTUS"
+                KryptusSAT.LoadLibrary(caminho & "SAT_KRYPTUS\SAT.dll")
+                sRetorno = KryptusSAT.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-TANCA"
+                TancaDLL.LoadLibrary(caminho & "SAT_TANCA\SAT.dll")
+                sRetorno = TancaDLL.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-CONTROLID"
+                ControlID.LoadLibrary(caminho & "SAT_CONTROLID\libsatid.dll")
+                sRetorno = ControlID.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-SWEDA"
+                SwedaSAT.LoadLibrary(caminho & "SAT_SWEDA\SATDLL.dll")
+                sRetorno = SwedaSAT.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-NITERE"
+                NitereSAT.LoadLibrary(caminho & "SAT_NITERE\dllsat.dll")
+                sRetorno = NitereSAT.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-EPSON"
+                EpsonSAT.LoadLibrary(caminho & "SAT_EPSON\dllsat.dll")
+                sRetorno = EpsonSAT.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-URANO"
+                UranoSAT.LoadLibrary(caminho & "SAT_URANO\dllsat.dll")
+                sRetorno = UranoSAT.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-JETWAY"
+                JetWaySAT.LoadLibrary(caminho & "SAT_JETWAY\dllsat.dll")
+                sRetorno = JetWaySAT.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case "SAT-GERTEC"
+                GertecSAT.LoadLibrary(caminho & "SAT_GERTEC\GERSAT.dll")
+                sRetorno = GertecSAT.EnviarDadosVenda(numeroSessao, Me.SatFiscalCodigoAtivacao, dadosVenda)
+            Case Else
+                Return ""
+        End Select
+        ' A null-terminated ANSI reply; a zero pointer gives Nothing.
+        Return System.Runtime.InteropServices.Marshal.PtrToStringAnsi(sRetorno)
+    End Function
+#End Region
+
 End Class
