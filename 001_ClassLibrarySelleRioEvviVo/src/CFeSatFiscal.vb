@@ -449,8 +449,10 @@ Partial Public Class CFeSatFiscal
     ''' Builds the CF-e SAT sale data (dados de venda, sent to EnviarDadosVenda) for a table/tab
     ''' (tipoVenda "MC", payments by id_controle) or a delivery (tipoVenda "DL", payments by
     ''' id_pedido). Charged add-ons are folded into the unit price of their main item. Numbers use
-    ''' "." as decimal separator whatever the current culture. Returns the XML as a String, or ""
-    ''' after logging when there is no item, no payment or an error.
+    ''' "." as decimal separator whatever the current culture. Items whose product's NCM has IBPT
+    ''' rates carry their approximate taxes (vItem12741), the total their sum (vCFeLei12741).
+    ''' Returns the XML as a String, or "" after logging when there is no item, no payment or an
+    ''' error.
     ''' </summary>
     Private Function geraXmlPrivate(itensMC As List(Of pedidoMesasComandas), itensDelivery As List(Of pedidoItem), idRegistroRelacionamentoFinalizadoras_IdControle_OU_IdPedido As Integer, tipoVenda As String, cpfCnpjVenda As String, GTINInvalido As Boolean, totalTaxaServico As Double, infoAdicionais As String) As Object
         Dim inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
@@ -540,6 +542,23 @@ Partial Public Class CFeSatFiscal
                 addTag(dest, "CNPJ", docDestino)
             End If
 
+            ' Lei 12.741/2012: each product's approximate tax rate (federal + state + municipal
+            ' IBPT rates, in percent, of its NCM); 0 when it has no NCM or no rate.
+            Dim aliquotasIBPT As New Dictionary(Of Integer, Decimal)
+            Dim aliquotaIBPT = Function(sku As Integer) As Decimal
+                                   If aliquotasIBPT.ContainsKey(sku) Then Return aliquotasIBPT(sku)
+                                   Dim aliquota As Decimal = 0
+                                   Dim produto = If(sku > 0, New produtoPDVTouchRestaurante().listaProdutos("", "", sku, 0, 0, 0, 0, 0, -1).FirstOrDefault(), Nothing)
+                                   If produto IsNot Nothing AndAlso Trim(produto.Ncm & "") <> "" Then
+                                       For Each t As TabelaIBPT In New TabelaIBPT().listaNCM(Trim(produto.Ncm)).Take(1)
+                                           aliquota = {t.AliquotaFederal, t.AliquotaEstadual, t.AliquotaMunicipal}.Sum(Function(a) If(IsNumeric(a), CDec(a), 0D))
+                                       Next
+                                   End If
+                                   aliquotasIBPT(sku) = aliquota
+                                   Return aliquota
+                               End Function
+            Dim totalLei12741 As Decimal = 0
+
             'DET - um por item; adicionais cobrados somados ao valor unitário
             Dim nItem As Integer = 0
             For i As Integer = 0 To itens.Count - 1
@@ -569,6 +588,11 @@ Partial Public Class CFeSatFiscal
                 ' Simples Nacional: ICMSSN102 (CSOSN 102); otherwise ICMS40 (CST 40), which needs
                 ' no rate. PIS/COFINS: PISSN/COFINSSN CST 49 when activated, else PISNT/COFINSNT 07.
                 Dim imposto As XmlElement = addTag(det, "imposto", Nothing)
+                Dim valorLei12741 As Decimal = Math.Round(Math.Round(qtd * valorUnitario, 2) * aliquotaIBPT(itens(i).SKU) / 100, 2, MidpointRounding.AwayFromZero)
+                If valorLei12741 > 0 Then
+                    addTag(imposto, "vItem12741", valorLei12741.ToString("0.00", inv))
+                    totalLei12741 += valorLei12741
+                End If
                 Dim icms As XmlElement = addTag(addTag(imposto, "ICMS", Nothing), If(optanteSimples, "ICMSSN102", "ICMS40"), Nothing)
                 addTag(icms, "Orig", "0")
                 addTag(icms, If(optanteSimples, "CSOSN", "CST"), If(optanteSimples, "102", "40"))
@@ -588,6 +612,7 @@ Partial Public Class CFeSatFiscal
                 Dim descAcr As XmlElement = addTag(total, "DescAcrEntr", Nothing)
                 addTag(descAcr, If(acrescimoLiquido > 0, "vAcresSubtot", "vDescSubtot"), Math.Abs(acrescimoLiquido).ToString("0.00", inv))
             End If
+            If totalLei12741 > 0 Then addTag(total, "vCFeLei12741", totalLei12741.ToString("0.00", inv))
 
             'PGTO - a SAT calcula o troco (vTroco) quando os pagamentos passam do total
             Dim pgto As XmlElement = addTag(infCFe, "pgto", Nothing)
