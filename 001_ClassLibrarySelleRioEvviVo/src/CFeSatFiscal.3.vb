@@ -91,7 +91,7 @@ Partial Public Class CFeSatFiscal
 
         TextoImpressao &= "CABECALHO1-" & nomeEmitenteAT & vbNewLine
         TextoImpressao &= "CABECALHO2-" & razaoSocial & vbNewLine
-        TextoImpressao &= "CABECALHO3-" & Mid(logradrouro, 1, 30) & ", " & Mid(numero, 11) & vbNewLine
+        TextoImpressao &= "CABECALHO3-" & Mid(logradrouro, 1, 30) & ", " & Mid(numero, 1, 11) & vbNewLine
         TextoImpressao &= "CABECALHO4-" & Mid(bairro, 1, 3) & " " & cep & vbNewLine
         TextoImpressao &= "CABECALHO5-" & munic & vbNewLine
         TextoImpressao &= "CNPJIE-" & cnpjCPF & " | " & inscEstadual & vbNewLine
@@ -178,6 +178,7 @@ Partial Public Class CFeSatFiscal
             ValorTotalItem = FormatNumber(quantidadeVendida, 3) * FormatNumber(vndUnit, 2)
             SubTotalDecimal += ValorTotalItem
 
+            val = 0
             If Not nodeItems.SelectSingleNode("imposto/vItem12741") Is Nothing Then
                 val = configSistemaPDVSelleRioEvviVo.formataDoubleToDecimalPTBR(nodeItems.SelectSingleNode("imposto/vItem12741").InnerText, 2)
             End If

@@ -74,7 +74,7 @@ Partial Public Class CFeSatFiscal
 
         imprimeTagEmail = imprimeTagEmail & "CABECALHO1-" & emitenteFantasia & vbNewLine
         imprimeTagEmail = imprimeTagEmail & "CABECALHO2-" & emitenteRazaoSocial & vbNewLine
-        imprimeTagEmail = imprimeTagEmail & "CABECALHO3-" & Mid(xLgr, 1, 30) & ", " & Mid(xNumero, 11) & vbNewLine
+        imprimeTagEmail = imprimeTagEmail & "CABECALHO3-" & Mid(xLgr, 1, 30) & ", " & Mid(xNumero, 1, 11) & vbNewLine
         imprimeTagEmail = imprimeTagEmail & "CABECALHO4-" & Mid(xBairro, 1, 3) & " " & xCep & vbNewLine
         imprimeTagEmail = imprimeTagEmail & "CABECALHO5-" & xMun & vbNewLine
         imprimeTagEmail = imprimeTagEmail & "CNPJIE-" & emitenteCNPJFormatado & " | " & emitenteIEFormatado & vbNewLine
