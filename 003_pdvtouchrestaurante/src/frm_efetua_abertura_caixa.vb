@@ -39,6 +39,8 @@ Public Class frm_efetua_abertura_caixa
                                 telaPrincipal.statusAberturaCaixa = 1
                                 telaPrincipal.idAberturaFechamento = idAberturaFechamento
                                 telaPrincipal.AbreTelaCaixa()
+                                ' Mono ignores Close on a disabled form.
+                                Enabled = True
                                 Me.Close()
                             Else
                                 Dim fr As frm_error = New frm_error("ERRO AO EFETUAR ABERTURA")

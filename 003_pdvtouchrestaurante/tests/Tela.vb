@@ -67,15 +67,16 @@ Public Module Tela
     Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
         If respostas.Count = 0 Then Return
         Dim esperada = respostas.Peek()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Name = esperada(0) And f.Visible Then
-                mensagens.Add(String.Join(" ", f.Controls.Find("lblTT", True).Concat(f.Controls.OfType(Of Control).Where(Function(c) TypeOf c Is Label)).Select(Function(c) c.Text)))
-                respostas.Dequeue()
-                If esperada(2) IsNot Nothing Then CType(esperada(2), Action(Of Form))(f)
-                CType(f.Controls.Find(esperada(1), True)(0), Button).PerformClick()
-                Return
-            End If
-        Next
+        ' Only the dialog on top is answered, as a user can only reach that one.
+        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible)
+        If f Is Nothing OrElse f.Name <> esperada(0) Then Return
+        mensagens.Add(String.Join(" ", f.Controls.OfType(Of Control).Where(Function(c) TypeOf c Is Label).Select(Function(c) c.Text)))
+        respostas.Dequeue()
+        If esperada(2) IsNot Nothing Then CType(esperada(2), Action(Of Form))(f)
+        ' Clicked from the message loop, not from inside this tick: a dialog the click opens
+        ' then gets its own ticks.
+        Dim botao = CType(f.Controls.Find(esperada(1), True)(0), Button)
+        f.BeginInvoke(New MethodInvoker(AddressOf botao.PerformClick))
     End Sub
 
     ''' <summary>A control of a form by its name.</summary>
