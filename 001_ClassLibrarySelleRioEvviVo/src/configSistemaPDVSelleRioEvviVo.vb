@@ -2360,4 +2360,36 @@ Public Class configSistemaPDVSelleRioEvviVo
     End Sub
 
 
+    Public Function executaSQL(ByVal sql As String) As DataTable
+        Return executaSQLPrivate(sql)
+    End Function
+
+    ''' <summary>
+    ''' Runs the technician's SQL (frm_config) on the configured database: the rows of its first
+    ''' result, or for a statement without rows one row LINHAS AFETADAS with the count; Nothing on
+    ''' error.
+    ''' </summary>
+    Private Function executaSQLPrivate(ByVal sql As String) As DataTable
+        Dim tabela As New DataTable("RESULTADO")
+        Dim cmd As SqlCommand = conn.CreateCommand
+        cmd.CommandText = sql
+        Try
+            conn.Open()
+            Using reader As SqlDataReader = cmd.ExecuteReader()
+                If reader.FieldCount > 0 Then
+                    tabela.Load(reader)
+                Else
+                    tabela.Columns.Add("LINHAS AFETADAS", GetType(Integer))
+                    tabela.Rows.Add(reader.RecordsAffected)
+                End If
+            End Using
+        Catch ex As Exception
+            gravaLogLocal("ERRO AO EXECUTAR A QUERY:" & vbNewLine & sql & vbNewLine & ex.ToString)
+            tabela = Nothing
+        Finally
+            conn.Close()
+        End Try
+        Return tabela
+    End Function
+
 End Class

@@ -108,34 +108,34 @@ Partial Public Class frm_config
             abaPC.Controls("text" & lblPC & "BalancaVelocidadeLeitura").Text = computador.BalancaVelocidadeLeitura
             abaPC.Controls("text" & lblPC & "BalancaQtdBits").Text = computador.BalancaQtdBits
             abaPC.Controls("text" & lblPC & "SKUPesagem").Text = computador.BalancaSKUPadraoPesagem
-            ' A checkbox is ticked only when "PC" plus the tab position appears exactly once in
-            ' the list. A name that is missing, listed twice or spelled with another case leaves
-            ' the box unchecked. The same rule applies to the four permission lists below.
-            If configuracoesMC.ComputadoresCaixa.FindAll(Function(i) i = lblPC).Count = 1 Then
+            ' A checkbox is ticked only when the computer's name appears exactly once in the list.
+            ' A name that is missing, listed twice or spelled with another case leaves the box
+            ' unchecked. The same rule applies to the four permission lists below.
+            If configuracoesMC.ComputadoresCaixa.FindAll(Function(i) i = computador.NomeCumputador.ToUpper()).Count = 1 Then
                 CType(abaPC.Controls("CheckBox" & lblPC & "LiberaCaixa"), CheckBox).Checked = True
             Else
                 CType(abaPC.Controls("CheckBox" & lblPC & "LiberaCaixa"), CheckBox).Checked = False
             End If
 
-            If configuracoesMC.ComputadoresEmissaoComandaMesa.FindAll(Function(i) i = lblPC).Count = 1 Then
+            If configuracoesMC.ComputadoresEmissaoComandaMesa.FindAll(Function(i) i = computador.NomeCumputador.ToUpper()).Count = 1 Then
                 CType(abaPC.Controls("CheckBox" & lblPC & "LiberaMesaComanda"), CheckBox).Checked = True
             Else
                 CType(abaPC.Controls("CheckBox" & lblPC & "LiberaMesaComanda"), CheckBox).Checked = False
             End If
 
-            If configuracoesMC.ComputadoresEmissaoDelivery.FindAll(Function(i) i = lblPC).Count = 1 Then
+            If configuracoesMC.ComputadoresEmissaoDelivery.FindAll(Function(i) i = computador.NomeCumputador.ToUpper()).Count = 1 Then
                 CType(abaPC.Controls("CheckBox" & lblPC & "LiberaDelivery"), CheckBox).Checked = True
             Else
                 CType(abaPC.Controls("CheckBox" & lblPC & "LiberaDelivery"), CheckBox).Checked = False
             End If
 
-            If configuracoesMC.ComputadoresFuncaoLiberada.FindAll(Function(i) i = lblPC).Count = 1 Then
+            If configuracoesMC.ComputadoresFuncaoLiberada.FindAll(Function(i) i = computador.NomeCumputador.ToUpper()).Count = 1 Then
                 CType(abaPC.Controls("CheckBox" & lblPC & "LiberaFuncoesAdministrativas"), CheckBox).Checked = True
             Else
                 CType(abaPC.Controls("CheckBox" & lblPC & "LiberaFuncoesAdministrativas"), CheckBox).Checked = False
             End If
 
-            If configuracoesMC.ComputadoresAtivaComandaAutomaticaAleatoria.FindAll(Function(i) i = lblPC).Count = 1 Then
+            If configuracoesMC.ComputadoresAtivaComandaAutomaticaAleatoria.FindAll(Function(i) i = computador.NomeCumputador.ToUpper()).Count = 1 Then
                 CType(abaPC.Controls("CheckBox" & lblPC & "AtivaComandaAutomaticaAleatoria"), CheckBox).Checked = True
             Else
                 CType(abaPC.Controls("CheckBox" & lblPC & "AtivaComandaAutomaticaAleatoria"), CheckBox).Checked = False

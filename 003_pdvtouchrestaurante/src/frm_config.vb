@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Public Class frm_config
     Inherits System.Windows.Forms.Form
 
-    Private Sub frm_config_Load(sender As Object, e As EventArgs)
+    Private Sub frm_config_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Fiscal device choices for the first SAT slot. The saved NomeImpressoraFiscal is shown
         ' against this list.
         dropImpressoraFiscal.Items.Add("TICKET")

@@ -353,4 +353,35 @@ Partial Public Class frm_config
 
 
 
+    ''' <summary>
+    ''' Runs the SQL typed below the button on the configured database and shows what came back:
+    ''' the rows, or the number of rows changed.
+    ''' </summary>
+    Private Sub btExecutaSQL_Click(sender As Object, e As EventArgs) Handles btExecutaSQL.Click
+        If Trim(textQuery.Text) = "" Then Return
+        Dim resultado As DataTable = New configSistemaPDVSelleRioEvviVo().executaSQL(textQuery.Text)
+        If resultado Is Nothing Then
+            Dim frmErro As New frm_error("Erro ao executar a query!" & vbCrLf & "Erro gravado no log")
+            frmErro.ShowDialog()
+            Return
+        End If
+        Using frmResultado As New Form With {.Name = "frm_resultado_sql", .Text = "RESULTADO DA QUERY", .Size = New Size(700, 400), .StartPosition = FormStartPosition.CenterParent}
+            frmResultado.Controls.Add(New DataGridView With {.Name = "gdvResultado", .Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .DataSource = resultado})
+            frmResultado.CancelButton = New Button With {.Name = "btFechar", .Text = "Fechar", .Dock = DockStyle.Bottom, .Height = 40, .DialogResult = DialogResult.Cancel}
+            frmResultado.Controls.Add(frmResultado.CancelButton)
+            frmResultado.ShowDialog(Me)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' With NFC-e on, saving prints the coupon as a ticket (both fiscal printers "TICKET"), so the
+    ''' SAT models can't be chosen; the e-mail and WhatsApp questions belong to NFC-e.
+    ''' </summary>
+    Private Sub rdbAtivado_CheckedChanged(sender As Object, e As EventArgs) Handles rdbAtivado.CheckedChanged, rdbDesativado.CheckedChanged
+        dropImpressoraFiscal.Enabled = Not rdbAtivado.Checked
+        dropImpressoraFiscal2.Enabled = Not rdbAtivado.Checked
+        ckbPerguntaEnvioEmail.Enabled = rdbAtivado.Checked
+        ckbPerguntaEnvioWpp.Enabled = rdbAtivado.Checked
+    End Sub
+
 End Class

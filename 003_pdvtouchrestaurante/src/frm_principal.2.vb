@@ -50,6 +50,7 @@ Partial Public Class frm_principal
         ' opens.
         Try
             configSistema = New ClassLibrarySelleRioEvviVo.configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC()
+            verificaBancoDefinido()
             ' This turns off the cross-thread control access check for the whole process. Timer or
             ' background code can then touch these controls without an InvalidOperationException.
             Control.CheckForIllegalCrossThreadCalls = False
