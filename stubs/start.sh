@@ -16,7 +16,7 @@ dotnet build pdvtouchrestaurante.slnx -nologo -v q -clp:ErrorsOnly
 dotnet build 003_pdvtouchrestaurante/src/pdvtouchrestaurante.vbproj -nologo -v q -clp:ErrorsOnly
 exe=$raiz/003_pdvtouchrestaurante/src/bin/Debug/net48
 mkdir -p stubs/IoMap/bin
-gcc -shared -fPIC -O2 -o stubs/IoMap/bin/libiomap.so stubs/IoMap/iomap.c -ldl
+gcc -shared -fPIC -O2 -o stubs/IoMap/bin/libiomap.so stubs/IoMap/iomap.c stubs/Balanca/modem.c -ldl
 export LANG=pt_BR.UTF-8 LD_PRELOAD=$raiz/stubs/IoMap/bin/libiomap.so
 
 pids=()
@@ -31,6 +31,11 @@ if [ "${SEM_LICENCA:-0}" != 1 ]; then
   espera 8086
 fi
 espera 1433; espera 8085
+# The scale (serial): BalancaPorta /tmp/pdv-balanca; the weight it answers is in $dados/peso.
+[ -f "$dados/peso" ] || echo "0,850" > "$dados/peso"
+socat pty,link=/tmp/pdv-balanca,raw,echo=0 pty,link=/tmp/pdv-balanca-sim,raw,echo=0 & pids+=($!)
+for i in $(seq 50); do [ -e /tmp/pdv-balanca-sim ] && break; sleep 0.1; done
+python3 stubs/Balanca/balanca.py /tmp/pdv-balanca-sim "$dados/peso" & pids+=($!)
 bash stubs/Impressoras/impressoras.sh 003_pdvtouchrestaurante/src/config_sellerio_evvivo.xml
 
 # A first start creates the database through the program's own table scripts.

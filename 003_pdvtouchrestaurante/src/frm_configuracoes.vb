@@ -279,7 +279,14 @@ Partial Public Class frm_config
 
         ' Reading the scale is done by the main form, which must be open under the name
         ' "frm_principal".
-        frmPrin.leBalanca()
+        Dim lido As String = frmPrin.leBalanca()
+        If lido <> "" Then
+            Dim frmPeso As New frm_success("PESO LIDO: " & New String(lido.Where(Function(c) Not Char.IsControl(c)).ToArray))
+            frmPeso.ShowDialog()
+        Else
+            Dim frmPeso As New frm_alert_exclamation("A balança não respondeu!")
+            frmPeso.ShowDialog()
+        End If
 
 
     End Sub
