@@ -30,7 +30,7 @@ Public Class frm_cadastra_edita_bairros
         Try
             Dim lista As New List(Of bairroCidade)
             lista = (New bairroCidade).listaBairros(cidade, 0, "")
-            Me.BindingSourceBairros.DataSource = lista.OrderBy(Function(i) i.CodigoCidade)
+            Me.BindingSourceBairros.DataSource = lista.OrderBy(Function(i) i.CodigoCidade).ToList()
             ' SalvarBairros does nothing, and shows no message, while this count is zero.
             Me.qtdBairros = lista.Count
             Me.lblTitulo.Text = "CADASTRO E EDIÇÃO DE BAIRROS [" & lista.Count.ToString & "]"

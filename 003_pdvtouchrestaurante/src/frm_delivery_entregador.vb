@@ -108,11 +108,11 @@ Public Class frm_delivery_entregador
         Dim listaEntregador As New List(Of entregador)
         listaEntregador = New entregador().listaEntregador(0)
         With dropEntregador
-            .DataSource = listaEntregador
             Dim entregadorTodos As entregador = New entregador()
             entregadorTodos.IdEntregador = 0
             entregadorTodos.NomeEntregador = "Todos"
             listaEntregador.Add(New entregador(entregadorTodos))
+            .DataSource = listaEntregador
             .DisplayMember = "NomeEntregador"
             .ValueMember = "IdEntregador"
             .SelectedValue = 0
