@@ -46,13 +46,18 @@ Public Module Tela
         Dim esperada = respostas.Peek()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Name = esperada(0) And f.Visible Then
-                mensagens.Add(String.Join(" ", f.Controls.Find("lblTT", True).Concat(f.Controls.OfType(Of Control).Where(Function(c) TypeOf c Is Label)).Select(Function(c) c.Text)))
+                mensagens.Add(String.Join(" ", rotulos(f)))
                 respostas.Dequeue()
                 CType(f.Controls.Find(esperada(1), True)(0), Button).PerformClick()
                 Return
             End If
         Next
     End Sub
+
+    ' The texts of a dialog's labels, those inside its panels too (frm_success, frm_error...).
+    Private Function rotulos(c As Control) As IEnumerable(Of String)
+        Return c.Controls.OfType(Of Control).SelectMany(Function(x) If(TypeOf x Is Label, {x.Text}, rotulos(x)))
+    End Function
 
     ''' <summary>A control of a form by its name.</summary>
     Public Function controle(Of T As Control)(f As Form, nome As String) As T
