@@ -61,7 +61,7 @@ Public Class CaixaTests
             Dim idAbertura = frm.idAberturaFechamento
             Assert.Equal(idAbertura, New OperadorCaixa().listaUltimaAberturaAtiva("PDV01").IdAberturaFechamento)
 
-            Dim antes = Impressao.paginas()
+            Dim inicio = Date.Now
             Tela.responde("frm_efetua_fechamento_operador", "btSangria")
             Tela.responde("frm_efetua_sangria", "btOk", Sub(f)
                                                             Tela.controle(Of TextBox)(f, "textValor").Text = "30,00"
@@ -77,9 +77,8 @@ Public Class CaixaTests
             Assert.Equal(0, frm.statusAberturaCaixa)
             Assert.Equal(30D, New Sangria().listaSangrias(idAbertura, "", "", 0).Single().Valor)
 
-            Dim impressos = Impressao.novas(antes, 2)
-            Assert.Contains(impressos, Function(t) t.Contains("COMPROVANTE DE SANGRIA") And t.Contains("TROCO"))
-            Assert.Contains(impressos, Function(t) t.Contains("FECHAMENTO DE CAIXA") And t.Contains("TRANSPORTE") And t.Contains("70,00"))
+            Assert.Contains("TROCO", Impressao.impresso(inicio, "COMPROVANTE DE SANGRIA"))
+            Assert.Matches("TRANSPORTE\s+70,00", Impressao.impresso(inicio, "FECHAMENTO DE CAIXA"))
             Dim linha = New OperadorCaixa().listaAbertuasFechamentosAtiva(idAbertura, 0, 0, "", "").Single()
             Assert.Equal("FECHADO", linha.DescricacaoStatusAbertura)
             Assert.Equal("70,00", New frm_efetua_abertura_caixa().Controls.Find("textSuprimento", True)(0).Text)

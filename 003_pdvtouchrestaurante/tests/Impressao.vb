@@ -1,31 +1,23 @@
-''' <summary>The pages the printers' stand-in (cups-pdf) wrote, as text.</summary>
+''' <summary>The pages the printers' stand-in (CUPS with cups-pdf) wrote, as text.</summary>
 Public Module Impressao
 
-    Private Const pasta As String = "/var/spool/cups-pdf/ANONYMOUS"
-
-    Public Function paginas() As String()
-        If Not Directory.Exists(pasta) Then Return {}
-        Return Directory.GetFiles(pasta, "*.pdf")
-    End Function
-
-    ''' <summary>The text of the pages written since antes, waiting until there are quantidade.</summary>
-    Public Function novas(antes As String(), quantidade As Integer) As List(Of String)
-        Dim fim = Date.Now.AddSeconds(30)
-        Dim arquivos As String() = {}
-        While Date.Now < fim
-            arquivos = paginas().Except(antes).ToArray
-            If arquivos.Length >= quantidade Then Exit While
-            Threading.Thread.Sleep(300)
-        End While
-        Threading.Thread.Sleep(500)
-        Return arquivos.Select(Function(a) texto(a)).ToList
-    End Function
-
-    Private Function texto(arquivo As String) As String
-        Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & arquivo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim saida = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return saida
+    ''' <summary>
+    ''' The text of the page printed since inicio that holds texto: cups-pdf writes a job to the
+    ''' PDF folder of the user who sent it, an anonymous one to its ANONYMOUS folder. "" when none
+    ''' comes within 20 seconds.
+    ''' </summary>
+    Public Function impresso(inicio As Date, texto As String) As String
+        Dim pastas = {"/var/spool/cups-pdf/ANONYMOUS", Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")}.Where(AddressOf Directory.Exists)
+        For tentativa = 1 To 100
+            For Each pdf In pastas.SelectMany(Function(d) Directory.GetFiles(d, "*.pdf")).Where(Function(a) File.GetLastWriteTime(a) >= inicio.AddSeconds(-1))
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim pagina = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                If pagina.Contains(texto) Then Return pagina
+            Next
+            Tela.processa(200)
+        Next
+        Return ""
     End Function
 
 End Module

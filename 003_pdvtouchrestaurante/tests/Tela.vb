@@ -70,7 +70,7 @@ Public Module Tela
         ' Only the dialog on top is answered, as a user can only reach that one.
         Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible)
         If f Is Nothing OrElse f.Name <> esperada(0) Then Return
-        mensagens.Add(String.Join(" ", f.Controls.OfType(Of Control).Where(Function(c) TypeOf c Is Label).Select(Function(c) c.Text)))
+        mensagens.Add(String.Join(" ", rotulos(f)))
         respostas.Dequeue()
         If esperada(2) IsNot Nothing Then CType(esperada(2), Action(Of Form))(f)
         ' Clicked from the message loop, not from inside this tick: a dialog the click opens
@@ -78,6 +78,11 @@ Public Module Tela
         Dim botao = CType(f.Controls.Find(esperada(1), True)(0), Button)
         f.BeginInvoke(New MethodInvoker(AddressOf botao.PerformClick))
     End Sub
+
+    ' The texts of a dialog's labels, those inside its panels too (frm_success, frm_error...).
+    Private Function rotulos(c As Control) As IEnumerable(Of String)
+        Return c.Controls.OfType(Of Control).SelectMany(Function(x) If(TypeOf x Is Label, {x.Text}, rotulos(x)))
+    End Function
 
     ''' <summary>A control of a form by its name.</summary>
     Public Function controle(Of T As Control)(f As Form, nome As String) As T
