@@ -31,6 +31,10 @@ Public Module Tela
     ''' other forms write to. Shown and ready.
     ''' </summary>
     Public Function principal() As Form
+        If relogio Is Nothing Then
+            relogio = New Timer With {.Interval = 100}
+            relogio.Start()
+        End If
         Dim frm As Form = formsPadrao().GetValue(Nothing).frm_principal
         frm.Show()
         processa()
@@ -65,11 +69,19 @@ Public Module Tela
     End Sub
 
     Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
-        If respostas.Count = 0 Then Return
-        Dim esperada = respostas.Peek()
         ' Only the dialog on top is answered, as a user can only reach that one.
         Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible)
-        If f Is Nothing OrElse f.Name <> esperada(0) Then Return
+        If f Is Nothing Then Return
+        Dim esperada = If(respostas.Count > 0, respostas.Peek(), {Nothing, Nothing, Nothing})
+        If f.Name <> esperada(0) Then
+            ' A message nobody expected is closed and kept, so the test fails on it instead of waiting.
+            If {"frm_alert_exclamation", "frm_error", "frm_success"}.Contains(f.Name) Then
+                mensagens.Add("INESPERADO: " & String.Join(" ", rotulos(f)))
+                Dim fechar = CType(f.Controls.Find("btFechar", True)(0), Button)
+                f.BeginInvoke(New MethodInvoker(AddressOf fechar.PerformClick))
+            End If
+            Return
+        End If
         mensagens.Add(String.Join(" ", rotulos(f)))
         respostas.Dequeue()
         If esperada(2) IsNot Nothing Then CType(esperada(2), Action(Of Form))(f)
@@ -83,6 +95,12 @@ Public Module Tela
     Private Function rotulos(c As Control) As IEnumerable(Of String)
         Return c.Controls.OfType(Of Control).SelectMany(Function(x) If(TypeOf x Is Label, {x.Text}, rotulos(x)))
     End Function
+
+    ''' <summary>A click on a cell of a grid, as the user's.</summary>
+    Public Sub clicaCelula(grade As DataGridView, linha As Integer, coluna As Integer)
+        Dim metodo = GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        metodo.Invoke(grade, {New DataGridViewCellEventArgs(coluna, linha)})
+    End Sub
 
     ''' <summary>A control of a form by its name.</summary>
     Public Function controle(Of T As Control)(f As Form, nome As String) As T
