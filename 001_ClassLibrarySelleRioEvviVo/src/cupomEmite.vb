@@ -218,4 +218,39 @@ Public Class cupomEmite
     Public Function cancelaCupom(ByVal idCupom As Integer) As Integer
         Return Me.cancelaCupomPrivate(idCupom)
     End Function
+
+    Public Function listaCupomSatVenda(idRelacionamento As Integer, tipoVenda As String) As CFeSatFiscal
+        Return listaCupomSatVendaPrivate(idRelacionamento, tipoVenda)
+    End Function
+
+    ''' <summary>
+    ''' The SAT coupon of a sale (tipoVenda "MC": a table's control; "DL": a delivery order) still kept
+    ''' on this PC and not cancelled, with its authorised XML and QR code signature to reprint it;
+    ''' Nothing when there is none (never issued, or sent to the server and deleted here) or on error.
+    ''' </summary>
+    Private Function listaCupomSatVendaPrivate(idRelacionamento As Integer, tipoVenda As String) As CFeSatFiscal
+        Dim cmd As SqlCommand = conn.CreateCommand
+        Dim cupom As CFeSatFiscal = Nothing
+        cmd.Parameters.AddWithValue("@id", idRelacionamento)
+        Dim sql As String = "SELECT TOP 1 s.Cupom, s.CupomDecriptografado, s.QRCodeCriptografado FROM CuponsSatFiscal s INNER JOIN mister_cupom_fiscais_emitidos c ON c.cupom_fiscal =s.Cupom "
+        sql += "WHERE s.Status ='06000' AND c.cupom_cancelado =0 AND " & IIf(tipoVenda = "DL", "c.id_pedido", "c.id_controle") & " =@id ORDER BY s.IdRegistro DESC"
+        Try
+            conn.Open()
+            cmd.CommandText = sql
+            Dim dr As SqlDataReader = cmd.ExecuteReader
+            If dr.Read Then
+                cupom = New CFeSatFiscal
+                cupom.IdCupom = dr("Cupom")
+                cupom.CupomDecriptografado = dr("CupomDecriptografado").ToString
+                cupom.AssinaturaQRCodeCriptografado = dr("QRCodeCriptografado").ToString
+            End If
+        Catch ex As Exception
+            cupom = Nothing
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO BUSCAR CUPOM SAT DA VENDA " & tipoVenda & " " & idRelacionamento & ": " & ex.ToString)
+        Finally
+            conn.Close()
+        End Try
+        Return cupom
+    End Function
+
 End Class
