@@ -11,7 +11,7 @@ Public Class frm_lista_finalizadoras
     Public confirmaReimpressaoCupomFiscal As Boolean
 
     Private ReadOnly gdvPagamentos As New DataGridView With {.Name = "gdvPagamentos", .Location = New Point(10, 10), .Size = New Size(780, 380), .ReadOnly = True, .AllowUserToAddRows = False,
-                                                           .AutoGenerateColumns = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False, .RowHeadersVisible = False}
+                                                           .AutoGenerateColumns = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False, .RowHeadersVisible = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
     Private WithEvents btReimprimirCupom As New Button With {.Name = "btReimprimirCupom", .Text = "REIMPRIMIR CUPOM FISCAL", .Location = New Point(10, 400), .Size = New Size(385, 50)}
     Private WithEvents btFechar As New Button With {.Name = "btFechar", .Text = "FECHAR (F4)", .Location = New Point(405, 400), .Size = New Size(385, 50)}
 
@@ -61,7 +61,7 @@ Public Class frm_lista_finalizadoras
         Me.ClientSize = New Size(800, 460)
         For Each coluna In "DataPagamento:DATA,NumeroMesaComanda:MESA/COMANDA,IdPedido:DELIVERY,NomeFinalizadora:FORMA,ValorPagoFinalizadora:VALOR,Troco:TROCO,NomeBandeiraCartao:BANDEIRA,NomeCliente:CLIENTE FIDELIDADE".Split(","c)
             Dim c() As String = coluna.Split(":"c)
-            gdvPagamentos.Columns.Add(New DataGridViewTextBoxColumn With {.Name = c(0), .DataPropertyName = c(0), .HeaderText = c(1), .AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells})
+            gdvPagamentos.Columns.Add(New DataGridViewTextBoxColumn With {.Name = c(0), .DataPropertyName = c(0), .HeaderText = c(1)})
         Next
         Me.Controls.AddRange({gdvPagamentos, btReimprimirCupom, btFechar})
     End Sub

@@ -20,7 +20,7 @@ Partial Public Class frm_principal
         tipo.ShowDialog()
         If tipoFechamentoTotalParcial = 1 AndAlso pagamentoTotal(numero, idControle) = 1 Then
             confirmPagamentoFinalizadoras = False
-            Dim confirma As New frm_confirm_padrao_geral("Deseja efetuar o pagamento da mesa/comanda " & numero & " agora?", "CONFIRMA_PAGAMENTO_MESA_COMANDA")
+            Dim confirma As New frm_confirm_padrao_geral("Pagar a mesa/comanda " & numero & " agora?", "CONFIRMA_PAGAMENTO_MESA_COMANDA")
             confirma.ShowDialog()
             If confirmPagamentoFinalizadoras AndAlso caixaAbertoParaPagamento() Then telaPagamentoFinalizadoras(numero, idControle)
         ElseIf tipoFechamentoTotalParcial = 2 AndAlso caixaAbertoParaPagamento() Then
