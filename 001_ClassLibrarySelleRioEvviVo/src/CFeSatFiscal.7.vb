@@ -242,6 +242,19 @@ Partial Public Class CFeSatFiscal
         CUPOMATIVO
         CANCELAMENTO
     End Enum
+
+    ''' <summary>
+    ''' The device's raw answer to its status query (ConsultarStatusOperacional, "|"-separated
+    ''' fields); on error the error's text, logged.
+    ''' </summary>
+    Public Function consultaStatusOperacional() As String
+        Try
+            Return ConsultarStatusOperacionalPrivate() & ""
+        Catch ex As Exception
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO NA COMUNICAÇÃO COM O SAT: " & ex.ToString)
+            Return "ERRO NA COMUNICAÇÃO COM O SAT: " & ex.Message
+        End Try
+    End Function
 End Class
 
 Public Class DadosConsultaStatusOperacionalSAT
