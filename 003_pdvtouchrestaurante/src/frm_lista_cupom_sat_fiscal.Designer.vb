@@ -159,7 +159,7 @@ Partial Class frm_lista_cupom_sat_fiscal
         '
         'IMPRIMIRNOVOCUPOM
         '
-        Me.IMPRIMIRNOVOCUPOM.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.IMPRIMIRNOVOCUPOM.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle1.Padding = New System.Windows.Forms.Padding(2)
         Me.IMPRIMIRNOVOCUPOM.DefaultCellStyle = DataGridViewCellStyle1
@@ -170,17 +170,17 @@ Partial Class frm_lista_cupom_sat_fiscal
         Me.IMPRIMIRNOVOCUPOM.Text = "Imprimir Cupom"
         Me.IMPRIMIRNOVOCUPOM.ToolTipText = "Imprimir Cupom"
         Me.IMPRIMIRNOVOCUPOM.UseColumnTextForButtonValue = True
-        Me.IMPRIMIRNOVOCUPOM.Width = 19
+        Me.IMPRIMIRNOVOCUPOM.Width = 110
         '
         'CANCELAR
         '
-        Me.CANCELAR.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.CANCELAR.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
         Me.CANCELAR.HeaderText = ""
         Me.CANCELAR.Name = "CANCELAR"
         Me.CANCELAR.Text = "Cancelar"
         Me.CANCELAR.ToolTipText = "Cancelar"
         Me.CANCELAR.UseColumnTextForButtonValue = True
-        Me.CANCELAR.Width = 5
+        Me.CANCELAR.Width = 80
         '
         'StatusFinalCupom
         '
