@@ -292,7 +292,8 @@ namespace WebServicesStandIn
                     var d = DataCupom(cupom);
                     if (d == null || d < de || d > ate) continue;
                     var cfe = new XElement(cupom.Element("CFeSatFiscal"));
-                    Poe(cfe, "IdCupom", (string)cupom.Attribute("IdServidor"));
+                    // The coupon's number as sent (the program cancels by it); the server's id only without one.
+                    if (!int.TryParse((string)cfe.Element("IdCupom"), out var numero) || numero <= 0) Poe(cfe, "IdCupom", (string)cupom.Attribute("IdServidor"));
                     Poe(cfe, "DataCupom", d.Value.ToString("dd/MM/yyyy HH:mm:ss"));
                     if (!uint.TryParse((string)cfe.Element("NumeroCaixa"), out _)) Poe(cfe, "NumeroCaixa", uint.TryParse((string)cupom.Attribute("NumeroCaixa"), out var cx) ? cx.ToString() : "0");
                     foreach (var n in new[] { "IdRegistroLocal", "IdOrganizacao", "IdFilial" })
@@ -319,7 +320,7 @@ namespace WebServicesStandIn
             var doc = XDocument.Load(f);
             var cupom = doc.Root.Elements("Cupom").FirstOrDefault(c => chave != ""
                 ? Digitos((string)c.Element("CFeSatFiscal")?.Element("Chave")) == chave
-                : (string)c.Attribute("IdServidor") == id);
+                : (string)c.Element("CFeSatFiscal")?.Element("IdCupom") == id || (string)c.Attribute("IdServidor") == id);
             if (cupom == null) return $"ERRO: cupom não encontrado (chave '{p.S("chave")}', idCupom {id})";
             cupom.Element("Cancelamento")?.Remove();
             cupom.Add(new XElement("Cancelamento", new XAttribute("Recebido", Agora),
