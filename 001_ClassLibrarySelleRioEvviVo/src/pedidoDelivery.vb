@@ -398,6 +398,7 @@ Public Class pedidoDelivery
                 pedido.DataEntregaProgramada = IIf(Not IsNothing(readerPedido("data_entrega_programada")), readerPedido("data_entrega_programada").ToString, "")
                 pedido.HoraEntregaProgramada = IIf(Not IsNothing(readerPedido("hora_entrega_programada")), readerPedido("hora_entrega_programada").ToString, "")
                 pedido.CodigoDescontoParceiro = readerPedido("codigo_parceiro_desconto").ToString
+                pedido.IdParceiroDesconto = readerPedido("id_parceiro_desconto").ToString
                 ' A NULL or non-numeric card brand id becomes 0 for the same reason.
                 pedido.IdBandeiraCartaoPagamento = IIf(IsNumeric(readerPedido("id_bandeira_pagamento").ToString), readerPedido("id_bandeira_pagamento").ToString, 0)
                 pedido.NomeBandeiraCartaoPagamento = readerPedido("nome_bandeira_pagamento").ToString

@@ -37,6 +37,7 @@ Partial Class frm_lista_delivery_ativos
         Me.btExcluir = New System.Windows.Forms.Button()
         Me.reimprimirPedido = New System.Windows.Forms.Button()
         Me.btPagar = New System.Windows.Forms.Button()
+        Me.btEstornar = New System.Windows.Forms.Button()
         Me.DateTimePickerDe = New System.Windows.Forms.DateTimePicker()
         Me.DateTimePickerAte = New System.Windows.Forms.DateTimePicker()
         Me.btBuscar = New System.Windows.Forms.Button()
@@ -214,6 +215,19 @@ Partial Class frm_lista_delivery_ativos
         Me.btPagar.Text = "PAGAR"
         Me.btPagar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btPagar.UseVisualStyleBackColor = True
+        '
+        'btEstornar
+        '
+        Me.btEstornar.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btEstornar.Image = Global.pdv_touch_restaurante.My.Resources.Resources.estornar
+        Me.btEstornar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btEstornar.Location = New System.Drawing.Point(477, 92)
+        Me.btEstornar.Name = "btEstornar"
+        Me.btEstornar.Size = New System.Drawing.Size(148, 45)
+        Me.btEstornar.TabIndex = 14
+        Me.btEstornar.Text = "ESTORNAR"
+        Me.btEstornar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btEstornar.UseVisualStyleBackColor = True
         '
         'DateTimePickerDe
         '
@@ -427,6 +441,7 @@ Partial Class frm_lista_delivery_ativos
         Me.Controls.Add(Me.reimprimirPedido)
         Me.Controls.Add(Me.btFechar)
         Me.Controls.Add(Me.btPagar)
+        Me.Controls.Add(Me.btEstornar)
         Me.Controls.Add(Me.gdvPedidos)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Name = "frm_lista_delivery_ativos"
@@ -440,6 +455,7 @@ Partial Class frm_lista_delivery_ativos
 
     Friend WithEvents gdvPedidos As DataGridView
     Friend WithEvents btPagar As Button
+    Friend WithEvents btEstornar As Button
     Friend WithEvents btFechar As Button
     Friend WithEvents reimprimirPedido As Button
     Friend WithEvents lblTitulo As Label

@@ -296,7 +296,7 @@ Public Class frm_lista_delivery_ativos
             For Each item As DataGridViewRow In gdvPedidos.Rows
                 If item.Cells("SELECIONAR").Value = "True" Then
                     Dim codPedido As Integer = item.Cells("IdPedido").Value
-                    Dim hub_delivery_order_id As String = item.Cells("hub_delivery_order_id").Value
+                    Dim hub_delivery_order_id As String = item.Cells("hub_delivery_numero").Value
                     Dim _pedido As New ClassLibrarySelleRioEvviVo.pedidoDelivery
                     _pedido.IdPedido = codPedido
                     _pedido.hub_delivery_order_id = hub_delivery_order_id
@@ -309,6 +309,13 @@ Public Class frm_lista_delivery_ativos
 
             End If
         End If
+    End Sub
+
+    ''' <summary>The current row's payment is reversed in frm_estorna_pagamento_delivery.</summary>
+    Private Sub btEstornar_Click(sender As Object, e As EventArgs) Handles btEstornar.Click
+        Dim frm As New frm_estorna_pagamento_delivery
+        If gdvPedidos.CurrentRow IsNot Nothing Then frm.textNumeroPedido.Text = gdvPedidos.CurrentRow.Cells("IdPedido").Value
+        frm.ShowDialog()
     End Sub
 
     Private Sub btRecepcionar_Click(sender As Object, e As EventArgs) Handles btRecepcionar.Click

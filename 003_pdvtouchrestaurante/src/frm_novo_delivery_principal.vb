@@ -89,7 +89,15 @@ Public Class frm_novo_delivery_principal
                 textHoraEntrega.Text = pedidoDeliverys.Item(0).HoraEntregaProgramada
                 textPontoReferencias.Text = pedidoDeliverys.Item(0).PontoReferencia
                 textTroco.Text = pedidoDeliverys.Item(0).ValorTroco
-                textValorDesconto.Text = pedidoDeliverys.Item(0).Desconto
+                ' The order keeps its discount in money; under the percentage setting the box takes
+                ' it as a percentage of the items and the fee filled above.
+                somaPedido()
+                Dim descontoPercentual As Boolean = (New configSistemaPDVSelleRioEvviVo).listaConfiguracoesMC.DescontoMaximoEmPercentual > 0
+                textValorDesconto.Text = If(descontoPercentual And totalBrutoPedido > 0, Math.Round(pedidoDeliverys.Item(0).Desconto * 100 / totalBrutoPedido, 2), pedidoDeliverys.Item(0).Desconto)
+                ' The partner's code stays with the order when it is saved again.
+                idParceiroDesconto = Val(pedidoDeliverys.Item(0).IdParceiroDesconto)
+                codigoDescontoParceiro = pedidoDeliverys.Item(0).CodigoDescontoParceiro
+                lblParceiroDesconto.Text = codigoDescontoParceiro
                 bandeiraCartaoSelecionada = pedidoDeliverys.Item(0).IdBandeiraCartaoPagamento
                 nomeBandeiraCartaoSelecionada = pedidoDeliverys.Item(0).NomeBandeiraCartaoPagamento
 
@@ -468,9 +476,9 @@ Public Class frm_novo_delivery_principal
                 pedidoDelivery.DataEntregaProgramada = IIf(textDataEntrega.MaskCompleted, textDataEntrega.Text, "")
                 pedidoDelivery.HoraEntregaProgramada = IIf(textHoraEntrega.MaskCompleted, textHoraEntrega.Text, "")
                 pedidoDelivery.TelefoneImpressao = textTelefoneBuscar.Text
-                ' Stores the typed discount as entered; under the percentage setting that is the
-                ' percentage, not the amount.
-                pedidoDelivery.Desconto = IIf(IsNumeric(textValorDesconto.Text), textValorDesconto.Text, 0)
+                ' The discount is stored in money, the amount calculaDesconto applied, also when
+                ' it was typed as a percentage.
+                pedidoDelivery.Desconto = totalDesconto
 
                 Dim frmPrincipal As frm_principal = Application.OpenForms("frm_principal")
 
@@ -526,6 +534,9 @@ Public Class frm_novo_delivery_principal
                                         frm.bindPedidos()
                                     End If
                                 End If
+
+                                Dim frmSucesso As New frm_success(msg)
+                                frmSucesso.ShowDialog()
 
                                 ' pedidoFinalizado must be True before Close so FormClosing does
                                 ' not stash the client back on the main form.
@@ -665,7 +676,7 @@ Public Class frm_novo_delivery_principal
             Dim valorTotalItens = Me.totalItens
             Dim taxaEntrega As Decimal = IIf(IsNumeric(textValorTaxaEntrega.Text) = True, textValorTaxaEntrega.Text, 0)
             Dim totalTroco As Decimal = IIf(IsNumeric(textTroco.Text) = True, textTroco.Text, 0)
-            Dim valorDesconto As Decimal = IIf(IsNumeric(textValorDesconto.Text), textValorDesconto.Text, 0)
+            Dim valorDesconto As Decimal = totalDesconto
 
             Dim totalApagar = valorTotalItens + taxaEntrega - valorDesconto
 
@@ -1055,5 +1066,30 @@ Public Class frm_novo_delivery_principal
                 somaPedido()
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' A partner's code found by frm_busca_codigo_desconto_parceiro: its discount, "10%" or a value,
+    ''' goes into the discount box in the box's unit (a percentage under DescontoMaximoEmPercentual,
+    ''' else money), of the items and the fee.
+    ''' </summary>
+    Public Sub aplicaDescontoParceiro(valorDesconto As String, descricao As String)
+        somaPedido()
+        Dim emPercentual As Boolean = valorDesconto.Contains("%")
+        Dim valor As Decimal = CDec(valorDesconto.Replace("%", "").Trim)
+        If emPercentual <> ((New configSistemaPDVSelleRioEvviVo).listaConfiguracoesMC.DescontoMaximoEmPercentual > 0) Then
+            valor = If(emPercentual, valor * totalBrutoPedido / 100, If(totalBrutoPedido > 0, valor * 100 / totalBrutoPedido, 0))
+        End If
+        lblParceiroDesconto.Text = descricao
+        textValorDesconto.Text = Math.Round(valor, 2)
+    End Sub
+
+    Private Sub frm_novo_delivery_principal_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        TimerAlteracaoCorPedidoAlteracao.Enabled = idPedidoAlteracao > 0
+    End Sub
+
+    ''' <summary>While an order is edited, its warning blinks between red and orange.</summary>
+    Private Sub TimerAlteracaoCorPedidoAlteracao_Tick(sender As Object, e As EventArgs) Handles TimerAlteracaoCorPedidoAlteracao.Tick
+        panelAlertaEdicaoDelivery.BackColor = If(panelAlertaEdicaoDelivery.BackColor = Color.Red, Color.Orange, Color.Red)
     End Sub
 End Class

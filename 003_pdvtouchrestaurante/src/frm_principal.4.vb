@@ -1,0 +1,114 @@
+Imports ClassLibrarySelleRioEvviVo
+
+''' <summary>Delivery orders on the main screen: a new order, the list, the overview and the order's items.</summary>
+Partial Public Class frm_principal
+
+    ''' <summary>
+    ''' The first press puts the screen in delivery mode: the items added go to the order (with
+    ''' AtivaSolicitacaoDadosDeliveryAntesSelecionarItens = 1 the customer's screen opens at once).
+    ''' Later presses open the order's screen with its items; a saved order ends delivery mode.
+    ''' </summary>
+    Private Sub btNovoDelivery_Click(sender As Object, e As EventArgs) Handles btNovoDelivery.Click
+        If Not ativaDelivery Then
+            ativaDelivery = True
+            idPedidoDeliveryEditarEdicao = 0
+            taxaDelivery = 0
+            itensPedidoDelivery = New List(Of pedidoItem)
+            exibeItensDelivery()
+            lblNMC.Text = "NOVO DELIVERY"
+            If New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC().AtivaSolicitacaoDadosDeliveryAntesSelecionarItens <> 1 Then Return
+        End If
+        Dim frm As New frm_novo_delivery_principal(idPedidoDeliveryEditarEdicao, itensPedidoDelivery)
+        frm.ShowDialog()
+        ' The order's screen leaves objClienteDelivery empty only when it saved the order.
+        If objClienteDelivery Is Nothing Then
+            ativaDelivery = False
+            itensPedidoDelivery = New List(Of pedidoItem)
+            idPedidoDeliveryEditarEdicao = 0
+            taxaDelivery = 0
+            ocultaPaineisItensTotaisMesa()
+        End If
+    End Sub
+
+    Private Sub btListarDelivery_Click(sender As Object, e As EventArgs) Handles btListarDelivery.Click
+        Dim frm As New frm_lista_delivery_ativos
+        frm.ShowDialog()
+    End Sub
+
+    ''' <summary>The right panel shows the open tables and tabs and, after them, the open delivery orders; one of these opens for editing.</summary>
+    Private Sub btVisualizaMCDelivery_Click(sender As Object, e As EventArgs) Handles btVisualizaMCDelivery.Click
+        TimerCarregaMesasComandasAbertasFechadas.Enabled = False
+        lblTituloMC.Text = "Mesas/Comandas e Delivery"
+        carregaMesasAbertas()
+        Dim largura As Integer = IIf(configSistema.LarguraBotoes > 0, configSistema.LarguraBotoes, 90)
+        Dim altura As Integer = IIf(configSistema.AlturaBotoes > 0, configSistema.AlturaBotoes, 60)
+        Dim colunas As Integer = Math.Max(1, Math.Floor(panelMesasComandasAbertasProdutos.Width / (largura + 3)))
+        Dim i As Integer = panelMesasComandasAbertasProdutos.Controls.Count
+        For Each p In New pedidoDelivery().listaPedidos(0, "1", "", "", 1, "", "", 0, "", "", "", "", "", "", 0, 0, "")
+            Dim pedido = p
+            Dim bt As New Button With {.FlatStyle = FlatStyle.Flat, .Name = "delivery#" & p.IdPedido, .Text = "DL " & p.IdPedido & vbNewLine & p.NomeCliente,
+                .BackColor = Color.LightSkyBlue, .Size = New Size(largura, altura), .Location = New Point((i Mod colunas) * (largura + 3), (i \ colunas) * (altura + 3))}
+            AddHandler bt.Click, Sub() abreEdicaoDelivery(pedido)
+            panelMesasComandasAbertasProdutos.Controls.Add(bt)
+            i += 1
+        Next
+    End Sub
+
+    ''' <summary>An open order's items come to the screen for editing, as the delivery list's "Alterar" does.</summary>
+    Private Sub abreEdicaoDelivery(pedido As pedidoDelivery)
+        idPedidoDeliveryEditarEdicao = pedido.IdPedido
+        carregEdicaoDelivery(pedido.IdPedido)
+        taxaDelivery = pedido.ValorTaxaEntrega
+        totalizaDelivery()
+    End Sub
+
+    ''' <summary>The grid of items shows the delivery order's items, with its totals.</summary>
+    Private Sub exibeItensDelivery()
+        gdvItensAtivos.AutoGenerateColumns = False
+        gdvItensAtivos.DataSource = Nothing
+        gdvItensAtivos.DataSource = itensPedidoDelivery
+        gdvItensAtivos.Visible = True
+        panelExibeNumeroMC.Visible = True
+        totalizaDelivery()
+    End Sub
+
+    ''' <summary>
+    ''' Delivery mode's "Adicionar": the chosen product, its quantity, add-ons and note (obsvenda)
+    ''' become the order's next item. The item's IdPedido stays 0 until the order is saved.
+    ''' </summary>
+    Private Sub adicionaItemDelivery()
+        If skuItemAdd = 0 Or Not IsNumeric(textPrecoItem.Text) Or Not IsNumeric(textQtdItem.Text) Then
+            Dim frm As New frm_alert_exclamation("Selecione primeiro o produto!")
+            frm.ShowDialog()
+            Return
+        End If
+        Dim item As New pedidoItem With {.Item = If(itensPedidoDelivery.Count > 0, itensPedidoDelivery.Max(Function(i) i.Item) + 1, 1),
+            .IdSku = skuItemAdd, .EanProduto = CStr(textCodigoEANItem.Tag), .NomeProduto = lblNomeItemBusca.Text, .PrecoProduto = CDec(textPrecoItem.Text),
+            .Qtd = CDec(textQtdItem.Text), .DescricaoAdicional = obsvenda, .Adicionais = New List(Of PedidoAdicionais)(adicionaisItem), .DataPedido = Date.Now}
+        item.QtdAdicionais = item.Adicionais.Count
+        item.TotalAdicionais = item.Adicionais.Sum(Function(a) a.Preco * a.Qtd)
+        item.SubTotal = item.PrecoProduto * item.Qtd + item.TotalAdicionais
+        itensPedidoDelivery.Add(item)
+        limpaControles()
+        exibeItensDelivery()
+    End Sub
+
+    ''' <summary>
+    ''' "Excluir" on a delivery item: it leaves the order; an item already saved with the order
+    ''' is deleted from it and recorded as a deleted item.
+    ''' </summary>
+    Private Sub excluiItemDelivery(indice As Integer)
+        Dim item = itensPedidoDelivery(indice)
+        If idPedidoDeliveryEditarEdicao > 0 And item.IdPedido > 0 Then
+            If New pedidoDelivery().excluiItensPedido(idPedidoDeliveryEditarEdicao, item.Item, item.IdSku) < 0 OrElse
+               New pedidoItem().gravaItesnExcluidosDelivery(New List(Of pedidoItem) From {item}, idMovimento) < 0 Then
+                Dim frm As New frm_error("Erro ao excluir o item do pedido!")
+                frm.ShowDialog()
+                Return
+            End If
+        End If
+        itensPedidoDelivery.RemoveAt(indice)
+        exibeItensDelivery()
+    End Sub
+
+End Class
