@@ -877,6 +877,10 @@ Public Class frm_novo_delivery_principal
 
             End If
 
+        Else
+            ' Binding shows the first city; "Sem Cidade" is chosen instead, so that the
+            ' neighbourhoods bound next are the shown city's.
+            dropCidades.SelectedValue = 0
         End If
     End Sub
 

@@ -129,6 +129,9 @@ Public Class frm_pagamento_delivery
         Dim principal As frm_principal = Application.OpenForms("frm_principal")
         Dim resultado As Integer = New pedidoDelivery().registraPagamentoDelivery(pedido.IdPedido, pedido.IdCliente, totalPagar, pedido.ValorTaxaEntrega, pagamentos, troco,
             pedido.IdCliente, principal.idAberturaFechamento, principal.codigoOperador, 0, 0, pedido.Desconto, principal.idMovimento, Val(pedido.IdParceiroDesconto), pedido.CodigoDescontoParceiro)
+        ' A paid order is concluded (status_concluido 2), as the delivery list shows paid orders and
+        ' the reversal takes it back to 1.
+        If resultado > 0 Then resultado = New pedidoDelivery().concluiPedido(pedido.IdPedido)
         If resultado <= 0 Then
             Dim frm As New frm_error("Houve um erro no registro do pagamento!" & vbNewLine & "Consulte o LOG")
             frm.ShowDialog()
