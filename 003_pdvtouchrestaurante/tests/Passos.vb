@@ -9,13 +9,15 @@ Public Module Passos
 
     Private ReadOnly fila As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
     Private WithEvents relogio As Timer
+    Private threadRelogio As Integer
 
     ''' <summary>When the form named nome (or of that type) is on top and enabled, acao runs on it.</summary>
     Public Sub quando(nome As String, acao As Action(Of Form))
         fila.Enqueue(New KeyValuePair(Of String, Action(Of Form))(nome, acao))
-        If relogio Is Nothing Then
+        If relogio Is Nothing OrElse threadRelogio <> Threading.Thread.CurrentThread.ManagedThreadId Then
             relogio = New Timer With {.Interval = 100}
             relogio.Start()
+            threadRelogio = Threading.Thread.CurrentThread.ManagedThreadId
         End If
     End Sub
 

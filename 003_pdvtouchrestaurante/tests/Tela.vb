@@ -15,6 +15,9 @@ Public Module Tela
 
     ''' <summary>The shipped configuration, changed by ajuste, written beside the program.</summary>
     Public Function configura(Optional ajuste As Action(Of configSistemaPDVSelleRioEvviVo) = Nothing) As configSistemaPDVSelleRioEvviVo
+        ' A test starts with no answers pending from another.
+        respostas.Clear()
+        mensagens.Clear()
         File.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "config_sellerio_evvivo.xml", original)
         Dim cfg = New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC()
         If ajuste IsNot Nothing Then ajuste(cfg)
@@ -31,9 +34,11 @@ Public Module Tela
     ''' other forms write to. Shown and ready.
     ''' </summary>
     Public Function principal() As Form
-        If relogio Is Nothing Then
+        ' A timer ticks on the thread that made it: one for each test's thread.
+        If relogio Is Nothing OrElse threadRelogio <> Threading.Thread.CurrentThread.ManagedThreadId Then
             relogio = New Timer With {.Interval = 100}
             relogio.Start()
+            threadRelogio = Threading.Thread.CurrentThread.ManagedThreadId
         End If
         Dim frm As Form = formsPadrao().GetValue(Nothing).frm_principal
         frm.Show()
@@ -52,6 +57,8 @@ Public Module Tela
 
     Private respostas As New Queue(Of Object())
     Private WithEvents relogio As Timer
+    Private threadRelogio As Integer
+    Private desde As Date
 
     ''' <summary>The texts of the dialogs answered so far.</summary>
     Public ReadOnly mensagens As New List(Of String)
@@ -61,29 +68,35 @@ Public Module Tela
     ''' nomeBotao.
     ''' </summary>
     Public Sub responde(nomeForm As String, nomeBotao As String, Optional preenche As Action(Of Form) = Nothing)
+        If respostas.Count = 0 Then desde = Date.Now
         respostas.Enqueue({nomeForm, nomeBotao, preenche})
-        If relogio Is Nothing Then
+        ' A timer ticks on the thread that made it: one for each test's thread.
+        If relogio Is Nothing OrElse threadRelogio <> Threading.Thread.CurrentThread.ManagedThreadId Then
             relogio = New Timer With {.Interval = 100}
             relogio.Start()
+            threadRelogio = Threading.Thread.CurrentThread.ManagedThreadId
         End If
     End Sub
 
     Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
-        ' Only the dialog on top is answered, as a user can only reach that one.
-        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible)
-        If f Is Nothing Then Return
-        Dim esperada = If(respostas.Count > 0, respostas.Peek(), {Nothing, Nothing, Nothing})
-        If f.Name <> esperada(0) Then
-            ' A message nobody expected is closed and kept, so the test fails on it instead of waiting.
-            If {"frm_alert_exclamation", "frm_error", "frm_success"}.Contains(f.Name) Then
-                mensagens.Add("INESPERADO: " & String.Join(" ", rotulos(f)))
-                Dim fechar = CType(f.Controls.Find("btFechar", True)(0), Button)
-                f.BeginInvoke(New MethodInvoker(AddressOf fechar.PerformClick))
-            End If
+        If respostas.Count = 0 Then Return
+        If Date.Now > desde.AddSeconds(20) Then
+            ' The dialog the test waits for never came: the ones open are closed, so the test ends
+            ' and fails on what it finds.
+            mensagens.Add("NÃO APARECEU: " & respostas.Peek()(0))
+            respostas.Clear()
+            For Each aberta In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+                aberta.Close()
+            Next
             Return
         End If
+        Dim esperada = respostas.Peek()
+        ' Only the dialog on top is answered, as a user can only reach that one.
+        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible)
+        If f Is Nothing OrElse f.Name <> esperada(0) Then Return
         mensagens.Add(String.Join(" ", rotulos(f)))
         respostas.Dequeue()
+        desde = Date.Now
         If esperada(2) IsNot Nothing Then CType(esperada(2), Action(Of Form))(f)
         ' Clicked from the message loop, not from inside this tick: a dialog the click opens
         ' then gets its own ticks.
