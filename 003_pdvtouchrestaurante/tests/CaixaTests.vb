@@ -42,6 +42,8 @@ Public Class CaixaTests
     Public Sub OperadorAbreFazSangriaEFechaCaixa()
         Tela.configura(Sub(c) c.AtivaMovimento = "0")
         Assert.True(New OperadorCaixa().importaOperadoresWS() > 0)
+        Dim aberta = New OperadorCaixa().listaUltimaAberturaAtiva("PDV01")
+        If aberta IsNot Nothing Then Call New OperadorCaixa().insereAberturaFechamento_FECHAMENTO(aberta.IdAberturaFechamento, 0D)
         Dim frm As frm_principal = Tela.principal()
         Try
             Dim abre = Sub(senha As String, suprimento As String) Tela.responde("frm_efetua_abertura_caixa", "btOk", Sub(f)
