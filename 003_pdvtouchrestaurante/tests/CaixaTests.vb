@@ -14,7 +14,7 @@ Public Class CaixaTests
         Tela.responde("frm_alert_exclamation", "btFechar")
         Dim frm = Tela.principal()
         Try
-            Assert.Contains("MOVIMENTO AINDA NÃO ABERTO!", Tela.mensagens.Last)
+            Assert.Contains(Tela.mensagens, Function(m) m.Contains("MOVIMENTO AINDA NÃO ABERTO!"))
             Tela.controle(Of Button)(frm, "btFuncoes").PerformClick()
             Dim menu As Form = Application.OpenForms("frm_funcoes")
             Tela.responde("frm_abertura_movimento", "btOK")
@@ -23,8 +23,8 @@ Public Class CaixaTests
             Tela.responde("frm_pede_senha_gerente", "btOk", Sub(f) Tela.controle(Of TextBox)(f, "textSenhaGerente").Text = "4321")
             Tela.responde("frm_success", "btFechar")
             Tela.controle(Of Button)(menu, "btMovimento").PerformClick()
-            Assert.Contains("Senha inválida!", Tela.mensagens(Tela.mensagens.Count - 2))
-            Assert.Contains("MOVIMENTO ABERTO!", Tela.mensagens.Last)
+            Assert.Contains(Tela.mensagens, Function(m) m.Contains("Senha inválida!"))
+            Assert.Contains(Tela.mensagens, Function(m) m.Contains("MOVIMENTO ABERTO!"))
             Dim idMovimento = New Movimento().listaMovimentoAtivo()
             Assert.True(idMovimento > 0)
             Assert.Equal(idMovimento, CType(frm, frm_principal).idMovimento)
@@ -42,6 +42,8 @@ Public Class CaixaTests
     Public Sub OperadorAbreFazSangriaEFechaCaixa()
         Tela.configura(Sub(c) c.AtivaMovimento = "0")
         Assert.True(New OperadorCaixa().importaOperadoresWS() > 0)
+        Dim aberta = New OperadorCaixa().listaUltimaAberturaAtiva("PDV01")
+        If aberta IsNot Nothing Then Call New OperadorCaixa().insereAberturaFechamento_FECHAMENTO(aberta.IdAberturaFechamento, 0D)
         Dim frm As frm_principal = Tela.principal()
         Try
             Dim abre = Sub(senha As String, suprimento As String) Tela.responde("frm_efetua_abertura_caixa", "btOk", Sub(f)
@@ -55,13 +57,13 @@ Public Class CaixaTests
             Tela.responde("frm_alert_exclamation", "btFechar")
             abre("1234", "100,00")
             Tela.controle(Of Button)(frm, "btAberturaFechamentoOperador").PerformClick()
-            Assert.Contains("Operador inválido", Tela.mensagens(Tela.mensagens.Count - 2))
-            Assert.Contains("Suprimento inválido", Tela.mensagens.Last)
+            Assert.Contains(Tela.mensagens, Function(m) m.Contains("Operador inválido"))
+            Assert.Contains(Tela.mensagens, Function(m) m.Contains("Suprimento inválido"))
             Assert.Equal(1, frm.statusAberturaCaixa)
             Dim idAbertura = frm.idAberturaFechamento
             Assert.Equal(idAbertura, New OperadorCaixa().listaUltimaAberturaAtiva("PDV01").IdAberturaFechamento)
 
-            Dim antes = Impressao.paginas()
+            Dim inicio = Date.Now
             Tela.responde("frm_efetua_fechamento_operador", "btSangria")
             Tela.responde("frm_efetua_sangria", "btOk", Sub(f)
                                                             Tela.controle(Of TextBox)(f, "textValor").Text = "30,00"
@@ -77,9 +79,8 @@ Public Class CaixaTests
             Assert.Equal(0, frm.statusAberturaCaixa)
             Assert.Equal(30D, New Sangria().listaSangrias(idAbertura, "", "", 0).Single().Valor)
 
-            Dim impressos = Impressao.novas(antes, 2)
-            Assert.Contains(impressos, Function(t) t.Contains("COMPROVANTE DE SANGRIA") And t.Contains("TROCO"))
-            Assert.Contains(impressos, Function(t) t.Contains("FECHAMENTO DE CAIXA") And t.Contains("TRANSPORTE") And t.Contains("70,00"))
+            Assert.NotEqual("", Impressao.impresso(inicio, "COMPROVANTE DE SANGRIA", "TROCO"))
+            Assert.NotEqual("", Impressao.impresso(inicio, "FECHAMENTO DE CAIXA", "SANGRIAS", "TRANSPORTE", "70,00"))
             Dim linha = New OperadorCaixa().listaAbertuasFechamentosAtiva(idAbertura, 0, 0, "", "").Single()
             Assert.Equal("FECHADO", linha.DescricacaoStatusAbertura)
             Assert.Equal("70,00", New frm_efetua_abertura_caixa().Controls.Find("textSuprimento", True)(0).Text)

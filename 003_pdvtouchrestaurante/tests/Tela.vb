@@ -15,6 +15,9 @@ Public Module Tela
 
     ''' <summary>The shipped configuration, changed by ajuste, written beside the program.</summary>
     Public Function configura(Optional ajuste As Action(Of configSistemaPDVSelleRioEvviVo) = Nothing) As configSistemaPDVSelleRioEvviVo
+        ' A test starts with no answers pending from another.
+        respostas.Clear()
+        mensagens.Clear()
         File.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "config_sellerio_evvivo.xml", original)
         Dim cfg = New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC()
         If ajuste IsNot Nothing Then ajuste(cfg)
@@ -31,6 +34,12 @@ Public Module Tela
     ''' other forms write to. Shown and ready.
     ''' </summary>
     Public Function principal() As Form
+        ' A timer ticks on the thread that made it: one for each test's thread.
+        If relogio Is Nothing OrElse threadRelogio <> Threading.Thread.CurrentThread.ManagedThreadId Then
+            relogio = New Timer With {.Interval = 100}
+            relogio.Start()
+            threadRelogio = Threading.Thread.CurrentThread.ManagedThreadId
+        End If
         Dim frm As Form = formsPadrao().GetValue(Nothing).frm_principal
         frm.Show()
         processa()
@@ -48,6 +57,8 @@ Public Module Tela
 
     Private respostas As New Queue(Of Object())
     Private WithEvents relogio As Timer
+    Private threadRelogio As Integer
+    Private desde As Date
 
     ''' <summary>The texts of the dialogs answered so far.</summary>
     Public ReadOnly mensagens As New List(Of String)
@@ -57,25 +68,51 @@ Public Module Tela
     ''' nomeBotao.
     ''' </summary>
     Public Sub responde(nomeForm As String, nomeBotao As String, Optional preenche As Action(Of Form) = Nothing)
+        If respostas.Count = 0 Then desde = Date.Now
         respostas.Enqueue({nomeForm, nomeBotao, preenche})
-        If relogio Is Nothing Then
+        ' A timer ticks on the thread that made it: one for each test's thread.
+        If relogio Is Nothing OrElse threadRelogio <> Threading.Thread.CurrentThread.ManagedThreadId Then
             relogio = New Timer With {.Interval = 100}
             relogio.Start()
+            threadRelogio = Threading.Thread.CurrentThread.ManagedThreadId
         End If
     End Sub
 
     Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
         If respostas.Count = 0 Then Return
+        If Date.Now > desde.AddSeconds(20) Then
+            ' The dialog the test waits for never came: the ones open are closed, so the test ends
+            ' and fails on what it finds.
+            mensagens.Add("NÃO APARECEU: " & respostas.Peek()(0))
+            respostas.Clear()
+            For Each aberta In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+                aberta.Close()
+            Next
+            Return
+        End If
         Dim esperada = respostas.Peek()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Name = esperada(0) And f.Visible Then
-                mensagens.Add(String.Join(" ", f.Controls.Find("lblTT", True).Concat(f.Controls.OfType(Of Control).Where(Function(c) TypeOf c Is Label)).Select(Function(c) c.Text)))
-                respostas.Dequeue()
-                If esperada(2) IsNot Nothing Then CType(esperada(2), Action(Of Form))(f)
-                CType(f.Controls.Find(esperada(1), True)(0), Button).PerformClick()
-                Return
-            End If
-        Next
+        ' Only the dialog on top is answered, as a user can only reach that one.
+        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible)
+        If f Is Nothing OrElse f.Name <> esperada(0) Then Return
+        mensagens.Add(String.Join(" ", rotulos(f)))
+        respostas.Dequeue()
+        desde = Date.Now
+        If esperada(2) IsNot Nothing Then CType(esperada(2), Action(Of Form))(f)
+        ' Clicked from the message loop, not from inside this tick: a dialog the click opens
+        ' then gets its own ticks.
+        Dim botao = CType(f.Controls.Find(esperada(1), True)(0), Button)
+        f.BeginInvoke(New MethodInvoker(AddressOf botao.PerformClick))
+    End Sub
+
+    ' The texts of a dialog's labels, those inside its panels too (frm_success, frm_error...).
+    Private Function rotulos(c As Control) As IEnumerable(Of String)
+        Return c.Controls.OfType(Of Control).SelectMany(Function(x) If(TypeOf x Is Label, {x.Text}, rotulos(x)))
+    End Function
+
+    ''' <summary>A click on a cell of a grid, as the user's.</summary>
+    Public Sub clicaCelula(grade As DataGridView, linha As Integer, coluna As Integer)
+        Dim metodo = GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        metodo.Invoke(grade, {New DataGridViewCellEventArgs(coluna, linha)})
     End Sub
 
     ''' <summary>A control of a form by its name.</summary>
