@@ -6,7 +6,8 @@ Partial Public Class frm_principal
     ''' <summary>
     ''' The first press puts the screen in delivery mode: the items added go to the order (with
     ''' AtivaSolicitacaoDadosDeliveryAntesSelecionarItens = 1 the customer's screen opens at once).
-    ''' Later presses open the order's screen with its items; a saved order ends delivery mode.
+    ''' Later presses open the order's screen with its items, or, with none added to a new order,
+    ''' leave delivery mode; a saved order ends it.
     ''' </summary>
     Private Sub btNovoDelivery_Click(sender As Object, e As EventArgs) Handles btNovoDelivery.Click
         If Not ativaDelivery Then
@@ -17,17 +18,23 @@ Partial Public Class frm_principal
             exibeItensDelivery()
             lblNMC.Text = "NOVO DELIVERY"
             If New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC().AtivaSolicitacaoDadosDeliveryAntesSelecionarItens <> 1 Then Return
+        ElseIf itensPedidoDelivery.Count = 0 And idPedidoDeliveryEditarEdicao = 0 Then
+            objClienteDelivery = Nothing
+            encerraDelivery()
+            Return
         End If
         Dim frm As New frm_novo_delivery_principal(idPedidoDeliveryEditarEdicao, itensPedidoDelivery)
         frm.ShowDialog()
         ' The order's screen leaves objClienteDelivery empty only when it saved the order.
-        If objClienteDelivery Is Nothing Then
-            ativaDelivery = False
-            itensPedidoDelivery = New List(Of pedidoItem)
-            idPedidoDeliveryEditarEdicao = 0
-            taxaDelivery = 0
-            ocultaPaineisItensTotaisMesa()
-        End If
+        If objClienteDelivery Is Nothing Then encerraDelivery()
+    End Sub
+
+    Private Sub encerraDelivery()
+        ativaDelivery = False
+        itensPedidoDelivery = New List(Of pedidoItem)
+        idPedidoDeliveryEditarEdicao = 0
+        taxaDelivery = 0
+        ocultaPaineisItensTotaisMesa()
     End Sub
 
     Private Sub btListarDelivery_Click(sender As Object, e As EventArgs) Handles btListarDelivery.Click
@@ -73,18 +80,27 @@ Partial Public Class frm_principal
     End Sub
 
     ''' <summary>
-    ''' Delivery mode's "Adicionar": the chosen product, its quantity, add-ons and note (obsvenda)
-    ''' become the order's next item. The item's IdPedido stays 0 until the order is saved.
+    ''' Delivery mode's "Adicionar": the chosen product, its quantity, its add-ons (a mandatory one
+    ''' required) and its note (AtivaDescricaoAdicionalItem = 1) become the order's next item. The
+    ''' item's IdPedido stays 0 until the order is saved.
     ''' </summary>
     Private Sub adicionaItemDelivery()
-        If skuItemAdd = 0 Or Not IsNumeric(textPrecoItem.Text) Or Not IsNumeric(textQtdItem.Text) Then
-            Dim frm As New frm_alert_exclamation("Selecione primeiro o produto!")
+        Dim aviso As String = If(skuItemAdd = 0 Or Not IsNumeric(textPrecoItem.Text) Or Not IsNumeric(textQtdItem.Text), "Selecione o produto!",
+                                 If(requerAdicional = 1 And adicionaisItem.Count = 0, "Selecione um adicional obrigatório!", ""))
+        If aviso <> "" Then
+            Dim frm As New frm_alert_exclamation(aviso)
             frm.ShowDialog()
             Return
         End If
+        Dim descricao As String = ""
+        If configSistema.AtivaDescricaoAdicionalItem = 1 Then
+            Dim obs As New frm_descricao_adicional_item
+            obs.ShowDialog()
+            descricao = obs.textDescricao.Text
+        End If
         Dim item As New pedidoItem With {.Item = If(itensPedidoDelivery.Count > 0, itensPedidoDelivery.Max(Function(i) i.Item) + 1, 1),
             .IdSku = skuItemAdd, .EanProduto = CStr(textCodigoEANItem.Tag), .NomeProduto = lblNomeItemBusca.Text, .PrecoProduto = CDec(textPrecoItem.Text),
-            .Qtd = CDec(textQtdItem.Text), .DescricaoAdicional = obsvenda, .Adicionais = New List(Of PedidoAdicionais)(adicionaisItem), .DataPedido = Date.Now}
+            .Qtd = CDec(textQtdItem.Text), .DescricaoAdicional = descricao, .Adicionais = New List(Of PedidoAdicionais)(adicionaisItem), .DataPedido = Date.Now}
         item.QtdAdicionais = item.Adicionais.Count
         item.TotalAdicionais = item.Adicionais.Sum(Function(a) a.Preco * a.Qtd)
         item.SubTotal = item.PrecoProduto * item.Qtd + item.TotalAdicionais
