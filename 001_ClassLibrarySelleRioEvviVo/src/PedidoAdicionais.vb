@@ -318,4 +318,28 @@ Public Class PedidoAdicionais
 
         Return i
     End Function
+    Public Function excluiAdicionaisItemDelivery(idPedido As Integer, sequenciaItemPrincipal As Integer) As Integer
+        Return excluiAdicionaisItemDeliveryPrivate(idPedido, sequenciaItemPrincipal)
+    End Function
+    ''' <summary>
+    ''' Deletes the extras of one item of a delivery order, as pedidoDelivery.excluiItensPedido
+    ''' deletes the item. Returns the rows deleted, or -1 after the error has been logged.
+    ''' </summary>
+    Private Function excluiAdicionaisItemDeliveryPrivate(idPedido As Integer, sequenciaItemPrincipal As Integer) As Integer
+        Dim cmd As SqlCommand = conn.CreateCommand
+        Dim i As Integer
+        cmd.Parameters.AddWithValue("@idPedido", idPedido)
+        cmd.Parameters.AddWithValue("@sequencia", sequenciaItemPrincipal)
+        Try
+            conn.Open()
+            cmd.CommandText = "DELETE FROM mister_pedidos_adicionais WHERE id_pedido =@idPedido AND tipo_pedido ='DL' AND sequencia_item_principal =@sequencia"
+            i = cmd.ExecuteNonQuery
+        Catch xe As Exception
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("AO EXCLUIR ADICIONAIS DO ITEM DO DELIVERY" + vbNewLine + xe.ToString)
+            i = -1
+        Finally
+            conn.Close()
+        End Try
+        Return i
+    End Function
 End Class

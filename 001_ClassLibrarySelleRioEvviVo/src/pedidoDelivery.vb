@@ -399,6 +399,12 @@ Public Class pedidoDelivery
                 pedido.HoraEntregaProgramada = IIf(Not IsNothing(readerPedido("hora_entrega_programada")), readerPedido("hora_entrega_programada").ToString, "")
                 pedido.CodigoDescontoParceiro = readerPedido("codigo_parceiro_desconto").ToString
                 pedido.IdParceiroDesconto = readerPedido("id_parceiro_desconto").ToString
+                ' The order's total, as its ticket gives it: items, their extras and the fee, less the
+                ' discount.
+                pedido.TotalProdutos = IIf(IsNumeric(readerPedido("TOTALPRODUTOS").ToString), readerPedido("TOTALPRODUTOS").ToString, 0)
+                pedido.TotalAdicionais = IIf(IsNumeric(readerPedido("TOTALADICIONAIS").ToString), readerPedido("TOTALADICIONAIS").ToString, 0)
+                pedido.TotalPedido = pedido.TotalProdutos + pedido.TotalAdicionais + pedido.ValorTaxaEntrega - pedido.Desconto
+                pedido.PagamentoFidelidadeIndependente = readerPedido("PAGAMENTOFIDELIDADEPENDENTE")
                 ' A NULL or non-numeric card brand id becomes 0 for the same reason.
                 pedido.IdBandeiraCartaoPagamento = IIf(IsNumeric(readerPedido("id_bandeira_pagamento").ToString), readerPedido("id_bandeira_pagamento").ToString, 0)
                 pedido.NomeBandeiraCartaoPagamento = readerPedido("nome_bandeira_pagamento").ToString

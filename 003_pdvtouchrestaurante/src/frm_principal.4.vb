@@ -16,7 +16,7 @@ Partial Public Class frm_principal
             taxaDelivery = 0
             itensPedidoDelivery = New List(Of pedidoItem)
             exibeItensDelivery()
-            lblNMC.Text = "NOVO DELIVERY"
+            lblNMC.Text = "DELIVERY"
             If New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC().AtivaSolicitacaoDadosDeliveryAntesSelecionarItens <> 1 Then Return
         ElseIf itensPedidoDelivery.Count = 0 And idPedidoDeliveryEditarEdicao = 0 Then
             objClienteDelivery = Nothing
@@ -111,12 +111,13 @@ Partial Public Class frm_principal
 
     ''' <summary>
     ''' "Excluir" on a delivery item: it leaves the order; an item already saved with the order
-    ''' is deleted from it and recorded as a deleted item.
+    ''' is deleted from it with its add-ons and recorded as a deleted item.
     ''' </summary>
     Private Sub excluiItemDelivery(indice As Integer)
         Dim item = itensPedidoDelivery(indice)
         If idPedidoDeliveryEditarEdicao > 0 And item.IdPedido > 0 Then
             If New pedidoDelivery().excluiItensPedido(idPedidoDeliveryEditarEdicao, item.Item, item.IdSku) < 0 OrElse
+               New PedidoAdicionais().excluiAdicionaisItemDelivery(idPedidoDeliveryEditarEdicao, item.Item) < 0 OrElse
                New pedidoItem().gravaItesnExcluidosDelivery(New List(Of pedidoItem) From {item}, idMovimento) < 0 Then
                 Dim frm As New frm_error("Erro ao excluir o item do pedido!")
                 frm.ShowDialog()
