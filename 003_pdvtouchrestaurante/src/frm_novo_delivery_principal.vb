@@ -1080,7 +1080,7 @@ Public Class frm_novo_delivery_principal
     Public Sub aplicaDescontoParceiro(valorDesconto As String, descricao As String)
         somaPedido()
         Dim emPercentual As Boolean = valorDesconto.Contains("%")
-        Dim valor As Decimal = CDec(valorDesconto.Replace("%", "").Trim)
+        Dim valor As Decimal = If(IsNumeric(valorDesconto.Replace("%", "")), CDec(valorDesconto.Replace("%", "")), 0)
         If emPercentual <> ((New configSistemaPDVSelleRioEvviVo).listaConfiguracoesMC.DescontoMaximoEmPercentual > 0) Then
             valor = If(emPercentual, valor * totalBrutoPedido / 100, If(totalBrutoPedido > 0, valor * 100 / totalBrutoPedido, 0))
         End If
