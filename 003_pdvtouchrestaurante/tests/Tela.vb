@@ -20,6 +20,8 @@ Public Module Tela
         mensagens.Clear()
         File.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "config_sellerio_evvivo.xml", original)
         Dim cfg = New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC()
+        ' The screens are tested, not the timed sync (the library's tests run it): it waits an hour.
+        cfg.TempoSincronizacaoWS = 3600000
         If ajuste IsNot Nothing Then ajuste(cfg)
         cfg.atualizaXml(cfg)
         If Not bancoCriado Then
