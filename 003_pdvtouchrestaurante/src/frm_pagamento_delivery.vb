@@ -146,11 +146,21 @@ Public Class frm_pagamento_delivery
     End Sub
 
     ''' <summary>
-    ''' The CF-e SAT coupon of the paid order (J11), plugged in by the SAT emission: CFeSatFiscal's
-    ''' sale XML from the order's items and its payments (looked up by IdPedido, tipo "DL"), the
-    ''' send to the SAT, gravaRetornoEnviaVenda and imprimeExtratoVenda.
+    ''' The CF-e SAT coupon of the paid order (J11), none without a SAT, for the CPF/CNPJ asked:
+    ''' CFeSatFiscal's sale XML from the order's items, its fee and its payments (looked up by
+    ''' IdPedido, tipo "DL"), the send to the SAT, gravaRetornoEnviaVenda and imprimeExtratoVenda.
+    ''' The SAT's error is shown.
     ''' </summary>
     Private Sub emiteCupomFiscalDelivery(idPedido As Integer)
+        If Not New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC().NomeImpressoraFiscal.StartsWith("SAT-") Then Return
+        Dim cpf As New frm_pergunta_cpf_cnpj
+        cpf.ShowDialog()
+        Dim itens = New pedidoItem().listaItensPedido(idPedido, "", "", "", "", 0, 0, 0, 0, 0)
+        Dim retorno As String = New CFeSatFiscal().enviaVendaSAT(Nothing, itens, idPedido, "DL", cpf.textCPFouCNPJ.Text, pedido.ValorTaxaEntrega, "", idPedido, 0, 0)
+        If retorno <> "OK" And retorno <> "" Then
+            Dim frm As New frm_error(retorno)
+            frm.ShowDialog()
+        End If
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
