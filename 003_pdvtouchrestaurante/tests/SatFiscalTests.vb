@@ -5,14 +5,14 @@ Imports ZXing
 ' cancelled within 30 minutes), against the SAT device's stand-in (libsatstub.so beside the tests).
 Public Class SatFiscalTests
 
-    ' J11: table 12 is paid with the coupon asked for and the customer's CPF: the SAT's coupon is
+    ' J11: table 43 is paid with the coupon asked for and the customer's CPF: the SAT's coupon is
     ' kept for the control, with the fee and the change, and its receipt printed; the receipt's QR
     ' code holds the coupon's data.
     <Fact>
     Public Sub MesaPagaComCupomFiscal()
         Dim abertura = abreTela("SAT-ELGIN")
         Try
-            Dim a = Roteiro.item(12, 2, 25, 5)
+            Dim a = Roteiro.item(43, 2, 25, 5)
             Dim inicio = Date.Now
             Roteiro.clica("frm_confirm_padrao_geral_mc", "btSim")
             Roteiro.quando("frm_pergunta_cpf_cnpj", Sub(f)
@@ -20,7 +20,7 @@ Public Class SatFiscalTests
                                                       Roteiro.aperta(f, "btSim")
                                                   End Sub)
             Roteiro.clica("frm_success", "btFechar")
-            Using frm As New frm_finalizadoras_pagamento(12, a.IdControle)
+            Using frm As New frm_finalizadoras_pagamento(43, a.IdControle)
                 frm.Show()
                 Tela.controle(Of TextBox)(frm, "textValor").Text = "60"
                 Tela.controle(Of Button)(frm, "btFormaDINHEIRO").PerformClick()
@@ -36,6 +36,35 @@ Public Class SatFiscalTests
             Assert.Equal(chave & "|" & xml.SelectSingleNode(ide & "dEmi").InnerText & xml.SelectSingleNode(ide & "hEmi").InnerText & "|55.00|529.982.247-25|" & cupom.AssinaturaQRCodeCriptografado,
                          le(AppDomain.CurrentDomain.BaseDirectory & "BarCodes/" & chave & "/CUPOM/" & chave & "_QRCode.jpg"))
             Assert.NotEqual("", Impressao.impresso(inicio, "CUPOM FISCAL ELETRÔNICO - SAT", "Extrato No. " & cupom.IdCupom))
+        Finally
+            fechaTela(abertura)
+        End Try
+    End Sub
+
+    ' J11 for a delivery: the order paid with the coupon asked for, no CPF, gets the SAT's coupon,
+    ' with its fee.
+    <Fact>
+    Public Sub DeliveryPagoComCupomFiscal()
+        Dim abertura = abreTela("SAT-EPSON")
+        Try
+            Dim cli As New cliente With {.Nome = "CLIENTE SAT", .Telefone = "(11)9" & (Date.Now.Ticks Mod 10000000).ToString("D7"), .Endereco = "RUA B", .Numero = "1", .CEP = "",
+                .PontoReferencia = "", .Email = "", .OBS = "", .CPF = ""}
+            Dim ped As New pedidoDelivery With {.IdCliente = New cliente().insereEditaCliente(cli), .ValorTaxaEntrega = 5D, .PontoReferencia = "", .FormaPagamentoNomePadrao = "DINHEIRO",
+                .DataEntregaProgramada = "", .HoraEntregaProgramada = "", .TelefoneImpressao = ""}
+            Dim id = ped.insereEditaPedido(ped, 1, 1, 1, "", 0, 0, 0, "")
+            Dim pizza As New pedidoItem With {.Item = 1, .IdSku = 1, .EanProduto = "7890001", .Qtd = 2, .PrecoProduto = 20, .DescricaoAdicional = "", .Adicionais = New List(Of PedidoAdicionais)}
+            Assert.True(New pedidoItem().inserePedidoItens({pizza}.ToList, id, 1, 1, 0) > 0)
+            Roteiro.clica("frm_confirm_padrao_geral_mc", "btSim")
+            Roteiro.clica("frm_pergunta_cpf_cnpj", "btNao")
+            Roteiro.clica("frm_success", "btFechar")
+            Using frm As New frm_pagamento_delivery(id, 0, 0)
+                frm.Show()
+                Tela.controle(Of Button)(frm, "btConfirmar").PerformClick()
+                Roteiro.confere()
+            End Using
+            Dim xml As New Xml.XmlDocument
+            xml.LoadXml(New cupomEmite().listaCupomSatVenda(id, "DL").CupomDecriptografado)
+            Assert.Equal({"45.00", "5.00"}, {"total/vCFe", "total/DescAcrEntr/vAcresSubtot"}.Select(Function(c) xml.SelectSingleNode("/CFe/infCFe/" & c).InnerText))
         Finally
             fechaTela(abertura)
         End Try
