@@ -82,11 +82,7 @@ Public Class SatFiscalTests
             Dim novo = cupomPago(41, abertura), antigo = cupomPago(42, abertura)
             Dim emissaoAntiga = Date.Now.AddMinutes(-31)
             Call New Banco().executa("UPDATE CuponsSatFiscal SET DataCFeFormatada =@p0 WHERE Chave =@p1", emissaoAntiga.ToString("dd/MM/yyyy HH:mm:ss"), antigo.Chave)
-            ' To the server as TimerSAT's worker sends them, off the screen's thread.
-            Dim enviados As Integer, envio As New Threading.Thread(Sub() enviados = New CFeSatFiscal().enviaCuponsServidor())
-            envio.Start()
-            envio.Join()
-            Assert.Equal(1, enviados)
+            Assert.Equal(1, enviaAoServidor())
             Dim inicio = Date.Now
 
             Roteiro.quando("frm_pede_senha_gerente", Sub(f)
@@ -161,10 +157,23 @@ Public Class SatFiscalTests
         Return abertura
     End Function
 
+    ''' <summary>The main screen and the till closed; the coupons and cancellations left go to the server, so that no later test's main screen sends them.</summary>
     Private Sub fechaTela(abertura As Integer)
         Roteiro.fechaPrincipal()
         Call New OperadorCaixa().insereAberturaFechamento_FECHAMENTO(abertura, 0)
+        enviaAoServidor()
     End Sub
+
+    ''' <summary>The coupons and cancellations sent as TimerSAT's worker sends them, off the screen's thread; the coupons' result.</summary>
+    Private Function enviaAoServidor() As Integer
+        Dim enviados As Integer, envio As New Threading.Thread(Sub()
+                                                                   enviados = New CFeSatFiscal().enviaCuponsServidor()
+                                                                   Call New CFeSatFiscal().enviaWSCancelamentoCupomSat()
+                                                               End Sub)
+        envio.Start()
+        envio.Join()
+        Return enviados
+    End Function
 
     ''' <summary>A statement on the program's database, as the library runs its own.</summary>
     Private Class Banco
