@@ -5,14 +5,14 @@ Imports ZXing
 ' cancelled within 30 minutes), against the SAT device's stand-in (libsatstub.so beside the tests).
 Public Class SatFiscalTests
 
-    ' J11: table 12 is paid with the coupon asked for and the customer's CPF: the SAT's coupon is
+    ' J11: table 43 is paid with the coupon asked for and the customer's CPF: the SAT's coupon is
     ' kept for the control, with the fee and the change, and its receipt printed; the receipt's QR
     ' code holds the coupon's data.
     <Fact>
     Public Sub MesaPagaComCupomFiscal()
         Dim abertura = abreTela("SAT-ELGIN")
         Try
-            Dim a = Roteiro.item(12, 2, 25, 5)
+            Dim a = Roteiro.item(43, 2, 25, 5)
             Dim inicio = Date.Now
             Roteiro.clica("frm_confirm_padrao_geral_mc", "btSim")
             Roteiro.quando("frm_pergunta_cpf_cnpj", Sub(f)
@@ -20,7 +20,7 @@ Public Class SatFiscalTests
                                                       Roteiro.aperta(f, "btSim")
                                                   End Sub)
             Roteiro.clica("frm_success", "btFechar")
-            Using frm As New frm_finalizadoras_pagamento(12, a.IdControle)
+            Using frm As New frm_finalizadoras_pagamento(43, a.IdControle)
                 frm.Show()
                 Tela.controle(Of TextBox)(frm, "textValor").Text = "60"
                 Tela.controle(Of Button)(frm, "btFormaDINHEIRO").PerformClick()
@@ -41,6 +41,35 @@ Public Class SatFiscalTests
         End Try
     End Sub
 
+    ' J11 for a delivery: the order paid with the coupon asked for, no CPF, gets the SAT's coupon,
+    ' with its fee.
+    <Fact>
+    Public Sub DeliveryPagoComCupomFiscal()
+        Dim abertura = abreTela("SAT-EPSON")
+        Try
+            Dim cli As New cliente With {.Nome = "CLIENTE SAT", .Telefone = "(11)9" & (Date.Now.Ticks Mod 10000000).ToString("D7"), .Endereco = "RUA B", .Numero = "1", .CEP = "",
+                .PontoReferencia = "", .Email = "", .OBS = "", .CPF = ""}
+            Dim ped As New pedidoDelivery With {.IdCliente = New cliente().insereEditaCliente(cli), .ValorTaxaEntrega = 5D, .PontoReferencia = "", .FormaPagamentoNomePadrao = "DINHEIRO",
+                .DataEntregaProgramada = "", .HoraEntregaProgramada = "", .TelefoneImpressao = ""}
+            Dim id = ped.insereEditaPedido(ped, 1, 1, 1, "", 0, 0, 0, "")
+            Dim pizza As New pedidoItem With {.Item = 1, .IdSku = 1, .EanProduto = "7890001", .Qtd = 2, .PrecoProduto = 20, .DescricaoAdicional = "", .Adicionais = New List(Of PedidoAdicionais)}
+            Assert.True(New pedidoItem().inserePedidoItens({pizza}.ToList, id, 1, 1, 0) > 0)
+            Roteiro.clica("frm_confirm_padrao_geral_mc", "btSim")
+            Roteiro.clica("frm_pergunta_cpf_cnpj", "btNao")
+            Roteiro.clica("frm_success", "btFechar")
+            Using frm As New frm_pagamento_delivery(id, 0, 0)
+                frm.Show()
+                Tela.controle(Of Button)(frm, "btConfirmar").PerformClick()
+                Roteiro.confere()
+            End Using
+            Dim xml As New Xml.XmlDocument
+            xml.LoadXml(New cupomEmite().listaCupomSatVenda(id, "DL").CupomDecriptografado)
+            Assert.Equal({"45.00", "5.00"}, {"total/vCFe", "total/DescAcrEntr/vAcresSubtot"}.Select(Function(c) xml.SelectSingleNode("/CFe/infCFe/" & c).InnerText))
+        Finally
+            fechaTela(abertura)
+        End Try
+    End Sub
+
     ' J12: a manager opens the fiscal functions and the coupons the server received: the one of
     ' today is cancelled there (the SAT's cancellation kept, the coupon marked, its receipt
     ' printed); one issued over 30 minutes ago is refused.
@@ -53,11 +82,7 @@ Public Class SatFiscalTests
             Dim novo = cupomPago(41, abertura), antigo = cupomPago(42, abertura)
             Dim emissaoAntiga = Date.Now.AddMinutes(-31)
             Call New Banco().executa("UPDATE CuponsSatFiscal SET DataCFeFormatada =@p0 WHERE Chave =@p1", emissaoAntiga.ToString("dd/MM/yyyy HH:mm:ss"), antigo.Chave)
-            ' To the server as TimerSAT's worker sends them, off the screen's thread.
-            Dim enviados As Integer, envio As New Threading.Thread(Sub() enviados = New CFeSatFiscal().enviaCuponsServidor())
-            envio.Start()
-            envio.Join()
-            Assert.Equal(1, enviados)
+            Assert.Equal(1, enviaAoServidor())
             Dim inicio = Date.Now
 
             Roteiro.quando("frm_pede_senha_gerente", Sub(f)
@@ -132,10 +157,23 @@ Public Class SatFiscalTests
         Return abertura
     End Function
 
+    ''' <summary>The main screen and the till closed; the coupons and cancellations left go to the server, so that no later test's main screen sends them.</summary>
     Private Sub fechaTela(abertura As Integer)
         Roteiro.fechaPrincipal()
         Call New OperadorCaixa().insereAberturaFechamento_FECHAMENTO(abertura, 0)
+        enviaAoServidor()
     End Sub
+
+    ''' <summary>The coupons and cancellations sent as TimerSAT's worker sends them, off the screen's thread; the coupons' result.</summary>
+    Private Function enviaAoServidor() As Integer
+        Dim enviados As Integer, envio As New Threading.Thread(Sub()
+                                                                   enviados = New CFeSatFiscal().enviaCuponsServidor()
+                                                                   Call New CFeSatFiscal().enviaWSCancelamentoCupomSat()
+                                                               End Sub)
+        envio.Start()
+        envio.Join()
+        Return enviados
+    End Function
 
     ''' <summary>A statement on the program's database, as the library runs its own.</summary>
     Private Class Banco
