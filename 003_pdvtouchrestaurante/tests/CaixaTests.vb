@@ -95,8 +95,8 @@ Public Class CaixaTests
         Tela.configura()
         Dim id = New OperadorCaixa().insereAberturaFechamento_ABERTURA(2, 50D, "PDV09", "")
         Dim pagamentos As New List(Of finalizadorasPagamentoPedido) From {
-            New finalizadorasPagamentoPedido With {.NomeFinalizadora = "DINHEIRO", .ValorPagoFinalizadora = 50D},
-            New finalizadorasPagamentoPedido With {.NomeFinalizadora = "CARTAO_DEBITO", .ValorPagoFinalizadora = 12.5D}}
+            New finalizadorasPagamentoPedido With {.NomeFinalizadora = "DINHEIRO", .ValorPagoFinalizadora = 50D, .NomeBandeiraCartao = ""},
+            New finalizadorasPagamentoPedido With {.NomeFinalizadora = "CARTAO_DEBITO", .ValorPagoFinalizadora = 12.5D, .NomeBandeiraCartao = ""}}
         Call New pedidoDelivery().registraPagamentoDelivery(0, 0, 57.5D, 0D, pagamentos, 5D, 0, id, 2, 0, 0, 0D, 1, 0, "")
         Dim resumo = New OperadorCaixa().imprimeFinalizadoras(id)
         Assert.Matches("DINHEIRO\s+45,00", resumo)

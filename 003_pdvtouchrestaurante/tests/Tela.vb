@@ -2,6 +2,7 @@ Imports ClassLibrarySelleRioEvviVo
 
 ' Every test shares the configuration file and the database.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: DialogoInesperado>
 
 ''' <summary>
 ''' Runs the program's screens as a user would: the configuration beside the program (the one it
@@ -107,7 +108,7 @@ Public Module Tela
     End Sub
 
     ' The texts of a dialog's labels, those inside its panels too (frm_success, frm_error...).
-    Private Function rotulos(c As Control) As IEnumerable(Of String)
+    Friend Function rotulos(c As Control) As IEnumerable(Of String)
         Return c.Controls.OfType(Of Control).SelectMany(Function(x) If(TypeOf x Is Label, {x.Text}, rotulos(x)))
     End Function
 
@@ -132,3 +133,53 @@ Public Module Tela
     End Sub
 
 End Module
+
+''' <summary>
+''' A dialog that no step of the test answers would hold the whole run: one left open on top for
+''' 30 seconds is closed, and the test fails with its text.
+''' </summary>
+<AttributeUsage(AttributeTargets.Assembly)>
+Public Class DialogoInesperado
+    Inherits Xunit.Sdk.BeforeAfterTestAttribute
+
+    Private vigia As Threading.Timer
+    Private aberto As Form
+    Private desde As Date
+    Private ReadOnly inesperados As New List(Of String)
+
+    Public Overrides Sub Before(metodo As Reflection.MethodInfo)
+        inesperados.Clear()
+        aberto = Nothing
+        vigia = New Threading.Timer(AddressOf confere, Nothing, 1000, 1000)
+    End Sub
+
+    Public Overrides Sub After(metodo As Reflection.MethodInfo)
+        vigia.Dispose()
+        SyncLock inesperados
+            If inesperados.Count > 0 Then Assert.Fail("Diálogo inesperado: " & String.Join(vbNewLine, inesperados))
+        End SyncLock
+    End Sub
+
+    ' Runs beside the test's thread, which is inside the dialog's message loop.
+    Private Sub confere(estado As Object)
+        Dim topo As Form
+        Try
+            topo = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal)
+        Catch ex As InvalidOperationException
+            Return ' the list changed meanwhile
+        End Try
+        If topo IsNot aberto Then
+            aberto = topo
+            desde = Date.Now
+        ElseIf topo IsNot Nothing AndAlso Date.Now > desde.AddSeconds(30) Then
+            SyncLock inesperados
+                ' A MsgBox (Mono's MessageBoxForm) draws its text itself, from msgbox_text.
+                Dim mensagem = topo.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(topo)
+                inesperados.Add(topo.Name & " " & topo.Text & ": " & String.Join(" ", Tela.rotulos(topo)) & mensagem)
+            End SyncLock
+            aberto = Nothing
+            topo.BeginInvoke(New MethodInvoker(AddressOf topo.Close))
+        End If
+    End Sub
+
+End Class

@@ -379,6 +379,9 @@ sealed class TdsConn(TcpClient client, int spid)
                 byte status = r.U8();
                 var ti = r.ReadType();
                 ps.Add(new Var { Name = name, Output = (status & 1) != 0, Type = ti, Value = r.ReadValue(ti), Ordinal = ord });
+                // A parameter sent with no value (SqlClient's default flag, for a null Value).
+                if ((status & 2) != 0)
+                    throw new SqlError(8178, $"The parameterized query '{Conv.Str(ps.Count > 1 ? ps[1].Value : null)}' expects the parameter '{name}', which was not supplied.");
             }
             if (!proc.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) || ps.Count == 0)
                 throw new SqlError(2812, $"Could not find stored procedure '{proc}'.");
