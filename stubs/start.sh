@@ -3,9 +3,10 @@
 # SQL Server (stubs/SqlServer), the maker's web services (stubs/WebServices), the licence server
 # (stubs/Licenca; SEM_LICENCA=1 leaves it out, and the program then logs that the check can't be
 # made and goes on), and the printers (CUPS with cups-pdf, one queue a printer name of the
-# configuration; pages land as PDF files in /var/spool/cups-pdf/ANONYMOUS) and the SAT device
-# (stubs/Sat, libsatstub.so beside the exe). The program runs under
-# Xvfb (or the DISPLAY given), as the computer PDV01, in pt-BR.
+# configuration; pages land as PDF files in ~/PDF of the user who runs this, /root/PDF for root)
+# and the SAT device (stubs/Sat, libsatstub.so beside the exe). The program runs maximized on a
+# 1024x768 Xvfb with the matchbox window manager (or on the DISPLAY given), as the computer PDV01,
+# in pt-BR.
 #   bash stubs/start.sh            PDV_DADOS=/tmp/pdv (default) keeps the stand-ins' data
 set -euo pipefail
 cd "$(dirname "$0")/.."
@@ -48,8 +49,20 @@ if [ $novo = 1 ]; then
 fi
 
 if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :77 -screen 0 1280x800x24 > "$dados/xvfb.log" 2>&1 & pids+=($!)
+  # The touch screen the forms were laid out for (the main form's client is 1032x690, maximized),
+  # and a window manager that maximizes it. Mono maximizes only after Load, where
+  # montaPaineisPrincipais sizes the panels to the screen: at the form's own size nothing grows
+  # twice. Liberation Sans stands in for Microsoft Sans Serif, with Windows' metrics (6x13), so
+  # that the forms keep their designed sizes.
+  Xvfb :77 -screen 0 1024x768x24 > "$dados/xvfb.log" 2>&1 & pids+=($!)
   export DISPLAY=:77
   sleep 1
+  matchbox-window-manager -use_titlebar no > "$dados/wm.log" 2>&1 & pids+=($!)
+  cat > "$dados/fonts.conf" <<'FIM'
+<?xml version="1.0"?><!DOCTYPE fontconfig SYSTEM "fonts.dtd">
+<fontconfig><include ignore_missing="yes">/etc/fonts/fonts.conf</include>
+<alias binding="strong"><family>Microsoft Sans Serif</family><prefer><family>Liberation Sans</family></prefer></alias></fontconfig>
+FIM
+  export FONTCONFIG_FILE=$dados/fonts.conf
 fi
 unshare --uts bash -c "hostname PDV01 && cd '$exe' && mono pdv_touch_restaurante.exe"

@@ -43,6 +43,7 @@ Partial Public Class frm_principal
 
         ' Esta chamada é requerida pelo designer.
         InitializeComponent()
+        ClassLibrarySelleRioEvviVo.configSistemaPDVSelleRioEvviVo.excluiLogs()
         verificaStatusOrganizacao()
         gravaBackupConfig()
         ' Any exception stops the rest of this setup at that point, and the remaining labels and
@@ -63,7 +64,6 @@ Partial Public Class frm_principal
                     End If
                 End If
             End If
-            ClassLibrarySelleRioEvviVo.configSistemaPDVSelleRioEvviVo.excluiLogs()
             'limpar campos que serão usados
             lblTotaisMesaComanda.Text = ""
             lblSatFiscal.Text = ""

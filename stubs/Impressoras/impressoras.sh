@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # The printers' stand-in: CUPS with cups-pdf (Debian's packages), one queue for each printer name
 # in the given configuration file (plain or not yet read by the program). Printed pages land as
-# PDF files in /var/spool/cups-pdf/ANONYMOUS; read them with pdftotext.
+# PDF files in ~/PDF of the user who printed (/root/PDF for root); read them with pdftotext.
 set -euo pipefail
 cfg=$1
 pgrep -x cupsd > /dev/null || cupsd
