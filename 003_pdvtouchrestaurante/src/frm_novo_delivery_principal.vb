@@ -28,6 +28,11 @@ Public Class frm_novo_delivery_principal
     Public totalDesconto As Decimal = 0
     Public idParceiroDesconto As Integer = 0
     Public codigoDescontoParceiro As String = ""
+    ''' <summary>
+    ''' A discount in money (a partner's of a value, or the order's when edited) that the box shows
+    ''' as a percentage rounded to 2 places: while it shows that, calculaDesconto applies the money.
+    ''' </summary>
+    Private descontoEmValor As Decimal = 0
     Private pedidoFinalizado As Boolean
     ''' <summary>
     ''' Shared confirm flag. confirmaDelivery sets it for the fee checks and calculaDesconto can
@@ -93,6 +98,7 @@ Public Class frm_novo_delivery_principal
                 ' it as a percentage of the items and the fee filled above.
                 somaPedido()
                 Dim descontoPercentual As Boolean = (New configSistemaPDVSelleRioEvviVo).listaConfiguracoesMC.DescontoMaximoEmPercentual > 0
+                descontoEmValor = pedidoDeliverys.Item(0).Desconto
                 textValorDesconto.Text = If(descontoPercentual And totalBrutoPedido > 0, Math.Round(pedidoDeliverys.Item(0).Desconto * 100 / totalBrutoPedido, 2), pedidoDeliverys.Item(0).Desconto)
                 ' The partner's code stays with the order when it is saved again.
                 idParceiroDesconto = Val(pedidoDeliverys.Item(0).IdParceiroDesconto)
@@ -1049,6 +1055,7 @@ Public Class frm_novo_delivery_principal
 
             If descontoPercentual = 1 Then
                 totalDescontAux = auxDesconto * totalBrutoPedido / 100
+                If descontoEmValor > 0 AndAlso auxDesconto = Math.Round(descontoEmValor * 100 / totalBrutoPedido, 2) Then totalDescontAux = descontoEmValor
             End If
 
             ' A discount covering the whole gross total blocks confirm unless payment is CORTESIA;
@@ -1081,6 +1088,7 @@ Public Class frm_novo_delivery_principal
         somaPedido()
         Dim emPercentual As Boolean = valorDesconto.Contains("%")
         Dim valor As Decimal = If(IsNumeric(valorDesconto.Replace("%", "")), CDec(valorDesconto.Replace("%", "")), 0)
+        descontoEmValor = If(emPercentual, 0, valor)
         If emPercentual <> ((New configSistemaPDVSelleRioEvviVo).listaConfiguracoesMC.DescontoMaximoEmPercentual > 0) Then
             valor = If(emPercentual, valor * totalBrutoPedido / 100, If(totalBrutoPedido > 0, valor * 100 / totalBrutoPedido, 0))
         End If
