@@ -73,7 +73,8 @@ Partial Public Class frm_principal
     Private Sub exibeItensDelivery()
         gdvItensAtivos.AutoGenerateColumns = False
         gdvItensAtivos.DataSource = Nothing
-        gdvItensAtivos.DataSource = itensPedidoDelivery
+        ' A copy: Mono keeps the list's position, past its end once the last item is deleted.
+        gdvItensAtivos.DataSource = itensPedidoDelivery.ToList
         gdvItensAtivos.Visible = True
         panelExibeNumeroMC.Visible = True
         totalizaDelivery()
