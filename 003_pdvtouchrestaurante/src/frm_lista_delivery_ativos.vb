@@ -414,6 +414,8 @@ Public Class frm_lista_delivery_ativos
                     linha.Cells("Tipo").Value = "ENTREGAR"
             End Select
             ' Orange matches the NÃO PAGO legend and green the PAGO legend set in the constructor.
+            ' Each row its own style: under Mono the bound rows share the template's.
+            linha.DefaultCellStyle = New DataGridViewCellStyle(linha.DefaultCellStyle)
             If linha.Cells("StatusPedido").Value = 1 Or linha.Cells("PagamentoFidelidadeIndependente").Value > 0 Then
                 linha.DefaultCellStyle.BackColor = Color.Orange
             ElseIf linha.Cells("StatusPedido").Value = 4 Then
