@@ -201,7 +201,10 @@ Public Class OperadorCaixa
         Dim cfg = New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC()
         Dim texto As String = "NOMEFANTASIATT-" & cfg.NomeFantasia & vbNewLine
         texto &= "TITULOFECHAMENTODIATERMICA-FECHAMENTO DE CAIXA" & vbNewLine
-        texto &= "DATADIAFECH-" & abertura.DataAbertura & " - " & abertura.DataFechamento & vbNewLine
+        ' The boxed tags hold one line of about 25 characters at 13 pt (day, month and time only),
+        ' and a blank line after each keeps their taller text off the next line.
+        Dim dataHora = Function(d As String) If(IsDate(d), Format(CDate(d), "dd/MM HH:mm"), "")
+        texto &= "DATADIAFECH-" & dataHora(abertura.DataAbertura) & " - " & dataHora(abertura.DataFechamento) & vbNewLine & vbNewLine
         texto &= "Operador: " & abertura.CodigoOperador & " " & abertura.NomeOperador & " - " & abertura.Computador & vbNewLine
         texto &= String.Format("{0,-26} {1,12}", "SUPRIMENTO", FormatNumber(abertura.SuprimentoInicial, 2)) & vbNewLine
         Dim total As Decimal = 0
@@ -215,7 +218,7 @@ Public Class OperadorCaixa
         Next
         Dim totalSangrias As Decimal = New Sangria().listaSangrias(idAberturaFechamento, "", "", 0).Sum(Function(sg) CDec(sg.Valor))
         texto &= String.Format("{0,-26} {1,12}", "SANGRIAS", "-" & FormatNumber(totalSangrias, 2)) & vbNewLine
-        texto &= "TOTALDIAFECHAMENTOFIN-" & String.Format("{0,-26} {1,12}", "TOTAL RECEBIDO", FormatNumber(total, 2)) & vbNewLine
+        texto &= "TOTALDIAFECHAMENTOFIN-TOTAL RECEBIDO " & FormatNumber(total, 2) & vbNewLine & vbNewLine
         texto &= String.Format("{0,-26} {1,12}", "TRANSPORTE", FormatNumber(abertura.Transporte, 2)) & vbNewLine
         Return texto
     End Function

@@ -104,4 +104,29 @@ Public Class CaixaTests
         Assert.Matches("TOTAL RECEBIDO\s+57,50", resumo)
     End Sub
 
+    ' The summary printed again from the list of openings and closings: TOTAL RECEBIDO with its
+    ' value and the period each in its box, the operator's line whole below the period.
+    <Fact>
+    Public Sub FechamentoImpressoMostraTotalEPeriodo()
+        Tela.configura(Sub(c) c.AtivaMovimento = "0")
+        Dim id = New OperadorCaixa().insereAberturaFechamento_ABERTURA(2, 50D, "PDV09", "")
+        Dim pagamentos As New List(Of finalizadorasPagamentoPedido) From {New finalizadorasPagamentoPedido With {.NomeFinalizadora = "PIX", .ValorPagoFinalizadora = 59.9D}}
+        Call New pedidoDelivery().registraPagamentoDelivery(0, 0, 59.9D, 0D, pagamentos, 0D, 0, id, 2, 0, 0, 0D, 1, 0, "")
+        Call New OperadorCaixa().insereAberturaFechamento_FECHAMENTO(id, 0D)
+        Dim caixa = New OperadorCaixa().listaAbertuasFechamentosAtiva(id, 0, 0, "", "").Single()
+        Using lista As New frm_lista_aberturas_fechamentos
+            lista.Show()
+            Tela.controle(Of Button)(lista, "btGeraRelatorio").PerformClick()
+            Dim grade = Tela.controle(Of DataGridView)(lista, "gdvAberturasFechamentos")
+            Dim linha = grade.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("IdAberturaFechamento").Value) = id)
+            grade.CurrentCell = linha.Cells("Imprimir")
+            Dim inicio = Date.Now
+            Passos.dispara(grade, "CellContentClick", New DataGridViewCellEventArgs(8, linha.Index))
+            Dim pagina = Impressao.impresso(inicio, "FECHAMENTO DE CAIXA", "PDV09")
+            Assert.Matches("TOTAL RECEBIDO\s+59,90", pagina)
+            Assert.Contains(CDate(caixa.DataAbertura).ToString("dd/MM HH:mm") & " - " & CDate(caixa.DataFechamento).ToString("dd/MM HH:mm"), pagina)
+            Assert.Matches("Operador: 2 .*- PDV09", pagina)
+        End Using
+    End Sub
+
 End Class
