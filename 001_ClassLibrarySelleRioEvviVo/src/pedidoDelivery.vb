@@ -413,7 +413,7 @@ Public Class pedidoDelivery
                 ' culture and year. For example, "05/03" and "19:30" give "05/03 19:30" under a
                 ' day-first culture.
                 pedido.AgendadoPara = ""
-                Dim dataAgendado As String = pedido.DataEntregaProgramada & " " & pedido.HoraEntregaProgramada
+                Dim dataAgendado As String = pedido.DataEntregaProgramada & "/" & Date.Today.Year & " " & pedido.HoraEntregaProgramada
                 If IsDate(dataAgendado) Then
                     Dim dt = DateTime.Parse(dataAgendado)
                     pedido.AgendadoPara = dt.ToString("dd/MM HH:mm")
