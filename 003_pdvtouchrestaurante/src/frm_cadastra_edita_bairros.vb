@@ -30,6 +30,9 @@ Public Class frm_cadastra_edita_bairros
         Try
             Dim lista As New List(Of bairroCidade)
             lista = (New bairroCidade).listaBairros(cidade, 0, "")
+            ' Back to the first row first: Mono's grid keeps its row position in the new list,
+            ' past its end once the last row is deleted.
+            Me.BindingSourceBairros.Position = 0
             Me.BindingSourceBairros.DataSource = lista.OrderBy(Function(i) i.CodigoCidade).ToList()
             ' SalvarBairros does nothing, and shows no message, while this count is zero.
             Me.qtdBairros = lista.Count

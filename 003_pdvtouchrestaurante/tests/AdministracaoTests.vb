@@ -200,6 +200,29 @@ Public Class AdministracaoTests
         Application.OpenForms.Cast(Of Form).Where(Function(f) f.Name = "frm_funcoes").ToList().ForEach(Sub(f) f.Close())
     End Sub
 
+    ' The neighbourhoods' register: the last row of a city's grid, the current one, is deleted
+    ' with no error shown, and the other row stays.
+    <Fact>
+    Public Sub BairroDaUltimaLinhaExcluidoSemErro()
+        Tela.configura(Sub(c) c.AtivaMovimento = "0")
+        Dim nome = unico("CIDADE")
+        Call New cidade().insereEditaCidade(nome, 0)
+        Dim idCidade = New cidade().listaCidade(0, "").Single(Function(c) c.NomeCidade = nome).CodigoCidade
+        For Each bairro In {"CENTRO", "PRAIA"}
+            Dim b As New bairroCidade With {.CodigoCidade = idCidade, .NomeBairro = bairro, .PrecoDelivery = 5}
+            b.insereEditaBairro(b)
+        Next
+        Using f As New frm_cadastra_edita_bairros
+            f.Show()
+            Tela.controle(Of ComboBox)(f, "dropCidades").SelectedValue = idCidade
+            Dim grade = Tela.controle(Of DataGridView)(f, "gdvBairros")
+            Assert.Equal(1, Passos.escolheLinha(grade, "NomeBairro", "PRAIA"))
+            Tela.responde("frm_confirm_padrao_geral_mc", "btSim")
+            Assert.Contains("Bairro excluído!", aperta(f, "btExcluir"))
+            Assert.Equal({"CENTRO"}, New bairroCidade().listaBairros(idCidade, 0, "").Select(Function(b) b.NomeBairro))
+        End Using
+    End Sub
+
     ' J17: the customers' report lists the customers; the deliveries-by-driver report lists the
     ' driver's orders of the day, and its thermal version prints them.
     <Fact>
