@@ -173,8 +173,9 @@ Public Class frm_cadastro_parceiros_desconto
     Private Sub textCodigoParceiro_TextChanged(sender As Object, e As EventArgs) Handles textCodigoParceiro.TextChanged
 
         ' Assigning Text here raises TextChanged again. The second pass changes nothing, so it
-        ' stops. Codes never contain spaces.
+        ' stops. Codes never contain spaces. The caret, put back at 0, goes after the text typed.
         textCodigoParceiro.Text = (textCodigoParceiro.Text.Replace(" ", "")).ToUpper
+        textCodigoParceiro.SelectionStart = textCodigoParceiro.Text.Length
 
     End Sub
 

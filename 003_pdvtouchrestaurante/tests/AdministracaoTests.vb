@@ -223,6 +223,27 @@ Public Class AdministracaoTests
         End Using
     End Sub
 
+    ' A partner's discount code typed in lower case, key by key, is stored as typed, in upper case.
+    <Fact>
+    Public Sub CodigoDeParceiroDigitadoEmMinusculasGravadoEmMaiusculas()
+        Tela.configura(Sub(c) c.AtivaMovimento = "0")
+        Dim p As New Parceiro With {.Nome = unico("PARCEIRO")}
+        p.cadastraEditaParceiro(p)
+        Dim codigo = "fit" & Date.Now.ToString("HHmmssfff")
+        Using f As New frm_cadastro_parceiros_desconto
+            f.Show()
+            Tela.processa()
+            Tela.controle(Of TabControl)(f, "TabControlParceiroDesconto").SelectedIndex = 1
+            Tela.controle(Of ComboBox)(f, "dropParceiro").SelectedValue = New Parceiro().listaParceiros(0).Single(Function(x) x.Nome = p.Nome).IdParceiro
+            For Each tecla In codigo
+                Tela.controle(Of TextBox)(f, "textCodigoParceiro").SelectedText = tecla
+            Next
+            Tela.controle(Of TextBox)(f, "textValorDesconto").Text = "10"
+            Assert.Contains("Código inserido", aperta(f, "btOkDesconto"))
+            Assert.Single(New DescontoParceiro().listaDescontoParceiro(codigo.ToUpper))
+        End Using
+    End Sub
+
     ' J17: the customers' report lists the customers; the deliveries-by-driver report lists the
     ' driver's orders of the day, and its thermal version prints them.
     <Fact>
