@@ -255,7 +255,7 @@ Public Class AdministracaoTests
         ent.insereEditaEntregador(ent)
         Dim idEntregador = New entregador().listaEntregador(0).Single(Function(e) e.NomeEntregador = nome).IdEntregador
         Dim ped As New pedidoDelivery With {.IdCliente = New cliente().insereEditaCliente(cli), .ValorTaxaEntrega = 6.5D, .PontoReferencia = "", .FormaPagamentoNomePadrao = "DINHEIRO",
-            .DataEntregaProgramada = "", .HoraEntregaProgramada = "", .TelefoneImpressao = ""}
+            .IdEntregador = 0, .Balcao = False, .DataEntregaProgramada = "", .HoraEntregaProgramada = "", .TelefoneImpressao = ""}
         Dim idPedido = ped.insereEditaPedido(ped, 1, 1, 0, Nothing, 1, 0, 0, "")
         Assert.Equal(1, New pedidoDelivery().atualizaEntregadorDelivery(idPedido, idEntregador))
 

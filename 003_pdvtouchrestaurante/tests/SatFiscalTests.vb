@@ -50,7 +50,7 @@ Public Class SatFiscalTests
             Dim cli As New cliente With {.Nome = "CLIENTE SAT", .Telefone = "(11)9" & (Date.Now.Ticks Mod 10000000).ToString("D7"), .Endereco = "RUA B", .Numero = "1", .CEP = "",
                 .PontoReferencia = "", .Email = "", .OBS = "", .CPF = ""}
             Dim ped As New pedidoDelivery With {.IdCliente = New cliente().insereEditaCliente(cli), .ValorTaxaEntrega = 5D, .PontoReferencia = "", .FormaPagamentoNomePadrao = "DINHEIRO",
-                .DataEntregaProgramada = "", .HoraEntregaProgramada = "", .TelefoneImpressao = ""}
+                .IdEntregador = 0, .Balcao = False, .DataEntregaProgramada = "", .HoraEntregaProgramada = "", .TelefoneImpressao = ""}
             Dim id = ped.insereEditaPedido(ped, 1, 1, 1, "", 0, 0, 0, "")
             Dim pizza As New pedidoItem With {.Item = 1, .IdSku = 1, .EanProduto = "7890001", .Qtd = 2, .PrecoProduto = 20, .DescricaoAdicional = "", .Adicionais = New List(Of PedidoAdicionais)}
             Assert.True(New pedidoItem().inserePedidoItens({pizza}.ToList, id, 1, 1, 0) > 0)
