@@ -200,6 +200,50 @@ Public Class AdministracaoTests
         Application.OpenForms.Cast(Of Form).Where(Function(f) f.Name = "frm_funcoes").ToList().ForEach(Sub(f) f.Close())
     End Sub
 
+    ' The neighbourhoods' register: the last row of a city's grid, the current one, is deleted
+    ' with no error shown, and the other row stays.
+    <Fact>
+    Public Sub BairroDaUltimaLinhaExcluidoSemErro()
+        Tela.configura(Sub(c) c.AtivaMovimento = "0")
+        Dim nome = unico("CIDADE")
+        Call New cidade().insereEditaCidade(nome, 0)
+        Dim idCidade = New cidade().listaCidade(0, "").Single(Function(c) c.NomeCidade = nome).CodigoCidade
+        For Each bairro In {"CENTRO", "PRAIA"}
+            Dim b As New bairroCidade With {.CodigoCidade = idCidade, .NomeBairro = bairro, .PrecoDelivery = 5}
+            b.insereEditaBairro(b)
+        Next
+        Using f As New frm_cadastra_edita_bairros
+            f.Show()
+            Tela.controle(Of ComboBox)(f, "dropCidades").SelectedValue = idCidade
+            Dim grade = Tela.controle(Of DataGridView)(f, "gdvBairros")
+            Assert.Equal(1, Passos.escolheLinha(grade, "NomeBairro", "PRAIA"))
+            Tela.responde("frm_confirm_padrao_geral_mc", "btSim")
+            Assert.Contains("Bairro excluído!", aperta(f, "btExcluir"))
+            Assert.Equal({"CENTRO"}, New bairroCidade().listaBairros(idCidade, 0, "").Select(Function(b) b.NomeBairro))
+        End Using
+    End Sub
+
+    ' A partner's discount code typed in lower case, key by key, is stored as typed, in upper case.
+    <Fact>
+    Public Sub CodigoDeParceiroDigitadoEmMinusculasGravadoEmMaiusculas()
+        Tela.configura(Sub(c) c.AtivaMovimento = "0")
+        Dim p As New Parceiro With {.Nome = unico("PARCEIRO")}
+        p.cadastraEditaParceiro(p)
+        Dim codigo = "fit" & Date.Now.ToString("HHmmssfff")
+        Using f As New frm_cadastro_parceiros_desconto
+            f.Show()
+            Tela.processa()
+            Tela.controle(Of TabControl)(f, "TabControlParceiroDesconto").SelectedIndex = 1
+            Tela.controle(Of ComboBox)(f, "dropParceiro").SelectedValue = New Parceiro().listaParceiros(0).Single(Function(x) x.Nome = p.Nome).IdParceiro
+            For Each tecla In codigo
+                Tela.controle(Of TextBox)(f, "textCodigoParceiro").SelectedText = tecla
+            Next
+            Tela.controle(Of TextBox)(f, "textValorDesconto").Text = "10"
+            Assert.Contains("Código inserido", aperta(f, "btOkDesconto"))
+            Assert.Single(New DescontoParceiro().listaDescontoParceiro(codigo.ToUpper))
+        End Using
+    End Sub
+
     ' J17: the customers' report lists the customers; the deliveries-by-driver report lists the
     ' driver's orders of the day, and its thermal version prints them.
     <Fact>
