@@ -110,7 +110,7 @@ Public Class CaixaTests
     Public Sub FechamentoImpressoMostraTotalEPeriodo()
         Tela.configura(Sub(c) c.AtivaMovimento = "0")
         Dim id = New OperadorCaixa().insereAberturaFechamento_ABERTURA(2, 50D, "PDV09", "")
-        Dim pagamentos As New List(Of finalizadorasPagamentoPedido) From {New finalizadorasPagamentoPedido With {.NomeFinalizadora = "PIX", .ValorPagoFinalizadora = 59.9D}}
+        Dim pagamentos As New List(Of finalizadorasPagamentoPedido) From {New finalizadorasPagamentoPedido With {.NomeFinalizadora = "PIX", .ValorPagoFinalizadora = 59.9D, .NomeBandeiraCartao = ""}}
         Call New pedidoDelivery().registraPagamentoDelivery(0, 0, 59.9D, 0D, pagamentos, 0D, 0, id, 2, 0, 0, 0D, 1, 0, "")
         Call New OperadorCaixa().insereAberturaFechamento_FECHAMENTO(id, 0D)
         Dim caixa = New OperadorCaixa().listaAbertuasFechamentosAtiva(id, 0, 0, "", "").Single()
