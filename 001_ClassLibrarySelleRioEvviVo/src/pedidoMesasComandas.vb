@@ -341,7 +341,7 @@ Public Class pedidoMesasComandas
     ''' </summary>
     Private Function transfereMesaComandaPrivate(numeroMesaComandaNova As Integer, idGerente As Integer, pedidosIN As String, motivo As String, idControleAnterior As Integer) As Integer
         Dim anterior = New mesaComanda().listaMesasComandas(0, "", "", "", idControleAnterior, 0, "ASC", "")
-        Dim idControleNovo As Integer = New mesaComanda().controleAberto(numeroMesaComandaNova, 0)
+        Dim idControleNovo As Integer = New mesaComanda().controleAberto(numeroMesaComandaNova, New Movimento().listaMovimentoAtivo)
         If idControleNovo <= 0 Or anterior.Count = 0 Then Return -1
         Dim cmd As SqlCommand = conn.CreateCommand
         Dim retorno As Integer
