@@ -44,10 +44,6 @@ Partial Public Class frm_principal
         ' Esta chamada é requerida pelo designer.
         InitializeComponent()
         ClassLibrarySelleRioEvviVo.configSistemaPDVSelleRioEvviVo.excluiLogs()
-        ' Under Mono a web-service call from this thread, sent while an idle kept-alive connection's
-        ' scheduler runs, resumes on this thread, which waits for it: the call hangs until its timeout.
-        ' With no connection kept idle, each call starts its own scheduler off this thread.
-        Net.ServicePointManager.MaxServicePointIdleTime = 0
         verificaStatusOrganizacao()
         gravaBackupConfig()
         ' Any exception stops the rest of this setup at that point, and the remaining labels and
