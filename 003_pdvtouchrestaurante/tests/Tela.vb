@@ -16,7 +16,9 @@ Public Module Tela
 
     ''' <summary>The shipped configuration, changed by ajuste, written beside the program.</summary>
     Public Function configura(Optional ajuste As Action(Of configSistemaPDVSelleRioEvviVo) = Nothing) As configSistemaPDVSelleRioEvviVo
-        ' A test starts with no answers pending from another.
+        ' A test starts with no answers pending from another, and with no main screen that a dialog
+        ' of another made after that test closed its own (made with the other test's settings).
+        fechaPrincipal()
         respostas.Clear()
         mensagens.Clear()
         File.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "config_sellerio_evvivo.xml", original)
