@@ -9,18 +9,15 @@ Imports System.ServiceModel.Dispatcher
 ''' A web-service call made from a screen's thread runs without the screen's synchronization
 ''' context. Under Mono the HTTP request, once its stream is ready at once, goes on in that thread
 ''' and posts its reply's continuation to the screen, which is blocked waiting for the reply: the
-''' call then hangs until its timeout (sendTimeout). The context comes back with the reply, or at
-''' the screen's next message when the call fails. Set on every endpoint by app.config (chamadaWS).
+''' call then hangs until its timeout (sendTimeout). The context comes back with the reply. Set on
+''' every endpoint by app.config (chamadaWS).
 ''' </summary>
 Public Class ChamadaWS
     Implements IClientMessageInspector, IEndpointBehavior
 
     Public Function BeforeSendRequest(ByRef request As Message, channel As IClientChannel) As Object Implements IClientMessageInspector.BeforeSendRequest
         Dim contexto = SynchronizationContext.Current
-        If contexto IsNot Nothing Then
-            SynchronizationContext.SetSynchronizationContext(Nothing)
-            contexto.Post(Sub(s) SynchronizationContext.SetSynchronizationContext(contexto), Nothing)
-        End If
+        If contexto IsNot Nothing Then SynchronizationContext.SetSynchronizationContext(Nothing)
         Return contexto
     End Function
 
