@@ -5,7 +5,7 @@
 # made and goes on), and the printers (CUPS with cups-pdf, one queue a printer name of the
 # configuration; pages land as PDF files in ~/PDF of the user who runs this, /root/PDF for root)
 # and the SAT device (stubs/Sat, libsatstub.so beside the exe). The program runs maximized on a
-# 1024x768 Xvfb with the matchbox window manager (or on the DISPLAY given), as the computer PDV01,
+# 1024x768 Xvfb with the openbox window manager (or on the DISPLAY given), as the computer PDV01,
 # in pt-BR.
 #   bash stubs/start.sh            PDV_DADOS=/tmp/pdv (default) keeps the stand-ins' data
 set -euo pipefail
@@ -50,18 +50,28 @@ fi
 
 if [ -z "${DISPLAY:-}" ]; then
   # The touch screen the forms were laid out for (the main form's client is 1032x690, maximized),
-  # and a window manager that maximizes it. Mono maximizes only after Load, where
-  # montaPaineisPrincipais sizes the panels to the screen: at the form's own size nothing grows
-  # twice. Liberation Sans stands in for Microsoft Sans Serif, with Windows' metrics (6x13), so
-  # that the forms keep their designed sizes.
+  # and a window manager that stacks each dialog above the window that opened it, with no
+  # decorations. Mono gives a form of fixed border its size as both the least and the most
+  # (WM_NORMAL_HINTS) and asks for Maximized only after Load, which a window manager may refuse
+  # to a form with no maximize box: as Windows does, the main window is made the screen's size
+  # once it shows. montaPaineisPrincipais sizes the panels to the screen, so nothing grows twice.
+  # Liberation Sans stands in for Microsoft Sans Serif and Microsoft Tai Le, with Windows'
+  # metrics (6x13), so that the forms keep their designed sizes.
   Xvfb :77 -screen 0 1024x768x24 > "$dados/xvfb.log" 2>&1 & pids+=($!)
   export DISPLAY=:77
   sleep 1
-  matchbox-window-manager -use_titlebar no > "$dados/wm.log" 2>&1 & pids+=($!)
+  cat > "$dados/openbox.xml" <<'FIM'
+<?xml version="1.0"?><openbox_config xmlns="http://openbox.org/3.4/rc"><theme><keepBorder>no</keepBorder></theme>
+<applications><application class="*"><decor>no</decor></application></applications></openbox_config>
+FIM
+  openbox --config-file "$dados/openbox.xml" > "$dados/wm.log" 2>&1 & pids+=($!)
+  (w=$(xdotool search --sync --onlyvisible --name '^PDV TOUCH PARA RESTAURANTES EVVIVO$' | head -1)
+   xprop -id "$w" -remove WM_NORMAL_HINTS && xdotool windowmove "$w" 0 0 windowsize "$w" 1024 768) & pids+=($!)
   cat > "$dados/fonts.conf" <<'FIM'
 <?xml version="1.0"?><!DOCTYPE fontconfig SYSTEM "fonts.dtd">
 <fontconfig><include ignore_missing="yes">/etc/fonts/fonts.conf</include>
-<alias binding="strong"><family>Microsoft Sans Serif</family><prefer><family>Liberation Sans</family></prefer></alias></fontconfig>
+<alias binding="strong"><family>Microsoft Sans Serif</family><prefer><family>Liberation Sans</family></prefer></alias>
+<alias binding="strong"><family>Microsoft Tai Le</family><prefer><family>Liberation Sans</family></prefer></alias></fontconfig>
 FIM
   export FONTCONFIG_FILE=$dados/fonts.conf
 fi
