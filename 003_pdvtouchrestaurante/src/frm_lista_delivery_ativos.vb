@@ -399,6 +399,9 @@ Public Class frm_lista_delivery_ativos
 
     Private Sub gdvPedidos_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles gdvPedidos.DataBindingComplete
         formataGdvListaDelivery()
+        ' Mono sizes the columns (DisplayedCells, Fill) as the rows are added, before they are
+        ' formatted: laid out again, they fit the values shown.
+        gdvPedidos.PerformLayout()
     End Sub
 
     Private Sub formataGdvListaDelivery()
