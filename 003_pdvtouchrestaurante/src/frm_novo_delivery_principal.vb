@@ -33,6 +33,8 @@ Public Class frm_novo_delivery_principal
     ''' as a percentage rounded to 2 places: while it shows that, calculaDesconto applies the money.
     ''' </summary>
     Private descontoEmValor As Decimal = 0
+    ''' <summary>What the box was given for descontoEmValor, kept when the fee or the items change.</summary>
+    Private descontoEmValorNaCaixa As Decimal = 0
     Private pedidoFinalizado As Boolean
     ''' <summary>
     ''' Shared confirm flag. confirmaDelivery sets it for the fee checks and calculaDesconto can
@@ -99,7 +101,8 @@ Public Class frm_novo_delivery_principal
                 somaPedido()
                 Dim descontoPercentual As Boolean = (New configSistemaPDVSelleRioEvviVo).listaConfiguracoesMC.DescontoMaximoEmPercentual > 0
                 descontoEmValor = pedidoDeliverys.Item(0).Desconto
-                textValorDesconto.Text = If(descontoPercentual And totalBrutoPedido > 0, Math.Round(pedidoDeliverys.Item(0).Desconto * 100 / totalBrutoPedido, 2), pedidoDeliverys.Item(0).Desconto)
+                descontoEmValorNaCaixa = If(descontoPercentual And totalBrutoPedido > 0, Math.Round(pedidoDeliverys.Item(0).Desconto * 100 / totalBrutoPedido, 2), pedidoDeliverys.Item(0).Desconto)
+                textValorDesconto.Text = descontoEmValorNaCaixa
                 ' The partner's code stays with the order when it is saved again.
                 idParceiroDesconto = Val(pedidoDeliverys.Item(0).IdParceiroDesconto)
                 codigoDescontoParceiro = pedidoDeliverys.Item(0).CodigoDescontoParceiro
@@ -1055,7 +1058,7 @@ Public Class frm_novo_delivery_principal
 
             If descontoPercentual = 1 Then
                 totalDescontAux = auxDesconto * totalBrutoPedido / 100
-                If descontoEmValor > 0 AndAlso auxDesconto = Math.Round(descontoEmValor * 100 / totalBrutoPedido, 2) Then totalDescontAux = descontoEmValor
+                If descontoEmValor > 0 AndAlso auxDesconto = descontoEmValorNaCaixa Then totalDescontAux = descontoEmValor
             End If
 
             ' A discount covering the whole gross total blocks confirm unless payment is CORTESIA;
@@ -1092,8 +1095,9 @@ Public Class frm_novo_delivery_principal
         If emPercentual <> ((New configSistemaPDVSelleRioEvviVo).listaConfiguracoesMC.DescontoMaximoEmPercentual > 0) Then
             valor = If(emPercentual, valor * totalBrutoPedido / 100, If(totalBrutoPedido > 0, valor * 100 / totalBrutoPedido, 0))
         End If
+        descontoEmValorNaCaixa = Math.Round(valor, 2)
         lblParceiroDesconto.Text = descricao
-        textValorDesconto.Text = Math.Round(valor, 2)
+        textValorDesconto.Text = descontoEmValorNaCaixa
     End Sub
 
     Private Sub frm_novo_delivery_principal_Shown(sender As Object, e As EventArgs) Handles Me.Shown
