@@ -212,7 +212,9 @@ Public Class OperadorCaixa
         For Each fp In New formasPagamento().listaFormasPagamento()
             Dim valor As Decimal = somas.somaFinalizadora("", "", fp.NomePadraoSistemaFormaPagamento, idAberturaFechamento, 0)
             If valor <> 0 Then
-                texto &= "TEXTOVALORFECHAMENTODIA-" & String.Format("{0,-26} {1,12}", fp.NomeExibicaoFormaPagamento, FormatNumber(valor, 2)) & vbNewLine
+                ' 26 characters of the tag's 13-pt Courier fill the roll's 283/100 inch: the longest
+                ' method's name (17) and the value right beside it.
+                texto &= "TEXTOVALORFECHAMENTODIA-" & String.Format("{0,-17}{1,9}", fp.NomeExibicaoFormaPagamento, FormatNumber(valor, 2)) & vbNewLine
                 total += valor
             End If
         Next

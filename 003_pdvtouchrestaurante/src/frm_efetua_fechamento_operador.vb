@@ -19,6 +19,11 @@ Public Class frm_efetua_fechamento_operador
 
     Public Sub New()
         InitializeComponent()
+        montaResumo()
+    End Sub
+
+    ''' <summary>The summary shown, made again when a sangria's dialog closes.</summary>
+    Private Sub montaResumo()
         Dim frmP As frm_principal = Application.OpenForms("frm_principal")
         Dim texto As String = "OPERADOR: " & frmP.codigoOperador & " - " & frmP.nomeOperador & vbNewLine & vbNewLine
         Dim somas As New fechamentoFinalizadorasFPDia
@@ -65,6 +70,7 @@ Public Class frm_efetua_fechamento_operador
     Private Sub btSangria_Click(sender As Object, e As EventArgs) Handles btSangria.Click
         Dim frm As New frm_efetua_sangria
         frm.ShowDialog()
+        montaResumo()
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

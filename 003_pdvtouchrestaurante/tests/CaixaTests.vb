@@ -35,9 +35,10 @@ Public Class CaixaTests
     End Sub
 
     ' J5 and J6: an operator (from the catalogue sync) opens the till with a float, after a wrong
-    ' password and an empty float are refused; a sangria is made and its receipt printed; the till
-    ' is closed leaving cash for the next opening, its summary printed, and the row shows in the
-    ' list; the next opening starts with that cash.
+    ' password and an empty float are refused; a sangria is made from the closing screen, which
+    ' shows it at once, and its receipt printed; the till is closed leaving cash for the next
+    ' opening, its summary printed, and the row shows in the list; the next opening starts with
+    ' that cash.
     <Fact>
     Public Sub OperadorAbreFazSangriaEFechaCaixa()
         Tela.configura(Sub(c) c.AtivaMovimento = "0")
@@ -72,11 +73,16 @@ Public Class CaixaTests
             Tela.responde("frm_confirm_padrao_geral_mc", "btSim")
             Tela.responde("frm_success", "btFechar")
             Tela.responde("frm_efetua_sangria", "btFechar")
-            Tela.responde("frm_efetua_fechamento_operador", "btOk", Sub(f) Tela.controle(Of TextBox)(f, "textTransporte").Text = "70,00")
+            Dim resumo As String = ""
+            Tela.responde("frm_efetua_fechamento_operador", "btOk", Sub(f)
+                                                                       resumo = Tela.controle(Of Label)(f, "lblResumo").Text
+                                                                       Tela.controle(Of TextBox)(f, "textTransporte").Text = "70,00"
+                                                                   End Sub)
             Tela.responde("frm_confirm_padrao_geral_mc", "btSim")
             Tela.responde("frm_success", "btFechar")
             Tela.controle(Of Button)(frm, "btAberturaFechamentoOperador").PerformClick()
             Assert.Equal(0, frm.statusAberturaCaixa)
+            Assert.Matches("SANGRIAS\s+30,00", resumo)
             Assert.Equal(30D, New Sangria().listaSangrias(idAbertura, "", "", 0).Single().Valor)
 
             Assert.NotEqual("", Impressao.impresso(inicio, "COMPROVANTE DE SANGRIA", "TROCO"))
@@ -89,19 +95,21 @@ Public Class CaixaTests
         End Try
     End Sub
 
-    ' The till's summary: what each payment method took since the opening, cash net of change.
+    ' The till's summary: what each payment method took since the opening, cash net of change; each
+    ' method's line fits the roll's 283/100 inch in its 13-pt Courier (7,8 pt a character): 26.
     <Fact>
     Public Sub FechamentoTotalizaPorFormaDePagamento()
         Tela.configura()
         Dim id = New OperadorCaixa().insereAberturaFechamento_ABERTURA(2, 50D, "PDV09", "")
         Dim pagamentos As New List(Of finalizadorasPagamentoPedido) From {
             New finalizadorasPagamentoPedido With {.NomeFinalizadora = "DINHEIRO", .ValorPagoFinalizadora = 50D, .NomeBandeiraCartao = ""},
-            New finalizadorasPagamentoPedido With {.NomeFinalizadora = "CARTAO_DEBITO", .ValorPagoFinalizadora = 12.5D, .NomeBandeiraCartao = ""}}
+            New finalizadorasPagamentoPedido With {.NomeFinalizadora = "CARTAO_CREDITO", .ValorPagoFinalizadora = 12.5D, .NomeBandeiraCartao = ""}}
         Call New pedidoDelivery().registraPagamentoDelivery(0, 0, 57.5D, 0D, pagamentos, 5D, 0, id, 2, 0, 0, 0D, 1, 0, "")
         Dim resumo = New OperadorCaixa().imprimeFinalizadoras(id)
         Assert.Matches("DINHEIRO\s+45,00", resumo)
-        Assert.Matches("CARTÃO DE DÉBITO\s+12,50", resumo)
+        Assert.Matches("CARTÃO DE CRÉDITO\s+12,50", resumo)
         Assert.Matches("TOTAL RECEBIDO\s+57,50", resumo)
+        Assert.All(Split(resumo, vbNewLine).Where(Function(l) l.StartsWith("TEXTOVALORFECHAMENTODIA-")), Sub(l) Assert.InRange(l.Length - "TEXTOVALORFECHAMENTODIA-".Length, 1, 26))
     End Sub
 
     ' The summary printed again from the list of openings and closings: TOTAL RECEBIDO with its
