@@ -52,6 +52,9 @@ Public Class CupomSatTests
     Private Shared Function le(jpg As String) As String
         Dim leitor As New BarcodeReader()
         leitor.Options.TryHarder = True
+        ' The receipt's images hold the code alone: read as such, as ZXing's finder search misses
+        ' about 1 in 100 of these QR codes.
+        leitor.Options.PureBarcode = True
         Using imagem As New Drawing.Bitmap(jpg)
             Return leitor.Decode(imagem).Text
         End Using
