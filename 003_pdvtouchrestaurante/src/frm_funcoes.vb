@@ -46,7 +46,10 @@ Public Class frm_funcoes
                                      Me.Hide()
                                      frm.Show()
                                  Else
+                                     ' Disposed once closed: under Mono a message it showed is its owned
+                                     ' form, and its finalizer would lay it out again after its fonts are gone.
                                      frm.ShowDialog()
+                                     frm.Dispose()
                                  End If
                              End Sub
         painel.Controls.Add(bt)

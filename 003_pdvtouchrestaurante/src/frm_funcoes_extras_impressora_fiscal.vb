@@ -22,8 +22,10 @@ Public Class frm_funcoes_extras_impressora_fiscal
     Private WithEvents btFechar As New Button With {.Name = "btFechar", .Text = "FECHAR (F4)", .BackColor = Color.LightCoral}
 
     Private Sub btCuponsSat_Click(sender As Object, e As EventArgs) Handles btCuponsSat.Click
+        ' Each dialog is disposed once closed, as frm_funcoes does with its own.
         Dim frm As New frm_lista_cupom_sat_fiscal
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     ''' <summary>The SAT's answer to its status query, one field a row.</summary>
@@ -31,11 +33,13 @@ Public Class frm_funcoes_extras_impressora_fiscal
         Dim dados = New CFeSatFiscal().consultaStatusOperacional().Split("|"c).Select(Function(c) New DadosConsultaStatusOperacionalSAT With {.Valor = c}).ToList
         Dim frm As New frm_retorno_consulta_sat(dados)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btLogos_Click(sender As Object, e As EventArgs) Handles btLogos.Click
         Dim frm As New frm_logos
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

@@ -12,6 +12,8 @@ Partial Public Class frm_principal
         If frmSenha.retornoInt = 1 Then
             Dim frmConfig As New frm_config()
             frmConfig.ShowDialog()
+            ' Disposed once closed, as frm_funcoes does with its dialogs.
+            frmConfig.Dispose()
         End If
     End Sub
 

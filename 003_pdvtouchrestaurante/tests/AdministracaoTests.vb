@@ -200,6 +200,36 @@ Public Class AdministracaoTests
         Application.OpenForms.Cast(Of Form).Where(Function(f) f.Name = "frm_funcoes").ToList().ForEach(Sub(f) f.Close())
     End Sub
 
+    ' J18: REENVIAR VENDAS AO SERVIDOR, from the menu, with a date: "CONCLUIDO"; the dialog is
+    ' disposed when it closes, as under Mono its finalizer, laying out the message it owned after
+    ' its fonts were gone, ended the program.
+    <Fact>
+    Public Sub ReenviarVendasConcluiEDescartaODialogo()
+        Tela.configura(Sub(c) c.AtivaMovimento = "0")
+        Dim frm = Tela.principal()
+        Try
+            Tela.controle(Of Button)(frm, "btFuncoes").PerformClick()
+            Dim menu As Form = Application.OpenForms("frm_funcoes")
+            Dim dialogo As Form = Nothing, mensagem As String = ""
+            Passos.quando("frm_data_inicio_integracao_ws", Sub(f)
+                                                               dialogo = f
+                                                               Tela.controle(Of MaskedTextBox)(f, "textDataInicioIntegracao").Text = Date.Today.ToString("dd/MM/yyyy")
+                                                               Passos.aperta(Tela.controle(Of Button)(f, "btOK"))
+                                                           End Sub)
+            Passos.quando("MessageBoxForm", Sub(f)
+                                                mensagem = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                                f.Controls.OfType(Of Button).First().PerformClick()
+                                            End Sub)
+            Passos.clica("frm_data_inicio_integracao_ws", "btFechar")
+            Passos.aperta(Tela.controle(Of Button)(menu, "btIntegracaoWS"))
+            menu.Close()
+            Assert.Equal("CONCLUIDO", mensagem)
+            Assert.True(dialogo.IsDisposed)
+        Finally
+            Tela.fechaPrincipal()
+        End Try
+    End Sub
+
     ' The neighbourhoods' register: the last row of a city's grid, the current one, is deleted
     ' with no error shown, and the other row stays.
     <Fact>
