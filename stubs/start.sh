@@ -54,7 +54,8 @@ if [ -z "${DISPLAY:-}" ]; then
   # decorations. Mono gives a form of fixed border its size as both the least and the most
   # (WM_NORMAL_HINTS) and asks for Maximized only after Load, which a window manager may refuse
   # to a form with no maximize box: as Windows does, the main window is made the screen's size
-  # once it shows. montaPaineisPrincipais sizes the panels to the screen, so nothing grows twice.
+  # once it shows, and kept so: Mono may size it again after that (seen with the first message
+  # closed at once). montaPaineisPrincipais sizes the panels to the screen, so nothing grows twice.
   # Liberation Sans stands in for Microsoft Sans Serif and Microsoft Tai Le, with Windows'
   # metrics (6x13), so that the forms keep their designed sizes.
   Xvfb :77 -screen 0 1024x768x24 > "$dados/xvfb.log" 2>&1 & pids+=($!)
@@ -66,7 +67,11 @@ if [ -z "${DISPLAY:-}" ]; then
 FIM
   openbox --config-file "$dados/openbox.xml" > "$dados/wm.log" 2>&1 & pids+=($!)
   (w=$(xdotool search --sync --onlyvisible --name '^PDV TOUCH PARA RESTAURANTES EVVIVO$' | head -1)
-   xprop -id "$w" -remove WM_NORMAL_HINTS && xdotool windowmove "$w" 0 0 windowsize "$w" 1024 768) & pids+=($!)
+   while g=$(xdotool getwindowgeometry --shell "$w" 2>/dev/null); do
+     [ "$(echo $g)" = "WINDOW=$w X=0 Y=0 WIDTH=1024 HEIGHT=768 SCREEN=0" ] ||
+       { xprop -id "$w" -remove WM_NORMAL_HINTS; xdotool windowmove "$w" 0 0 windowsize "$w" 1024 768; }
+     sleep 0.5
+   done) & pids+=($!)
   cat > "$dados/fonts.conf" <<'FIM'
 <?xml version="1.0"?><!DOCTYPE fontconfig SYSTEM "fonts.dtd">
 <fontconfig><include ignore_missing="yes">/etc/fonts/fonts.conf</include>
