@@ -24,6 +24,10 @@ Public Class frm_alert_exclamation
 
         'coloca o texto
         lblTTAlert.Text = _msg
+        ' Mono's AutoSize keeps the label one line high: it takes the size of the text wrapped at
+        ' MaximumSize's width, and a long message scrolls in the panel.
+        lblTTAlert.AutoSize = False
+        lblTTAlert.Size = lblTTAlert.GetPreferredSize(lblTTAlert.MaximumSize)
         lblTTAlert.BringToFront()
     End Sub
 

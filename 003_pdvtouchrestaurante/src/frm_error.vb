@@ -21,6 +21,11 @@ Public Class frm_error
         ' gives 358.
         lblTTErro.MaximumSize = New Size(panelMsg.ClientSize.Width - 20, 0)
         lblTTErro.Text = _msg
+        ' Mono's AutoSize keeps the label one line high: it takes the size of the text wrapped at
+        ' MaximumSize's width, and a long message scrolls in the panel.
+        lblTTErro.AutoSize = False
+        lblTTErro.Size = lblTTErro.GetPreferredSize(lblTTErro.MaximumSize)
+        panelMsg.AutoScroll = True
         lblTTErro.BringToFront()
 
 

@@ -18,6 +18,11 @@ Public Class frm_success
         ' example, a 375-pixel client area gives 355.
         lblTTSucesso.MaximumSize = New Size(panelMsg.ClientSize.Width - 20, 0)
         lblTTSucesso.Text = _msg
+        ' Mono's AutoSize keeps the label one line high: it takes the size of the text wrapped at
+        ' MaximumSize's width, and a long message scrolls in the panel.
+        lblTTSucesso.AutoSize = False
+        lblTTSucesso.Size = lblTTSucesso.GetPreferredSize(lblTTSucesso.MaximumSize)
+        panelMsg.AutoScroll = True
         lblTTSucesso.BringToFront()
     End Sub
 

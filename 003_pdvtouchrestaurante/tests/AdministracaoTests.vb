@@ -55,7 +55,7 @@ Public Class AdministracaoTests
     End Sub
 
     ' J15: the registers save, change and delete their rows and refuse an empty name; closing the
-    ' waiters' register refreshes the main screen's waiters.
+    ' waiters' register refreshes the main screen's waiters; a refusal's message reads whole.
     <Fact>
     Public Sub CadastrosGravamAlteramExcluemERecusamNomeVazio()
         Tela.configura(Sub(c) c.AtivaMovimento = "0")
@@ -191,6 +191,17 @@ Public Class AdministracaoTests
 
             Using f As New frm_cadastro_desconto_maximo
                 f.Show()
+                ' Both kinds at once are refused, the message whole, wrapped at its panel's width.
+                Tela.controle(Of TextBox)(f, "textValor").Text = "5"
+                Tela.controle(Of TextBox)(f, "textDescontoPercentual").Text = "15"
+                Dim inteira As Boolean
+                Tela.responde("frm_error", "btFechar", Sub(e)
+                                                          Dim rotulo = Tela.controle(Of Label)(e, "lblTTErro")
+                                                          inteira = rotulo.Height >= rotulo.GetPreferredSize(New Drawing.Size(rotulo.MaximumSize.Width, 0)).Height
+                                                      End Sub)
+                Passos.aperta(Tela.controle(Of Button)(f, "btOk"))
+                Assert.Contains("Informe apenas um tipo de desconto, valor ou percentual!", Tela.mensagens.Last)
+                Assert.True(inteira)
                 Tela.controle(Of TextBox)(f, "textValor").Text = "0"
                 Tela.controle(Of TextBox)(f, "textDescontoPercentual").Text = "15"
                 Assert.Contains("Alteração Efetuada com Sucesso!", aperta(f, "btOk"))
