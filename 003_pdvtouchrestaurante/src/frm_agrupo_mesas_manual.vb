@@ -44,7 +44,7 @@ Public Class frm_agrupo_mesas_manual
             Return
         End If
         confirma = False
-        Dim pergunta As New frm_confirm_padrao_geral("Unir as mesas/comandas " & String.Join(", ", numeros) & " e pagar?", "UNIR_MESAS_COMANDAS_MANUAL")
+        Dim pergunta As New frm_confirm_padrao_geral("Unir as mesas/comandas" & vbNewLine & String.Join(", ", numeros) & " e pagar?", "UNIR_MESAS_COMANDAS_MANUAL")
         pergunta.ShowDialog()
         If confirma AndAlso frm_pagar_multi_comandas.unePagaMesasComandas(numeros) Then Me.Close()
     End Sub
