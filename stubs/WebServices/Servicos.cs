@@ -5,6 +5,7 @@ using System.IO.Compression;
 using System.Text;
 using System.Text.Json;
 using System.Text.Json.Nodes;
+using System.Text.RegularExpressions;
 using System.Xml.Linq;
 
 namespace WebServicesStandIn
@@ -154,11 +155,17 @@ namespace WebServicesStandIn
             string pedido = p.S("strPagamento").Trim();
             if (org <= 0 || fil <= 0) return ErroOrg;
             if (pedido == "") return "ERRO: strPagamento vazio";
-            // The payments stored for that order leave the sales and go with the deletion record.
+            // The payments stored for that order leave the sales and go with the deletion record. A
+            // table's come as "MC<control>:<their local ids>" (they carry IdPedido 0), a delivery's
+            // as its number.
+            var mesa = Regex.Match(pedido, @"^MC(\d+):([\d,]+)$");
+            bool Removido(JsonNode f) => mesa.Success
+                ? Txt(f?["TipoPedido"]) == "MC" && Txt(f?["IdControle"]) == mesa.Groups[1].Value && mesa.Groups[2].Value.Split(',').Contains(Txt(f?["IdFinalizadoraLocal"]))
+                : Txt(f?["IdPedido"]) == pedido;
             string ff = Arquivo("finalizadoras", org, fil);
             var pagamentos = LeObj(ff);
             var removidos = new JsonArray();
-            foreach (var k in pagamentos.Where(kv => Txt(kv.Value?["IdPedido"]) == pedido).Select(kv => kv.Key).ToList())
+            foreach (var k in pagamentos.Where(kv => Removido(kv.Value)).Select(kv => kv.Key).ToList())
             { removidos.Add(pagamentos[k].DeepClone()); pagamentos.Remove(k); }
             if (removidos.Count > 0) Grava(ff, pagamentos);
             string fe = Arquivo("finalizadoras_excluidas", org, fil);
