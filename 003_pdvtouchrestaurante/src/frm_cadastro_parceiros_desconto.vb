@@ -71,6 +71,8 @@ Public Class frm_cadastro_parceiros_desconto
 
         gdvDescontos.AutoGenerateColumns = False
         gdvDescontos.DataSource = descontos
+        ' Laid out again, as Mono sizes the DisplayedCells and Fill columns before the rows show.
+        gdvDescontos.PerformLayout()
 
 
     End Sub

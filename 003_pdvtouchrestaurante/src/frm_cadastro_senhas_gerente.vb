@@ -30,6 +30,8 @@ Public Class frm_cadastro_senhas_gerente
         ' before DataSource.
         gdvGerentes.AutoGenerateColumns = False
         gdvGerentes.DataSource = colecaoGerentes
+        ' Laid out again, as Mono sizes the DisplayedCells and Fill columns before the rows show.
+        gdvGerentes.PerformLayout()
 
     End Sub
 

@@ -21,6 +21,9 @@ Public Class frm_disponibilidade_produto
         Dim lst2 As List(Of produtoPDVTouchRestaurante) = prodMundo.listaProdutos("", "", 0, 1, 0, 0, 0, 0, -1, 0, 0, 0)
         gdvProdutosAdicionais.AutoGenerateColumns = False
         gdvProdutosAdicionais.DataSource = lst2
+        ' Laid out again, as Mono sizes the DisplayedCells and Fill columns before the rows show.
+        gdvProdutosPrincipais.PerformLayout()
+        gdvProdutosAdicionais.PerformLayout()
 
     End Sub
 

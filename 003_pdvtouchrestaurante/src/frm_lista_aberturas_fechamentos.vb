@@ -13,6 +13,8 @@ Public Class frm_lista_aberturas_fechamentos
         ' Only the designer columns are shown, bound by DataPropertyName.
         gdvAberturasFechamentos.AutoGenerateColumns = False
         gdvAberturasFechamentos.DataSource = lstAbFec
+        ' Laid out again, as Mono sizes the DisplayedCells and Fill columns before the rows show.
+        gdvAberturasFechamentos.PerformLayout()
     End Sub
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
         Me.Close()

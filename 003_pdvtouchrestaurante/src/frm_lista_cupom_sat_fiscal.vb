@@ -101,6 +101,8 @@ Public Class frm_lista_cupom_sat_fiscal
             listaOrdenada = (From c In listaCFeSatFiscal Order By Date.Parse(c.DataCupom) Descending).ToList
 
             gdvCupons.DataSource = listaOrdenada
+            ' Laid out again, as Mono sizes the DisplayedCells and Fill columns before the rows show.
+            gdvCupons.PerformLayout()
             If listaCFeSatFiscal.Count = 0 Then
                 MsgBox("Sua busca não retornou registros!", MsgBoxStyle.Information)
             End If

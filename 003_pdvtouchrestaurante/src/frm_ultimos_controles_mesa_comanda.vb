@@ -25,6 +25,8 @@ Public Class frm_ultimos_controles_mesa_comanda
         gdvControles.AutoGenerateColumns = False
         ' Empty or non-numeric number text is sent as 0.
         gdvControles.DataSource = objMesaComandaMundo.listaMesasComandas(CInt(IIf(IsNumeric(textNumeroMC.Text), textNumeroMC.Text, 0)), "", dataDE, dataAte, 0, 0, "DESC", "")
+        ' Laid out again, as Mono sizes the DisplayedCells and Fill columns before the rows show.
+        gdvControles.PerformLayout()
 
     End Sub
 End Class

@@ -282,6 +282,7 @@ Public Class AdministracaoTests
             Tela.controle(Of TextBox)(f, "textValorDesconto").Text = "10"
             Assert.Contains("Código inserido", aperta(f, "btOkDesconto"))
             Assert.Single(New DescontoParceiro().listaDescontoParceiro(codigo.ToUpper))
+            Tela.mostraValoresInteiros(Tela.controle(Of DataGridView)(f, "gdvDescontos"))
         End Using
     End Sub
 

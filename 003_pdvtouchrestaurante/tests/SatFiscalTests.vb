@@ -116,6 +116,7 @@ Public Class SatFiscalTests
         Tela.controle(Of MonthCalendar)(f, "dataSelecao").SetDate(dia)
         Tela.controle(Of Button)(f, "btBuscar").PerformClick()
         Dim grade = Tela.controle(Of DataGridView)(f, "gdvCupons")
+        Tela.mostraValoresInteiros(grade)
         Dim linha = Passos.escolheLinha(grade, "Chave", chave)
         f.BeginInvoke(New MethodInvoker(Sub() Passos.dispara(grade, "CellClick", New DataGridViewCellEventArgs(6, linha))))
     End Sub

@@ -120,6 +120,14 @@ Public Module Tela
         metodo.Invoke(grade, {New DataGridViewCellEventArgs(coluna, linha)})
     End Sub
 
+    ''' <summary>The grid's columns sized to their cells (DisplayedCells) show the values of the rows in view whole.</summary>
+    Public Sub mostraValoresInteiros(grade As DataGridView)
+        Dim vistas = grade.Rows.Cast(Of DataGridViewRow).Skip(grade.FirstDisplayedScrollingRowIndex).Take(grade.DisplayedRowCount(False)).ToList
+        Assert.NotEmpty(vistas)
+        Assert.All(grade.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible And c.AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells),
+                   Sub(c) Assert.True(vistas.All(Function(r) r.Cells(c.Index).PreferredSize.Width <= c.Width), c.Name))
+    End Sub
+
     ''' <summary>A control of a form by its name.</summary>
     Public Function controle(Of T As Control)(f As Form, nome As String) As T
         Return CType(f.Controls.Find(nome, True)(0), T)
