@@ -76,6 +76,8 @@ Partial Public Class frm_principal
         ' A copy: Mono keeps the list's position, past its end once the last item is deleted.
         gdvItensAtivos.DataSource = itensPedidoDelivery.ToList
         gdvItensAtivos.Visible = True
+        ' Laid out again, as Mono sizes the DisplayedCells and Fill columns before the rows show.
+        gdvItensAtivos.PerformLayout()
         panelExibeNumeroMC.Visible = True
         totalizaDelivery()
     End Sub
