@@ -228,6 +228,9 @@ Partial Public Class frm_principal
                 lblTituloMC.Text = "CATEGORIAS"
                 TimerCarregaMesasComandasAbertasFechadas.Enabled = False
             End If
+            ' The window takes the screen's size first, as a maximized one has on Windows: the
+            ' panels below are laid out for it, and their anchors have nothing more to apply.
+            ClientSize = Screen.PrimaryScreen.Bounds.Size
             ' This runs after the branch above, because the panel layout depends on the same two
             ' settings.
             montaPaineisPrincipais()

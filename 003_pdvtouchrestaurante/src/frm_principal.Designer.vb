@@ -368,7 +368,7 @@ Partial Class frm_principal
         '
         'Excluir
         '
-        Me.Excluir.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.ColumnHeader
+        Me.Excluir.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
         Me.Excluir.DataPropertyName = "Item"
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle4.Padding = New System.Windows.Forms.Padding(2)
