@@ -395,6 +395,13 @@ Public Class pedidoDelivery
                 pedido.DataSaidaEntrega = IIf(Not IsNothing(readerPedido("data_saida_entrega")), readerPedido("data_saida_entrega").ToString, "")
                 pedido.DataChegadaEntrega = IIf(Not IsNothing(readerPedido("data_chegada_entrega")), readerPedido("data_chegada_entrega").ToString, "")
                 pedido.DataConcluido = IIf(Not IsNothing(readerPedido("data_concluido")), readerPedido("data_concluido").ToString, "")
+                ' The order's times, as the delivery list shows them on a click on its driver, and the
+                ' minutes from leaving with the driver to coming back (empty until it is back).
+                pedido.DescricaoHorariosEntrega = "PEDIDO: " & pedido.DataPedido & vbNewLine & "SAÍDA: " & pedido.DataSaidaEntrega & vbNewLine & "CHEGADA: " & pedido.DataChegadaEntrega
+                pedido.TimerEntrega = ""
+                If IsDate(pedido.DataSaidaEntrega) And IsDate(pedido.DataChegadaEntrega) Then
+                    pedido.TimerEntrega = DateDiff(DateInterval.Minute, CDate(pedido.DataSaidaEntrega), CDate(pedido.DataChegadaEntrega))
+                End If
                 pedido.DataEntregaProgramada = IIf(Not IsNothing(readerPedido("data_entrega_programada")), readerPedido("data_entrega_programada").ToString, "")
                 pedido.HoraEntregaProgramada = IIf(Not IsNothing(readerPedido("hora_entrega_programada")), readerPedido("hora_entrega_programada").ToString, "")
                 pedido.CodigoDescontoParceiro = readerPedido("codigo_parceiro_desconto").ToString
