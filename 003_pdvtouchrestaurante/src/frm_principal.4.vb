@@ -55,14 +55,23 @@ Partial Public Class frm_principal
             Dim pedido = p
             Dim bt As New Button With {.FlatStyle = FlatStyle.Flat, .Name = "delivery#" & p.IdPedido, .Text = "DL " & p.IdPedido & vbNewLine & p.NomeCliente,
                 .BackColor = Color.LightSkyBlue, .Size = New Size(largura, altura), .Location = New Point((i Mod colunas) * (largura + 3), (i \ colunas) * (altura + 3))}
-            AddHandler bt.Click, Sub() abreEdicaoDelivery(pedido)
+            AddHandler bt.Click, Sub() abreEdicaoDelivery(pedido.IdPedido)
             panelMesasComandasAbertasProdutos.Controls.Add(bt)
             i += 1
         Next
     End Sub
 
-    ''' <summary>An open order's items come to the screen for editing, as the delivery list's "Alterar" does.</summary>
-    Private Sub abreEdicaoDelivery(pedido As pedidoDelivery)
+    ''' <summary>
+    ''' An open order's items come to the screen for editing, as the delivery list's "Alterar" does:
+    ''' the order is read afresh, as it may have been paid or deleted since the overview was built.
+    ''' </summary>
+    Private Sub abreEdicaoDelivery(idPedido As Integer)
+        Dim pedido = New pedidoDelivery().listaPedidos(idPedido, 0, "", "", 0, "", "", 0, "", "", "", "", "", "", 0, 0, "").FirstOrDefault
+        If pedido Is Nothing OrElse pedido.StatusPedido <> 1 Then
+            Dim frm As New frm_alert_exclamation("Você pode alterar somente pedidos" + vbCrLf + "ABERTO!")
+            frm.ShowDialog()
+            Return
+        End If
         idPedidoDeliveryEditarEdicao = pedido.IdPedido
         carregEdicaoDelivery(pedido.IdPedido)
         taxaDelivery = pedido.ValorTaxaEntrega
