@@ -16,6 +16,9 @@ Public Class frm_lista_delivery_ativos
         ' Adicione qualquer inicialização após a chamada InitializeComponent().
         panelLegendaPAGO.BackColor = Color.Green
         panelLegendaNAOPAGO.BackColor = Color.Orange
+        ' Mono counts the hidden columns' widths among those it takes as shown, and scrolled the
+        ' grid sideways on a click on Entrega or Total: the hidden StatusPedido is shown last.
+        gdvPedidos.Columns("StatusPedido").DisplayIndex = gdvPedidos.Columns.Count - 1
         ' Filled in the constructor so the first bindPedidos on Load has a SelectedValue.
         bindStatusEntregaDelivery()
     End Sub
