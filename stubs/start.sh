@@ -53,9 +53,13 @@ if [ -z "${DISPLAY:-}" ]; then
   # and a window manager that stacks each dialog above the window that opened it, with no
   # decorations. Mono gives a form of fixed border its size as both the least and the most
   # (WM_NORMAL_HINTS) and asks for Maximized only after Load, which a window manager may refuse
-  # to a form with no maximize box: as Windows does, the main window is made the screen's size
-  # once it shows, and kept so: Mono may size it again after that (seen with the first message
-  # closed at once). montaPaineisPrincipais sizes the panels to the screen, so nothing grows twice.
+  # to a form with no maximize box: as Windows does, the main window is maximized once it shows
+  # (Mono's fixed size and its Motif hints, with no maximize box, taken off), and kept so: Mono may
+  # size it again after that (seen with the first message closed at once). Not maximized, a window
+  # with no decorations that fills the screen is a full-screen one to openbox, a layer above the
+  # program's other windows while it or one of its dialogs has the focus: a message that a dialog
+  # shows with no owner (frm_error.Show()) came under that dialog. montaPaineisPrincipais sizes
+  # the panels to the screen, so nothing grows twice.
   # Liberation Sans stands in for Microsoft Sans Serif and Microsoft Tai Le, with Windows'
   # metrics (6x13), so that the forms keep their designed sizes.
   Xvfb :77 -screen 0 1024x768x24 > "$dados/xvfb.log" 2>&1 & pids+=($!)
@@ -68,8 +72,8 @@ FIM
   openbox --config-file "$dados/openbox.xml" > "$dados/wm.log" 2>&1 & pids+=($!)
   (w=$(xdotool search --sync --onlyvisible --name '^PDV TOUCH PARA RESTAURANTES EVVIVO$' | head -1)
    while g=$(xdotool getwindowgeometry --shell "$w" 2>/dev/null); do
-     [ "$(echo $g)" = "WINDOW=$w X=0 Y=0 WIDTH=1024 HEIGHT=768 SCREEN=0" ] ||
-       { xprop -id "$w" -remove WM_NORMAL_HINTS; xdotool windowmove "$w" 0 0 windowsize "$w" 1024 768; }
+     [ "$(echo $g)" = "WINDOW=$w X=0 Y=0 WIDTH=1024 HEIGHT=768 SCREEN=0" ] && xprop -id "$w" _NET_WM_STATE | grep -q MAXIMIZED_HORZ ||
+       { xprop -id "$w" -remove WM_NORMAL_HINTS -remove _MOTIF_WM_HINTS; wmctrl -i -r "$w" -b add,maximized_vert,maximized_horz; }
      sleep 0.5
    done) & pids+=($!)
   cat > "$dados/fonts.conf" <<'FIM'
