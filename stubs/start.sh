@@ -71,8 +71,8 @@ if [ -z "${DISPLAY:-}" ]; then
 FIM
   openbox --config-file "$dados/openbox.xml" > "$dados/wm.log" 2>&1 & pids+=($!)
   (w=$(xdotool search --sync --onlyvisible --name '^PDV TOUCH PARA RESTAURANTES EVVIVO$' | head -1)
-   while g=$(xdotool getwindowgeometry --shell "$w" 2>/dev/null); do
-     [ "$(echo $g)" = "WINDOW=$w X=0 Y=0 WIDTH=1024 HEIGHT=768 SCREEN=0" ] && xprop -id "$w" _NET_WM_STATE | grep -q MAXIMIZED_HORZ ||
+   while s=$(xprop -id "$w" _NET_WM_STATE 2>/dev/null); do
+     [[ $s = *MAXIMIZED_HORZ* ]] ||
        { xprop -id "$w" -remove WM_NORMAL_HINTS -remove _MOTIF_WM_HINTS; wmctrl -i -r "$w" -b add,maximized_vert,maximized_horz; }
      sleep 0.5
    done) & pids+=($!)
