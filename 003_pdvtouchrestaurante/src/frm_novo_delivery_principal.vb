@@ -224,7 +224,7 @@ Public Class frm_novo_delivery_principal
 
             If qtdTelefone > 0 Then
                 Dim frm As New frm_error("Duplicidade, este telefone já está associado a um outro" & vbCrLf & "cliente dentro do sistema!")
-                frm.Show(Me)
+                frm.ShowDialog()
             Else
                 confirmaDelivery()
             End If
@@ -261,7 +261,7 @@ Public Class frm_novo_delivery_principal
                     Else
                         rt = False
                         Dim frm As New frm_error("Taxa de entrega inválida!")
-                        frm.Show(Me)
+                        frm.ShowDialog()
                         travaControlesEfetuaConfirmacao(1)
                     End If
                 End If
@@ -556,7 +556,7 @@ Public Class frm_novo_delivery_principal
                                 Me.Close()
                             Else
                                 Dim frm As New frm_error("Houve um erro ao inserir os itens do pedido, comunique o suporte urgente!" & vbCrLf & "Consulte o LOG")
-                                frm.Show(Me)
+                                frm.ShowDialog()
                             End If
                         Else
                             ' With an empty list nothing is reinserted after the delete above, and
@@ -580,19 +580,19 @@ Public Class frm_novo_delivery_principal
 
                     Else
                         Dim frm As New frm_error("Erro ao refazer os itens do pedido!")
-                        frm.Show(Me)
+                        frm.ShowDialog()
                     End If
                 Else
                     Dim frm As New frm_error("Houve um erro no registro do pedido!")
-                    frm.Show(Me)
+                    frm.ShowDialog()
                 End If
             Else
                 Dim frm As New frm_error("Cliente inválido!")
-                frm.Show(Me)
+                frm.ShowDialog()
             End If
         Else
             Dim frm As New frm_error("Houve um erro na confirmação do cliente!")
-            frm.Show(Me)
+            frm.ShowDialog()
         End If
     End Sub
 
