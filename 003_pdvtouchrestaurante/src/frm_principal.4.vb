@@ -11,6 +11,8 @@ Partial Public Class frm_principal
     ''' </summary>
     Private Sub btNovoDelivery_Click(sender As Object, e As EventArgs) Handles btNovoDelivery.Click
         If Not ativaDelivery Then
+            ' Starts from a clean screen: the number emptied takes the table's panels off (carregaMesaComanda).
+            textNumeroMesaComanda.Text = ""
             ativaDelivery = True
             idPedidoDeliveryEditarEdicao = 0
             taxaDelivery = 0
