@@ -57,9 +57,9 @@ if [ -z "${DISPLAY:-}" ]; then
   # (Mono's fixed size and its Motif hints, with no maximize box, taken off), and kept so: Mono may
   # size it again after that (seen with the first message closed at once). Not maximized, a window
   # with no decorations that fills the screen is a full-screen one to openbox, a layer above the
-  # program's other windows while it or one of its dialogs has the focus: a message that a dialog
-  # shows with no owner (frm_error.Show()) came under that dialog. montaPaineisPrincipais sizes
-  # the panels to the screen, so nothing grows twice.
+  # program's other windows while it or one of its dialogs has the focus: a window with no owner
+  # came under that dialog. montaPaineisPrincipais sizes the panels to the screen, so nothing
+  # grows twice.
   # Liberation Sans stands in for Microsoft Sans Serif and Microsoft Tai Le, with Windows'
   # metrics (6x13), so that the forms keep their designed sizes.
   Xvfb :77 -screen 0 1024x768x24 > "$dados/xvfb.log" 2>&1 & pids+=($!)
