@@ -36,6 +36,8 @@ Partial Public Class frm_principal
         itensPedidoDelivery = New List(Of pedidoItem)
         idPedidoDeliveryEditarEdicao = 0
         taxaDelivery = 0
+        ' A number typed in delivery mode goes with it, so that its table's button loads the table.
+        textNumeroMesaComanda.Text = ""
         ocultaPaineisItensTotaisMesa()
     End Sub
 
