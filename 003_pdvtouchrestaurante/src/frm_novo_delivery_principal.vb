@@ -206,8 +206,8 @@ Public Class frm_novo_delivery_principal
         Dim idCliente As Integer
         Dim qtdTelefone As Integer = 0
 
-        ' The F5 key calls confirmaDelivery directly, so this item check and the phone check below
-        ' run only for the button.
+        ' The F5 key presses this button, so the key goes through this item check and the phone
+        ' check below too.
         If itensPedidoAdd.Count > 0 Then
             objCliente = New cliente
 
@@ -930,7 +930,7 @@ Public Class frm_novo_delivery_principal
         End If
 
         If e.KeyCode = Keys.F5 Then
-            confirmaDelivery()
+            btConfirmar.PerformClick()
         End If
     End Sub
 
