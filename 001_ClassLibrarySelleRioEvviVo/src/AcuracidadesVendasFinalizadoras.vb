@@ -53,8 +53,7 @@ Public Class AcuracidadesVendasFinalizadoras
     End Function
 
     ''' <summary>
-    ''' Both lists hold one entry per id_controle. The loaders catch their own errors and return
-    ''' empty lists, so if the sales query fails, every payment is reported as having no sale. Any
+    ''' Both lists hold one entry per id_controle. The loaders pass their errors on to the caller. Any
     ''' error during the comparison returns an empty list.
     ''' </summary>
     Private Function acuraMesasComandasPrivate(dataDe As String, dataAte As String, idMovimento As Integer) As List(Of AcuracidadesVendasFinalizadoras)
@@ -69,9 +68,8 @@ Public Class AcuracidadesVendasFinalizadoras
                     Dim a As New AcuracidadesVendasFinalizadoras
                     a.Tipo = "MC"
                     a.Controle = m.ControleMC.ToString
-                    ' This uses the same filter as the test above, so it sums no rows and
-                    ' Diferenca is always 0 here.
-                    a.Diferenca = listaFinalizadoras.FindAll(Function(i) i.ControleMC = m.ControleMC And i.Tipo = m.Tipo).Sum(Function(i) i.ValorLiquidoPago)
+                    ' Nothing was paid for this control, so Diferenca is minus the sold amount.
+                    a.Diferenca = -m.ValorProdutos
                     a.Analise = "Não foi encontrado pago nas finalizadoras"
                     lista.Add(a)
                 End If
@@ -147,13 +145,11 @@ Public Class AcuracidadesVendasFinalizadoras
             dr = comm.ExecuteReader
             Do While dr.Read
                 Dim a As New AcuraVendas
-                ' A NULL sum fails conversion and empties the whole list.
+                ' A NULL sum fails conversion and the error is passed on to the caller.
                 a.ValorProdutos = dr("VALORPRODUTOS").ToString
                 a.ControleMC = dr("IDCONTROLE").ToString
                 lista.Add(a)
             Loop
-        Catch ex As Exception
-            lista.Clear()
         Finally
             conn.Close()
         End Try
@@ -209,8 +205,6 @@ Public Class AcuracidadesVendasFinalizadoras
                 a.ControleMC = dr("IDCONTROLE").ToString
                 lista.Add(a)
             Loop
-        Catch ex As Exception
-            lista.Clear()
         Finally
             conn.Close()
         End Try
