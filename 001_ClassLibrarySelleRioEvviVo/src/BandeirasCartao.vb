@@ -63,6 +63,7 @@ Public Class BandeirasCartao
         Catch ex As Exception
             ' Any failure gives an empty list, and no exception reaches the caller.
             listaBandeira.Clear()
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO LISTAR BANDEIRAS: " & ex.ToString)
         Finally
             conn.Close()
         End Try
