@@ -38,7 +38,9 @@ Partial Public Class CFeSatFiscal
         If temLOGOimpressao = True Then
             ' The logo is drawn at 113x70 starting at y 0. The header lines drawn beside it start
             ' at x 115 so they clear its width.
-            ev.Graphics.DrawImage(Image.FromFile(caminhoDB), 0, yPos, 113, 70)
+            Using imgLogo As Image = Image.FromFile(caminhoDB)
+                ev.Graphics.DrawImage(imgLogo, 0, yPos, 113, 70)
+            End Using
             yPos += 70
         End If
 
@@ -60,19 +62,25 @@ Partial Public Class CFeSatFiscal
                 stringFormat.LineAlignment = StringAlignment.Center
                 ' The QR code is drawn at 155x155, but the advance below uses the image file's own
                 ' pixel height. So the space after it follows the file, not the drawn size.
-                ev.Graphics.DrawImage(Image.FromFile(line), 60, yPos, 155, 155)
+                Using imgQRCode As Image = Image.FromFile(line)
+                    ev.Graphics.DrawImage(imgQRCode, 60, yPos, 155, 155)
+                End Using
                 '                                PosX  PosY  Tam X Tam Y
-                Dim oBitmap As Bitmap = New Bitmap(line)
-                yPos += oBitmap.Height
+                Using oBitmap As Bitmap = New Bitmap(line)
+                    yPos += oBitmap.Height
+                End Using
             ElseIf Not line.IndexOf("IMGBARRAS-") < 0 Then
                 line = line.Replace("IMGBARRAS-", "")
                 stringFormat.LineAlignment = StringAlignment.Center
-                ev.Graphics.DrawImage(Image.FromFile(line), leftMargin, yPos, 280, 40)
+                Using imgBarras As Image = Image.FromFile(line)
+                    ev.Graphics.DrawImage(imgBarras, leftMargin, yPos, 280, 40)
+                End Using
                 '                                PosX  PosY  Tam X Tam Y
-                Dim oBitmap As Bitmap = New Bitmap(line)
-                ' The barcode is drawn 40 high, but the advance is the file's pixel height minus
-                ' 30. For a 70-pixel image, yPos moves 40.
-                yPos += oBitmap.Height
+                Using oBitmap As Bitmap = New Bitmap(line)
+                    ' The barcode is drawn 40 high, but the advance is the file's pixel height minus
+                    ' 30. For a 70-pixel image, yPos moves 40.
+                    yPos += oBitmap.Height
+                End Using
                 yPos -= 30
             ElseIf Not line.IndexOf("RETANGULOCENTRALSEMNEGRITO-") < 0 Then
                 line = line.Replace("RETANGULOCENTRALSEMNEGRITO-", "")
@@ -369,14 +377,18 @@ Partial Public Class CFeSatFiscal
 
     End Function
 
+    Private Shared serializadorCuponsXml As XmlSerializer
+
     Private Function serializaCuponsParaIntegracaoPrivate(cf As List(Of CFeSatFiscal))
 
         Dim xmlString As String
         ' The root element is named CFeSatFiscal and wraps the list items.
-        Dim Xml As New XmlSerializer(GetType(List(Of CFeSatFiscal)), New XmlRootAttribute("CFeSatFiscal"))
+        If serializadorCuponsXml Is Nothing Then
+            serializadorCuponsXml = New XmlSerializer(GetType(List(Of CFeSatFiscal)), New XmlRootAttribute("CFeSatFiscal"))
+        End If
         Dim writer As New StringWriter()
 
-        Xml.Serialize(writer, cf)
+        serializadorCuponsXml.Serialize(writer, cf)
 
         xmlString = writer.ToString
 
@@ -414,6 +426,7 @@ Partial Public Class CFeSatFiscal
             Dim it As configSistemaPDVSelleRioEvviVo = New configSistemaPDVSelleRioEvviVo().listaConfiguracoesMC()
 
             retornoWS = cliRSWeb.incluiCupons(itemSAT.IdOrganizacao, itemSAT.IdFilial, it.UsuarioWS, it.SenhaWS, cpfsCnpjStr, CInt(itemSAT.NumeroCaixa), itemSAT.RetornoCompletoEnviaVenda)
+            cliRSWeb.Close()
             If IsNumeric(retornoWS) Then
                 'remove o cupom já sincronizado com o WS
                 If retornoWS > 0 Then
