@@ -162,6 +162,7 @@ Public Class DescontoParceiro
             End While
         Catch ex As Exception
             lista.Clear()
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO LISTAR CÓDIGOS DE DESCONTO: " & ex.ToString)
         Finally
             conn.Close()
         End Try
