@@ -5,7 +5,7 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Public Class DimepSAT
     <DllImport("kernel32", CharSet:=CharSet.Ansi, EntryPoint:="LoadLibraryA", ExactSpelling:=True, SetLastError:=True)>
-    Public Shared Function LoadLibrary(<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpLibFileName As String) As Long
+    Public Shared Function LoadLibrary(<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpLibFileName As String) As IntPtr
 
     End Function
 
