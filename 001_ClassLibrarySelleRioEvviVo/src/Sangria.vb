@@ -179,12 +179,10 @@ Public Class Sangria
             ' CONVERT style 103 reads the parameter as dd/mm/yyyy, so dataDe and dataAte must be
             ' written day first.
             sQuery += "AND Data >= CONVERT(datetime, @dataDe, 103) "
-            sQuery += "AND CONVERT(time,Data,108) >='" & FormatDateTime(dataDe, DateFormat.ShortTime) & "' "
         End If
         If dataAte <> "" Then
             sqlcmd.Parameters.AddWithValue("@dataAte", dataAte)
             sQuery += "AND Data <= CONVERT(datetime, @dataAte, 103) "
-            sQuery += "AND CONVERT(time,Data,108) <='" & FormatDateTime(dataAte, DateFormat.LongTime) & "' "
         End If
 
         Try

@@ -2,9 +2,8 @@ Imports ClassLibrarySelleRioEvviVo
 
 Public Class SangriaTests
 
-    ' The period's bounds are "dd/MM/yyyy HH:mm" (CONVERT style 103) and their times of day are
-    ' compared on their own with CONVERT(time, Data, 108) against 'HH:mm' / 'HH:mm:ss': a period
-    ' that starts yesterday two minutes later in the day leaves the withdrawal out.
+    ' The period's bounds are "dd/MM/yyyy HH:mm" (CONVERT style 103), each one moment: a period
+    ' that starts yesterday two minutes later in the day still holds the withdrawal.
     <Fact>
     Public Sub SangriaListadaPeloPeriodoEHorario()
         ConfiguracaoTeste.preparaBanco()
@@ -17,7 +16,7 @@ Public Class SangriaTests
         Assert.Equal(50.25, lida.Valor)
         Assert.Equal("TROCO", lida.Motivo)
         Assert.InRange(lida.Data, agora.AddMinutes(-1), agora.AddMinutes(1))
-        Assert.Empty(New Sangria().listaSangrias(abertura, agora.AddDays(-1).AddMinutes(2).ToString("dd/MM/yyyy HH:mm"), "", 0))
+        Assert.Equal(50.25, New Sangria().listaSangrias(abertura, agora.AddDays(-1).AddMinutes(2).ToString("dd/MM/yyyy HH:mm"), "", 0).Single().Valor)
     End Sub
 
 End Class
