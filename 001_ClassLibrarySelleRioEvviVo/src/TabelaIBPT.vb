@@ -14,6 +14,7 @@ Public Class TabelaIBPT
     Private _AliquotaEstadual As String
     Private _AliquotaImportado As String
     Private _AliquotaMunicipal As String
+    Private _transacao As SqlTransaction
 
     Public Sub New()
 
@@ -94,19 +95,20 @@ Public Class TabelaIBPT
     Private Function atualizaTabelaIBTPPrivate(listaIBTP As List(Of TabelaIBPT)) As Integer
 
         Dim qtRegistrosAfetados As Integer
-        ' The delete and the inserts run on separate opens with no transaction. If an insert
-        ' throws, rows inserted before it remain and the rest are absent.
-        If deletaTabelaIBTP() >= 0 Then
-
-            Try
-                ' One open connection serves all inserts, with a fresh command for each row so
-                ' parameters do not accumulate.
-                conn.Open()
+        ' The delete and the inserts share one open connection and one transaction. If an insert
+        ' throws, the transaction is rolled back and the previous rows remain.
+        Try
+            ' One open connection serves all inserts, with a fresh command for each row so
+            ' parameters do not accumulate.
+            conn.Open()
+            _transacao = conn.BeginTransaction()
+            If deletaTabelaIBTP() >= 0 Then
 
                 For Each tab As TabelaIBPT In listaIBTP
 
 
                     Dim sqlcmd As SqlCommand = conn.CreateCommand
+                    sqlcmd.Transaction = _transacao
 
                     sqlcmd.Parameters.AddWithValue("@ncm", tab.NCM)
 
@@ -148,12 +150,18 @@ Public Class TabelaIBPT
                     ' Overwritten on each row, so only the last insert's count is returned.
                     qtRegistrosAfetados = sqlcmd.ExecuteNonQuery()
                 Next
-            Catch ex As Exception
-                qtRegistrosAfetados = -1
-            Finally
-                conn.Close()
+                _transacao.Commit()
+            End If
+        Catch ex As Exception
+            qtRegistrosAfetados = -1
+            Try
+                If _transacao IsNot Nothing Then _transacao.Rollback()
+            Catch
             End Try
-        End If
+        Finally
+            _transacao = Nothing
+            conn.Close()
+        End Try
 
 
         Return qtRegistrosAfetados
@@ -173,13 +181,14 @@ Public Class TabelaIBPT
         strDeleta = "DELETE FROM TabelaIBPT"
 
         Try
-            conn.Open()
+            If _transacao Is Nothing Then conn.Open()
+            sqlcmd.Transaction = _transacao
             sqlcmd.CommandText = strDeleta
             qtRegistrosAfetados = sqlcmd.ExecuteNonQuery()
         Catch ex As Exception
             qtRegistrosAfetados = -1
         Finally
-            conn.Close()
+            If _transacao Is Nothing Then conn.Close()
         End Try
 
         Return qtRegistrosAfetados
