@@ -440,6 +440,7 @@ Partial Public Class CFeSatFiscal
                                                                xmlCancelamento, dataReader("AssinaturaQRCode").ToString(),
                                                                dataReader("NumeroCaixa").ToString(), dataReader("Retorno").ToString(),
                                                                dataReader("DataHoraTimeStamp").ToString())
+                WSCFE.Close()
                 ' Only a reply of exactly "1" counts as accepted. Any other reply leaves the row
                 ' in the table to be sent again on the next run.
                 If strRetornoCFECancelamento = "1" Then
