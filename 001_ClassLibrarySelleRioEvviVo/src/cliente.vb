@@ -557,7 +557,7 @@ Public Class cliente
     Private Function excluiClientePrivate(idCliente As Integer) As Integer
         Dim cmd2 As SqlClient.SqlCommand = conn.CreateCommand
         Dim identificador As Integer
-        Dim sqlquery As String = "UPDATE delivery_clientes SET status =0, data_exclusao =GETDATE() WHERE id_cliente =@idCliente"
+        Dim sqlquery As String = "UPDATE delivery_clientes SET status =0, data_exclusao =GETDATE() WHERE id_cliente_delivery =@idCliente"
         cmd2.Parameters.AddWithValue("@idCliente", idCliente)
 
         Try
