@@ -1571,14 +1571,14 @@ Public Class configSistemaPDVSelleRioEvviVo
 
         Else
 
-            retorno = Space(space1) + tagFormatacao + desc
+            retorno = Space(space1) + desc
 
         End If
 
         Dim spaces As Integer = tamanhoLengthMaximo - retorno.Length
 
         If spaces > 0 Then
-            retorno = retorno.PadRight(spaces)
+            retorno = retorno.PadRight(tamanhoLengthMaximo)
         End If
 
         ' Splitting on both CR and LF as separate characters leaves empty pieces between them, and
@@ -2231,7 +2231,7 @@ Public Class configSistemaPDVSelleRioEvviVo
 
         Catch ex As Exception
             gravaLogLocal("ERRO AO REALIZAR BACKUP" + vbNewLine + ex.ToString())
-            msg = "OK"
+            msg = "ERRO AO REALIZAR BACKUP" + vbNewLine + ex.Message
         End Try
 
         Return msg
@@ -2315,6 +2315,7 @@ Public Class configSistemaPDVSelleRioEvviVo
 
         cnpj = Regex.Replace(cnpj, "[^0-9]", "")
         If cnpj.Length <> 14 Then Return False
+        If cnpj = New String(cnpj(0), 14) Then Return False
 
         Dim v(0 To 13) As Integer
 
