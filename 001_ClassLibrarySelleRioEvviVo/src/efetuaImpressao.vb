@@ -90,16 +90,18 @@ Public Class efetuaImpressao
         ' Définir quelques informations correspondant aux imprimante
         ' le nombre de lignes par page
         linesPerPage = ev.MarginBounds.Height / printFont.GetHeight(ev.Graphics)
+        printFont.Dispose()
 
         ' On imprime tant qu'il y a des lignes du fichier à imprimer
         ' et tant que l'on ne dépasse pas la zone imprimable
 
         Dim retangulo As Rectangle
 
-        ' The page break counts lines, not height. linesPerPage comes from the 9 pt font, but
+        ' The page break counts lines and also stops once yPos reaches the margin height.
+        ' linesPerPage comes from the 9 pt font, but
         ' larger fonts, the logo and the extra gaps use more space. For example, a margin height
         ' of 1000 and a font height of 15 give 66.7, so up to 67 lines print per page.
-        While count < linesPerPage
+        While count < linesPerPage AndAlso yPos < ev.MarginBounds.Height
 
             line = streamToPrint.ReadLine()
             ' ReadLine returns Nothing at the end of the text, which ends this page and the whole
@@ -125,12 +127,13 @@ Public Class efetuaImpressao
 
                 If File.Exists(nomeimg) Then
 
-                    Dim img As Image = Image.FromFile(nomeimg)
+                    Using img As Image = Image.FromFile(nomeimg)
 
-                    ' Drawn at 300 by 165. yPos then moves 171, the image height plus a 6-unit
-                    ' gap.
-                    ev.Graphics.DrawImage(img, 2, yPos, 300, 165)
-                    yPos += 171
+                        ' Drawn at 300 by 165. yPos then moves 171, the image height plus a 6-unit
+                        ' gap.
+                        ev.Graphics.DrawImage(img, 2, yPos, 300, 165)
+                        yPos += 171
+                    End Using
 
                 End If
                 line = line.Replace("NOMEFANTASIATT-", "")
@@ -143,10 +146,11 @@ Public Class efetuaImpressao
                 formatoTexto.LineAlignment = StringAlignment.Near
                 formatoTexto.Alignment = StringAlignment.Center
 
-                Dim borderPen As New Pen(Color.Black)
-                Dim fontBrush As New SolidBrush(Color.Black)
+                Dim borderPen As Pen = Pens.Black
+                Dim fontBrush As Brush = Brushes.Black
 
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
+                formatoTexto.Dispose()
 
                 yPos += printFont.GetHeight(ev.Graphics)
                 mudoucor = True
@@ -156,7 +160,7 @@ Public Class efetuaImpressao
                 printFont = New Font("Courier New", 13, FontStyle.Bold)
                 ' A white border leaves no visible frame; the rectangle only bounds and centres
                 ' the text.
-                Dim borderPen As New Pen(Color.White)
+                Dim borderPen As Pen = Pens.White
                 retangulo = New Rectangle(New Point(0, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -168,7 +172,7 @@ Public Class efetuaImpressao
             ElseIf line.IndexOf("NUMEROCOMANDAAUTOMATICA-") >= 0 Then
                 line = line.Replace("NUMEROCOMANDAAUTOMATICA-", "")
                 printFont = New Font("Courier New", 13, FontStyle.Bold)
-                Dim borderPen As New Pen(Color.Black)
+                Dim borderPen As Pen = Pens.Black
                 retangulo = New Rectangle(New Point(2, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -180,7 +184,7 @@ Public Class efetuaImpressao
             ElseIf line.IndexOf("NUMERODELIVERY-") >= 0 Then
                 line = line.Replace("NUMERODELIVERY-", "")
                 printFont = New Font("Courier New", 13, FontStyle.Bold)
-                Dim borderPen As New Pen(Color.Black)
+                Dim borderPen As Pen = Pens.Black
                 retangulo = New Rectangle(New Point(2, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -193,7 +197,7 @@ Public Class efetuaImpressao
                 ' At 20 pt the text is taller than the 24-unit box; NoClip in the drawing step
                 ' lets it run past the box.
                 printFont = New Font("Courier New", 20, FontStyle.Bold)
-                Dim borderPen As New Pen(Color.Black)
+                Dim borderPen As Pen = Pens.Black
                 retangulo = New Rectangle(New Point(2, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -260,7 +264,7 @@ Public Class efetuaImpressao
             ElseIf line.IndexOf("ENTREGAPROGRAMADA-") >= 0 Then
                 line = line.Replace("ENTREGAPROGRAMADA-", "")
                 printFont = New Font("Courier New", 16, FontStyle.Bold)
-                Dim borderPen As New Pen(Color.White)
+                Dim borderPen As Pen = Pens.White
                 retangulo = New Rectangle(New Point(0, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -315,7 +319,7 @@ Public Class efetuaImpressao
                 'Rodar rectangle para fundo branco se o cliente que for *
 
                 retangulo = New Rectangle(New Point(20, yPos), New Size(280, 24))
-                Dim borderPen As New Pen(Color.White)
+                Dim borderPen As Pen = Pens.White
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
                 alignValue = "LEFT"
@@ -333,7 +337,7 @@ Public Class efetuaImpressao
                 ' box sits one line lower.
                 yPos += printFont.GetHeight(ev.Graphics)
 
-                Dim borderPen As New Pen(Color.Black)
+                Dim borderPen As Pen = Pens.Black
                 retangulo = New Rectangle(New Point(2, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -343,7 +347,7 @@ Public Class efetuaImpressao
 
                 yPos += printFont.GetHeight(ev.Graphics)
 
-                Dim borderPen As New Pen(Color.Black)
+                Dim borderPen As Pen = Pens.Black
                 retangulo = New Rectangle(New Point(2, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -360,7 +364,7 @@ Public Class efetuaImpressao
 
                 yPos += printFont.GetHeight(ev.Graphics)
 
-                Dim borderPen As New Pen(Color.Black)
+                Dim borderPen As Pen = Pens.Black
                 retangulo = New Rectangle(New Point(2, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -371,7 +375,7 @@ Public Class efetuaImpressao
 
                 yPos += printFont.GetHeight(ev.Graphics)
 
-                Dim borderPen As New Pen(Color.Black)
+                Dim borderPen As Pen = Pens.Black
                 retangulo = New Rectangle(New Point(2, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -382,7 +386,7 @@ Public Class efetuaImpressao
 
                 yPos += printFont.GetHeight(ev.Graphics)
 
-                Dim borderPen As New Pen(Color.Black)
+                Dim borderPen As Pen = Pens.Black
                 retangulo = New Rectangle(New Point(2, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -393,7 +397,7 @@ Public Class efetuaImpressao
 
                 yPos += printFont.GetHeight(ev.Graphics)
 
-                Dim borderPen As New Pen(Color.White)
+                Dim borderPen As Pen = Pens.White
                 retangulo = New Rectangle(New Point(2, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -404,7 +408,7 @@ Public Class efetuaImpressao
 
                 yPos += printFont.GetHeight(ev.Graphics)
 
-                Dim borderPen As New Pen(Color.Black)
+                Dim borderPen As Pen = Pens.Black
                 retangulo = New Rectangle(New Point(2, yPos), New Size(283, 24))
                 ev.Graphics.DrawRectangle(borderPen, retangulo)
                 mudoucor = True
@@ -441,27 +445,30 @@ Public Class efetuaImpressao
                     formatoTexto.Alignment = StringAlignment.Center
                 End If
 
-                Dim fontBrush As New SolidBrush(Color.Black)
+                Dim fontBrush As Brush = Brushes.Black
 
                 ev.Graphics.DrawString(line, printFont, fontBrush, retangulo, formatoTexto)
+                formatoTexto.Dispose()
             Else
                 Dim formatoTexto As New StringFormat()
                 ' Plain text is vertically centred on yPos, which already includes this line's
                 ' height.
                 formatoTexto.LineAlignment = StringAlignment.Center
                 ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin, yPos, formatoTexto)
+                formatoTexto.Dispose()
             End If
 
 
+            printFont.Dispose()
             count += 1
         End While
 
 
         ' If more lines exist, print another page.
-        If line IsNot Nothing Then
-            ' line is not Nothing only when the line budget ran out. The next call resumes reading
-            ' the same stream with yPos back at 0. If the text ends exactly at the budget, one
-            ' more page with no lines is still requested.
+        If line IsNot Nothing AndAlso streamToPrint.Peek() >= 0 Then
+            ' line is not Nothing only when the line budget or the page height ran out. The next
+            ' call resumes reading the same stream with yPos back at 0. Peek checks that text is
+            ' left, so no page without lines is requested.
             ev.HasMorePages = True
         Else
             ev.HasMorePages = False
