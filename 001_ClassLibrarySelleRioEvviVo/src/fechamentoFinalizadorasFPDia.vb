@@ -159,8 +159,8 @@ Public Class fechamentoFinalizadorasFPDia
     End Function
 
     ''' <summary>
-    ''' Sums valor_pago_finalizadora for one payment method. Any failure, including no matching
-    ''' rows, returns 0.
+    ''' Sums valor_pago_finalizadora for one payment method. No matching rows returns 0; a failed
+    ''' query throws.
     ''' </summary>
     Private Function somaFinalizadoraPrivate(ByVal dataDe As String, ByVal dataAte As String, ByVal nomeFinalizadora As String, idAberturaFechamento As Integer, idMovimento As Integer) As Decimal
         Dim cmd = conn.CreateCommand
@@ -180,15 +180,8 @@ Public Class fechamentoFinalizadorasFPDia
         If dataDe <> "" And dataAte <> "" Then
             cmd.Parameters.AddWithValue("@dataDe", dataDe)
             strSQL = strSQL & "AND data_pagamento >= CONVERT(datetime, @dataDe, 103) "
-            ' The time of day is checked separately from the date, so on every day in the
-            ' range only payments between the two clock times count. The start is cut to hours
-            ' and minutes (08:30:45 becomes 08:30), while the end keeps its seconds.
-            cmd.Parameters.AddWithValue("@horaDe", FormatDateTime(dataDe, DateFormat.ShortTime))
-            strSQL = strSQL & "AND CONVERT(time,data_pagamento,108) >=@horaDe "
             cmd.Parameters.AddWithValue("@dataAte", dataAte)
             strSQL = strSQL & "AND data_pagamento <= CONVERT(datetime, @dataAte, 103) "
-            cmd.Parameters.AddWithValue("@horaAte", FormatDateTime(dataAte, DateFormat.LongTime))
-            strSQL = strSQL & "AND CONVERT(time,data_pagamento,108) <=@horaAte "
         End If
 
         ' Zero or a negative id means no filter on the movement.
@@ -207,13 +200,11 @@ Public Class fechamentoFinalizadorasFPDia
             conn.Open()
 
             cmd.CommandText = strSQL
-            ' With no matching rows, SUM returns NULL. Assigning it to a Decimal throws, and
-            ' the Catch turns it into 0.
-            total = cmd.ExecuteScalar()
+            ' With no matching rows, SUM returns NULL, which is kept as 0.
+            Dim resultado = cmd.ExecuteScalar()
+            If resultado IsNot Nothing AndAlso Not IsDBNull(resultado) Then total = Convert.ToDecimal(resultado)
 
 
-        Catch ex As Exception
-            total = 0
         Finally
             ' The inherited connection is closed even when the query fails, so every call
             ' opens it afresh.
@@ -248,12 +239,8 @@ Public Class fechamentoFinalizadorasFPDia
         If dataDe <> "" And dataAte <> "" Then
             cmd.Parameters.AddWithValue("@dataDe", dataDe)
             strSQL = strSQL & "AND data_pagamento >= CONVERT(datetime, @dataDe, 103) "
-            cmd.Parameters.AddWithValue("@horaDe", FormatDateTime(dataDe, DateFormat.ShortTime))
-            strSQL = strSQL & "AND CONVERT(time,data_pagamento,108) >=@horaDe "
             cmd.Parameters.AddWithValue("@dataAte", dataAte)
             strSQL = strSQL & "AND data_pagamento <= CONVERT(datetime, @dataAte, 103) "
-            cmd.Parameters.AddWithValue("@horaAte", FormatDateTime(dataAte, DateFormat.LongTime))
-            strSQL = strSQL & "AND CONVERT(time,data_pagamento,108) <=@horaAte "
         End If
 
         If idMovimento > 0 Then
@@ -270,11 +257,9 @@ Public Class fechamentoFinalizadorasFPDia
             conn.Open()
 
             cmd.CommandText = strSQL
-            ' An empty result or a failed query yields 0 here as well, so an error reads as no
-            ' change given.
-            total = cmd.ExecuteScalar()
-        Catch ex As Exception
-            total = 0
+            ' An empty result yields 0 here as well; a failed query throws.
+            Dim resultado = cmd.ExecuteScalar()
+            If resultado IsNot Nothing AndAlso Not IsDBNull(resultado) Then total = Convert.ToDecimal(resultado)
         Finally
             conn.Close()
         End Try
