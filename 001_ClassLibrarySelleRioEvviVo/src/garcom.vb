@@ -90,6 +90,7 @@ Public Class garcom
             End While
 
         Catch ex As Exception
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("LISTA GARÇONS " & vbNewLine & ex.ToString)
             listaGarcom.Clear()
 
         Finally
