@@ -205,6 +205,7 @@ Public Class gerente
 
         Catch ex As Exception
             listaGerente.Clear()
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO LISTAR GERENTES: " & ex.ToString)
 
         Finally
 
