@@ -159,10 +159,12 @@ Public Class pedidoDelivery
 
             ' The year defaults to the current one. A later month takes the year of now plus the
             ' month gap, which stays the current year for any month up to 12. An earlier month
-            ' also keeps the current year.
+            ' takes the next year.
             If mes > Date.Now.Month Then
                 Dim qtdM = mes - Date.Now.Month
                 ano = Date.Now.AddMonths(qtdM).Year
+            ElseIf mes < Date.Now.Month Then
+                ano = Date.Now.AddYears(1).Year
             End If
             ' The date literal is year-month-day with no zero padding, plus the current time of
             ' day. For example, "05/03" becomes the current year, then "-3-5", then the short time
@@ -276,33 +278,22 @@ Public Class pedidoDelivery
             cmdPedidos.Parameters.AddWithValue("@statusConcluido", statusConcluido)
             sql += "AND status_concluido =@statusConcluido "
         End If
-        ' Date bounds are parsed as dd/MM/yyyy (style 103). The time of day is checked separately
-        ' against every day in the range, so a start of 18:00 also excludes a 10:00 order on any
-        ' later day. FormatDateTime runs before the Try and throws to the caller on a non-date
-        ' string.
+        ' Date bounds are parsed as dd/MM/yyyy (style 103), with their time of day.
         If Not dataDeEmissao = "" Then
             cmdPedidos.Parameters.AddWithValue("@dataDeEmissao", dataDeEmissao)
-            cmdPedidos.Parameters.AddWithValue("@horaDeEmissao", FormatDateTime(dataDeEmissao, DateFormat.ShortTime))
             sql += "AND tab1.data_pedido >= CONVERT(datetime, @dataDeEmissao, 103) "
-            sql += "AND CONVERT(time,tab1.data_pedido,108) >=@horaDeEmissao "
         End If
         If Not dataAteEmissao = "" Then
             cmdPedidos.Parameters.AddWithValue("@dataAteEmissao", dataAteEmissao)
-            cmdPedidos.Parameters.AddWithValue("@horaAteEmissao", FormatDateTime(dataAteEmissao, DateFormat.ShortTime))
             sql += "AND tab1.data_pedido <= CONVERT(datetime, @dataAteEmissao, 103) "
-            sql += "AND CONVERT(time,tab1.data_pedido,108) <=@horaAteEmissao "
         End If
         If Not dataPagamentoDe = "" Then
             cmdPedidos.Parameters.AddWithValue("@dataPagamentoDe", dataPagamentoDe)
-            cmdPedidos.Parameters.AddWithValue("@horaPagamentoDe", FormatDateTime(dataPagamentoDe, DateFormat.ShortTime))
             sql += "AND tab1.data_pagamento >= CONVERT(datetime, @dataPagamentoDe, 103) "
-            sql += "AND CONVERT(time,tab1.data_pagamento,108) >=@horaPagamentoDe "
         End If
         If Not dataPagamentoAte = "" Then
             cmdPedidos.Parameters.AddWithValue("@dataPagamentoAte", dataPagamentoAte)
-            cmdPedidos.Parameters.AddWithValue("@horaPagamentoAte", FormatDateTime(dataPagamentoAte, DateFormat.ShortTime))
             sql += "AND tab1.data_pagamento <= CONVERT(datetime, @dataPagamentoAte, 103) "
-            sql += "AND CONVERT(time,tab1.data_pagamento,108) <=@horaPagamentoAte "
         End If
         If idEntregador > 0 Then
             cmdPedidos.Parameters.AddWithValue("@idEntregador", idEntregador)
@@ -329,20 +320,15 @@ Public Class pedidoDelivery
             cmdPedidos.Parameters.AddWithValue("@dataAgendamento", dataAgendamento)
             sql += "AND tab1.data_entrega_programada =@dataAgendamento "
         End If
-        ' A dispatch bound matches on either the order date or the departure date. The date test
-        ' and the time test are each OR-ed, so they may be satisfied by different columns.
+        ' A dispatch bound matches on either the order date or the departure date.
         If Not dataSaidaEntregadorDe = "" Then
             cmdPedidos.Parameters.AddWithValue("@dataSaidaEntregadorDe", dataSaidaEntregadorDe)
-            cmdPedidos.Parameters.AddWithValue("@horaSaidaEntregadorDe", FormatDateTime(dataSaidaEntregadorDe, DateFormat.ShortTime))
             sql += "AND (tab1.data_pedido >= CONVERT(datetime, @dataSaidaEntregadorDe, 103) OR tab1.data_saida_entrega >= CONVERT(datetime, @dataSaidaEntregadorDe, 103)) "
-            sql += "AND (CONVERT(time,tab1.data_pedido,108) >=@horaSaidaEntregadorDe OR CONVERT(time,tab1.data_saida_entrega,108) >=@horaSaidaEntregadorDe) "
 
         End If
         If Not dataSaidaEntregadorAte = "" Then
             cmdPedidos.Parameters.AddWithValue("@dataSaidaEntregadorAte", dataSaidaEntregadorAte)
-            cmdPedidos.Parameters.AddWithValue("@horaSaidaEntregadorAte", FormatDateTime(dataSaidaEntregadorAte, DateFormat.ShortTime))
             sql += "AND (tab1.data_pedido <= CONVERT(datetime, @dataSaidaEntregadorAte, 103) OR tab1.data_saida_entrega <= CONVERT(datetime, @dataSaidaEntregadorAte, 103)) "
-            sql += "AND (CONVERT(time,tab1.data_pedido,108) <=@horaSaidaEntregadorAte OR CONVERT(time,tab1.data_saida_entrega,108) <=@horaSaidaEntregadorAte) "
 
         End If
         If idMovimento > 0 Then
@@ -428,6 +414,7 @@ Public Class pedidoDelivery
 
                 pedido.hub_delivery_numero = readerPedido("hub_delivery_numero").ToString
                 pedido.hub_delivery_order_id = readerPedido("hub_delivery_order_id").ToString
+                pedido.envia_pedido_status_final = readerPedido("envia_pedido_status_final").ToString
 
                 Select Case pedido.envia_pedido_status_final
                     Case "NOVO_PEDIDO"
@@ -881,8 +868,8 @@ Public Class pedidoDelivery
         Dim cmdVerificaEnviaPedido As SqlClient.SqlCommand = conn.CreateCommand
         cmdVerificaEnviaPedido.Parameters.AddWithValue("@referencia", referenciaIfood)
         Dim sql As String = "SELECT COUNT(*) FROM delivery_pedidos "
-        ' The argument is compared with envia_pedido_status_final, not with a reference column.
-        sql += "WHERE envia_pedido_status_final =@referencia"
+        ' The argument is compared with id_referencia_envia_pedido.
+        sql += "WHERE id_referencia_envia_pedido =@referencia"
         Dim result As Integer
         Try
             conn.Open()
@@ -1019,10 +1006,11 @@ Public Class pedidoDelivery
                                             ByVal idParceiroDesconto As Integer, _
                                             ByVal codigoDescontoParceiro As String) As Integer
         Dim result As Integer
+        Dim transacao As SqlClient.SqlTransaction = Nothing
 
-        ' Each finalizadora is inserted on its own open/close, and every row repeats the same
-        ' order totals (net total, fee, change, discount). Only valor_pago_finalizadora differs
-        ' between rows.
+        ' All finalizadoras are inserted in one transaction on one open connection, and every row
+        ' repeats the same order totals (net total, fee, change, discount). Only
+        ' valor_pago_finalizadora differs between rows.
         For Each finalizadora As finalizadorasPagamentoPedido In fim
 
             Dim cmdRegistraPagamentoDia As SqlClient.SqlCommand = conn.CreateCommand
@@ -1055,7 +1043,11 @@ Public Class pedidoDelivery
             sql += "(finalizadora_pagamento_nome, data_pagamento, taxa_entrega, id_pedido, id_cliente, valor_liquido_total_pago, troco, tp_pedido, valor_pago_finalizadora, id_cliente_fidelidade, id_abertura_operador, codigo_operador, pagamento_origem_fidelidade, id_registro_pagamento_finalidade_originou_este_pagamento, valor_desconto, status_integrado, id_bandeira, nome_bandeira, id_movimento, id_parceiro_desconto, codigo_parceiro_desconto) "
             sql += "values(@nome, GETDATE(), @taxaEntrega, @idPedido, @idCliente, @valorPagoLiquido, @troco, 'DL', @valorPagoFinalizadora, @idClienteFidelidade, @idFechamentoAbertura, @codigoOperador, @pagamentoConfirmaFidelidade, @idRegistroPagamentoDeuOrigemPagamentoFidelidade, @valorDesconto, 0, @idBanderiaCartao, @nomeBandeira, @idMovimento, @idParceiroDesconto, @codigoDescontoParceiro) SET @id = SCOPE_IDENTITY()"
             Try
-                conn.Open()
+                If transacao Is Nothing Then
+                    conn.Open()
+                    transacao = conn.BeginTransaction()
+                End If
+                cmdRegistraPagamentoDia.Transaction = transacao
                 cmdRegistraPagamentoDia.CommandText = sql
                 result = cmdRegistraPagamentoDia.ExecuteNonQuery
                 If Not IsDBNull(cmdRegistraPagamentoDia.Parameters("@id").Value) Then
@@ -1065,12 +1057,26 @@ Public Class pedidoDelivery
                 result = -1
                 configSistemaPDVSelleRioEvviVo.gravaLogLocal(e.ToString)
                 ' The loop stops at the first failed insert and returns -1. Rows inserted before
-                ' the failure stay in the table, because each insert is committed on its own.
+                ' the failure are rolled back with it.
+                If transacao IsNot Nothing Then
+                    Try
+                        transacao.Rollback()
+                    Catch ex As Exception
+                        configSistemaPDVSelleRioEvviVo.gravaLogLocal(ex.ToString)
+                    End Try
+                End If
                 Exit For
-            Finally
-                conn.Close()
             End Try
         Next
+        If transacao IsNot Nothing AndAlso result > 0 Then
+            Try
+                transacao.Commit()
+            Catch e As Exception
+                result = -1
+                configSistemaPDVSelleRioEvviVo.gravaLogLocal(e.ToString)
+            End Try
+        End If
+        conn.Close()
 
         ' After the loop, result holds the identity of the last inserted payment row. With an
         ' empty fim it stays 0, so the order is neither marked paid nor confirmed, and 0 is
