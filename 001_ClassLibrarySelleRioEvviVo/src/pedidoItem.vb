@@ -458,27 +458,21 @@ Public Class pedidoItem
         End If
         If dataDe <> "" Then
             cmd.Parameters.AddWithValue("@dataDe", dataDe)
-            ' The date part is read as dd/mm/yyyy (style 103). The time of day is then compared on
-            ' its own, so the start time applies to every day in the range.
+            ' The date is read as dd/mm/yyyy (style 103), with its time of day.
             sql += "AND tab2.data_pedido >=CONVERT(datetime,@dataDe,103) "
-            sql += "AND CONVERT(time,tab2.data_pedido,108) >='" & FormatDateTime(dataDe, DateFormat.ShortTime) & "' "
         End If
         If dataAte <> "" Then
             cmd.Parameters.AddWithValue("@dataAte", dataAte)
             sql += "AND tab2.data_pedido <=CONVERT(datetime,@dataAte,103) "
-            ' LongTime keeps the seconds of the upper bound, while the lower bound uses ShortTime.
-            sql += "AND CONVERT(time,tab2.data_pedido,108) <='" & FormatDateTime(dataAte, DateFormat.LongTime) & "' "
         End If
 
         If dataPagamentoDe <> "" Then
             cmd.Parameters.AddWithValue("@dataPagamentoDe", dataPagamentoDe)
             sql += "AND tab2.data_pagamento >=CONVERT(datetime,@dataPagamentoDe,103) "
-            sql += "AND CONVERT(time,tab2.data_pagamento,108) >='" & FormatDateTime(dataPagamentoDe, DateFormat.ShortTime) & "' "
         End If
         If dataPagamentoAte <> "" Then
             cmd.Parameters.AddWithValue("@dataPagamentoAte", dataPagamentoAte)
             sql += "AND tab2.data_pagamento <=CONVERT(datetime,@dataPagamentoAte,103) "
-            sql += "AND CONVERT(time,tab2.data_pagamento,108) <='" & FormatDateTime(dataPagamentoAte, DateFormat.ShortTime) & "' "
         End If
 
         If statusIntegrado > 0 Then
@@ -619,7 +613,7 @@ Public Class pedidoItem
         If agrupo Then
             sql += "SUM(tab1.qtd) as totalitem "
         Else
-            sql += "tab1.1 as totalitem "
+            sql += "tab1.qtd as totalitem "
         End If
 
         sql += "FROM delivery_pedidos_itens tab1 "
@@ -633,12 +627,10 @@ Public Class pedidoItem
         If dataDe <> "" Then
             cmd.Parameters.AddWithValue("@dataDe", dataDe)
             sql += "AND tab3.data_pedido >= CONVERT(datetime, @dataDe, 103) "
-            sql += "AND CONVERT(time,tab3.data_pedido,108) >='" & FormatDateTime(dataDe, DateFormat.ShortTime) & "' "
         End If
         If dataAte <> "" Then
             cmd.Parameters.AddWithValue("@dataAte", dataAte)
             sql += "AND tab3.data_pedido <= CONVERT(datetime, @dataAte, 103) "
-            sql += "AND CONVERT(time,tab3.data_pedido,108) <='" & FormatDateTime(dataAte, DateFormat.LongTime) & "' "
         End If
 
         If statusIN <> "" Then
@@ -749,12 +741,10 @@ Public Class pedidoItem
         If dataDe <> "" Then
             cmd.Parameters.AddWithValue("@dataDe", dataDe)
             sql += "AND tab1.data_exclusao >=CONVERT(datetime, @dataDe, 103) "
-            sql += "AND CONVERT(time,tab1.data_exclusao,108) >='" & FormatDateTime(dataDe, DateFormat.ShortTime) & "' "
         End If
         If dataAte <> "" Then
             cmd.Parameters.AddWithValue("@dataAte", dataAte)
             sql += "AND tab1.data_exclusao <=CONVERT(datetime, @dataAte, 103) "
-            sql += "AND CONVERT(time,tab1.data_exclusao,108) <='" & FormatDateTime(dataAte, DateFormat.LongTime) & "' "
         End If
 
         ' Only the value 1 turns on the not-yet-synchronized filter; any other value lists every
@@ -778,12 +768,13 @@ Public Class pedidoItem
             dr = cmd.ExecuteReader
             While dr.Read
                 Dim ped As New pedidoItem
-                ' Grouped rows fill EAN, name and price. Detail rows fill order, item, SKU,
+                ' Grouped rows fill EAN, name, price and quantity. Detail rows fill order, item, SKU,
                 ' quantity and deletion date. The remaining properties keep their defaults.
                 If agrupa Then
                     ped.EanProduto = dr.Item("ean").ToString
                     ped.NomeProduto = dr.Item("nome_produto").ToString
                     ped.PrecoProduto = dr.Item("preco").ToString
+                    ped.Qtd = dr.Item("totalitem").ToString
                 Else
                     ped.IdPedido = dr.Item("id_pedido").ToString
                     ped.Item = dr.Item("item").ToString
