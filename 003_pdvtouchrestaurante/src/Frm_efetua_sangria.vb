@@ -13,9 +13,9 @@ Public Class frm_efetua_sangria
             ' Only an opening status of 1 allows the withdrawal; any other value shows the
             ' closed-register alert instead.
             If frmP.statusAberturaCaixa = 1 Then
-                ' Both checks must pass: the reason must be non-empty and the amount numeric. Zero
-                ' or negative amounts also pass.
-                If textMotivo.Text <> "" And IsNumeric(textValor.Text) Then
+                ' All checks must pass: the reason must be non-empty and the amount numeric and
+                ' greater than zero.
+                If textMotivo.Text <> "" And IsNumeric(textValor.Text) AndAlso CDbl(textValor.Text) > 0 Then
 
                     Dim sangria As New Sangria
                     sangria.Valor = CDbl(textValor.Text)
