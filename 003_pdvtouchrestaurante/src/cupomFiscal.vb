@@ -156,19 +156,10 @@ Public Class cupomFiscal
         ' dates are listed.
         If dataDe <> "" And dataAte <> "" Then
             filtroDataHora = "AND data_emissao >= CONVERT(datetime, @dataDe, 103) "
-            ' Dates are read as dd/mm/yyyy (style 103), and the time of day is checked separately.
-            ' The time window therefore applies on every day in the range, not just at the two
-            ' ends.
-            filtroDataHora = filtroDataHora & "AND CONVERT(time,data_emissao,108) >=@horaDe "
+            ' Dates are read as dd/mm/yyyy (style 103), with their time of day.
             filtroDataHora = filtroDataHora & "AND data_emissao <= CONVERT(datetime, @dataAte, 103) "
-            filtroDataHora = filtroDataHora & "AND CONVERT(time,data_emissao,108) <=@horaAte "
             cmdSelect.Parameters.AddWithValue("@dataDe", dataDe)
-            ' These strings are parsed before the Try, so an unparsable date throws to the caller
-            ' without being logged. The start bound drops seconds (short time), while the end
-            ' bound keeps them (long time).
-            cmdSelect.Parameters.AddWithValue("@horaDe", FormatDateTime(dataDe, DateFormat.ShortTime))
             cmdSelect.Parameters.AddWithValue("@dataAte", dataAte)
-            cmdSelect.Parameters.AddWithValue("@horaAte", FormatDateTime(dataAte, DateFormat.LongTime))
             strSQLSelect = strSQLSelect & filtroDataHora
         End If
 
