@@ -76,9 +76,12 @@ Public Class frm_cadastra_edita_bairros
                 Me.listaBairros(Me.dropCidades.SelectedValue)
 
             End If
+        Catch ex As Exception
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("Ao salvar bairros" + vbNewLine + ex.ToString)
+            result = 0
         Finally
-            ' Runs even when a write throws, but the exception still reaches the caller and no
-            ' message form is shown.
+            ' Runs even when a write throws; the exception is logged and the error message is shown
+            ' below.
             Me.PanelControles.Enabled = True
         End Try
 
