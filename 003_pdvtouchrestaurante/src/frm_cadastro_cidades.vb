@@ -51,15 +51,18 @@ Public Class frm_cadastro_cidades
 
                 Dim frmSucess As New frm_success("Registro efetuado com sucesso!")
                 frmSucess.ShowDialog()
+                frmSucess.Dispose()
             Else
                 Dim frmErro As New frm_error("Erro efetuar registro")
                 frmErro.ShowDialog()
+                frmErro.Dispose()
             End If
 
         Else
 
             Dim frmAlert As New frm_alert_exclamation("Informe o nome da cidade")
             frmAlert.ShowDialog()
+            frmAlert.Dispose()
 
         End If
 
