@@ -156,6 +156,8 @@ Public Class frm_cadastro_cliente
         ' Drops the record being edited, so its own numbers do not count as a duplicate. idCliente
         ' is 0 for a new customer.
         cliente.RemoveAll(Function(i) i.IdCliente = idCliente)
+        ' A customer matched by more than one number counts once.
+        cliente = cliente.GroupBy(Function(i) i.IdCliente).Select(Function(g) g.First()).ToList()
         If cliente.Count = 0 Then
             If textNome.Text = "" Then
                 returnConsulta = False
