@@ -18,7 +18,7 @@ Partial Public Class frm_config
         configuracoesMC.NomeFantasia = Trim(textNomeFantasia.Text.ToUpper())
         configuracoesMC.NomeTituloPrograma = Trim(textTituloSuperiorBarraSuperior.Text.ToUpper)
         ' The interval is typed in minutes and stored in milliseconds: 5 becomes 300000.
-        configuracoesMC.TempoSincronizacaoWS = IIf(IsNumeric(textTempoSincronizador.Text), (CDbl(textTempoSincronizador.Text) * 60000), 300000)
+        configuracoesMC.TempoSincronizacaoWS = If(IsNumeric(textTempoSincronizador.Text), (CDbl(textTempoSincronizador.Text) * 60000), 300000)
         ' The floor is three minutes. An entry of 2 (120000), 0 or a negative value is raised to
         ' 180000.
         If configuracoesMC.TempoSincronizacaoWS < 180000 Then
