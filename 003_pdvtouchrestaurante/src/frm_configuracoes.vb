@@ -336,14 +336,16 @@ Partial Public Class frm_config
     End Sub
     Private Sub btnBaixarBackups_Click_1(sender As Object, e As EventArgs) Handles btnBaixarBackups.Click
 
+        Dim Client As ServiceReferenceIntegracaoBucket.IntegracaoBucketAWSSoapClient = Nothing
         Try
             Dim config As New configSistemaPDVSelleRioEvviVo
             config = config.listaConfiguracoesMC
             ' The name given must match an endpoint configuration in the application config file.
-            Dim Client As New ServiceReferenceIntegracaoBucket.IntegracaoBucketAWSSoapClient("IntegracaoBucketAWSSoap12")
+            Client = New ServiceReferenceIntegracaoBucket.IntegracaoBucketAWSSoapClient("IntegracaoBucketAWSSoap12")
             ' The backups are downloaded before the folder is chosen. If the user cancels, the
             ' downloaded bytes are discarded.
             Dim xmlBytes As Byte() = Client.BaixarBackups(config.IdOrganizacao, config.IdFilial)
+            Client.Close()
             Dim folderBrowserDialog = New System.Windows.Forms.FolderBrowserDialog()
             If folderBrowserDialog.ShowDialog() = DialogResult.OK Then
                 ' The file is always named backups.zip, and an existing file with that name in the
@@ -353,7 +355,8 @@ Partial Public Class frm_config
 
 
         Catch ex As Exception
-
+            If Client IsNot Nothing Then Client.Abort()
+            MsgBox("Erro ao baixar backups:" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
