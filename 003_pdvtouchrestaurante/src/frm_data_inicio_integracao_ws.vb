@@ -22,7 +22,15 @@ Public Class frm_data_inicio_integracao_ws
 
                     Dim ObjWSProdutos As New ServiceReferenceSelleRio.mister_chefSoapClient
 
-                    Dim retorno As String = ObjWSProdutos.excluiDadosSelleRioRefazEstoque(hostsDisponiveis.IdOrganizacao)
+                    Dim retorno As String = Nothing
+
+                    Try
+                        retorno = ObjWSProdutos.excluiDadosSelleRioRefazEstoque(hostsDisponiveis.IdOrganizacao)
+                        ObjWSProdutos.Close()
+                    Catch
+                        ObjWSProdutos.Abort()
+                        Throw
+                    End Try
 
                     ' Only the reply "1" counts as success; any other reply leaves the local reset
                     ' in place.
