@@ -55,7 +55,7 @@ Public Class frm_delivery_entregador
         dataInicio = FormatDateTime(DateTimePickerEmissaoDE.Value, DateFormat.ShortDate) & IIf(textHoraEMISSAODe.MaskCompleted, " " & textHoraEMISSAODe.Text, " 00:00:00")
         dataFim = FormatDateTime(DateTimePickerEmissaoATE.Value, DateFormat.ShortDate) & IIf(textHoraEMISSAOATE.MaskCompleted, " " & textHoraEMISSAOATE.Text, " 23:59:59")
 
-        Dim listaDelivery = New pedidoDelivery().listaPedidos(0, 0, dataInicio, dataFim, 0, "", "", dropEntregador.SelectedValue, "", "", "", "", "", "", 0, 0, "")
+        Dim listaDelivery = New pedidoDelivery().listaPedidos(0, 0, "", "", 0, "", "", dropEntregador.SelectedValue, "", "", "", "", dataInicio, dataFim, 0, 0, "")
 
         Dim strNomeFantasia As String = "NOMEFANTASIATT-" & config.NomeFantasia
         Dim stringRelatorioTermica = strNomeFantasia
