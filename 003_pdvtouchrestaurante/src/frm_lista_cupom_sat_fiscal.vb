@@ -59,6 +59,7 @@ Public Class frm_lista_cupom_sat_fiscal
                     If retornoCancelamento = "1" Then
                         Dim f As New frm_success("Cancelamento efetuado com sucesso")
                         f.ShowDialog()
+                        efetuaBusca()
                     Else
                         MsgBox(retornoCancelamento, MsgBoxStyle.Critical)
                     End If
@@ -70,6 +71,7 @@ Public Class frm_lista_cupom_sat_fiscal
         End If
     End Sub
     Private Sub efetuaBusca()
+        Dim objConsCFeSatFiscal As ServiceReferenceCFE.cfeSoapClient = Nothing
         Try
 
             ' The button and grid are disabled while the web service call runs. Finally re-enables
@@ -77,7 +79,7 @@ Public Class frm_lista_cupom_sat_fiscal
             btBuscar.Enabled = False
             gdvCupons.Enabled = False
 
-            Dim objConsCFeSatFiscal As New ServiceReferenceCFE.cfeSoapClient
+            objConsCFeSatFiscal = New ServiceReferenceCFE.cfeSoapClient
             Dim _configSisPDVMC As New configSistemaPDVSelleRioEvviVo
             _configSisPDVMC = _configSisPDVMC.listaConfiguracoesMC()
             ' MaxSelectionCount is 1, so both ends come from the same day, covering 00:00 to
@@ -86,6 +88,7 @@ Public Class frm_lista_cupom_sat_fiscal
             Dim DataFim As String = dataSelecao.SelectionRange.Start.ToString("dd/MM/yyyy")
 
             Dim dadosRet As String = objConsCFeSatFiscal.listaCFeSatFiscal(_configSisPDVMC.IdOrganizacao, _configSisPDVMC.IdFilial, dataInicio & " 00:00", DataFim & " 23:59")
+            objConsCFeSatFiscal.Close()
             Dim reader As New StringReader(dadosRet)
             ' The root name must match the element the service returns, or deserialization throws.
             Dim XmlSerialize As New XmlSerializer(GetType(Generic.List(Of CFeSatFiscal)), New XmlRootAttribute("RootCFeSatFiscal"))
@@ -110,6 +113,7 @@ Public Class frm_lista_cupom_sat_fiscal
             configSistemaPDVSelleRioEvviVo.gravaLogLocal(ex.ToString)
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
         Finally
+            If objConsCFeSatFiscal IsNot Nothing Then objConsCFeSatFiscal.Abort()
             gdvCupons.Enabled = True
             btBuscar.Enabled = True
         End Try
