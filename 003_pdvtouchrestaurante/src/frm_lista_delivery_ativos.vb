@@ -389,7 +389,7 @@ Public Class frm_lista_delivery_ativos
     ''' </summary>
     Private Sub gdvPedidos_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles gdvPedidos.CellContentClick
 
-        If e.ColumnIndex = 0 Then
+        If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
 
             If gdvPedidos.Rows(e.RowIndex).Cells("SELECIONAR").Value = True Then
                 gdvPedidos.Rows(e.RowIndex).Cells("SELECIONAR").Value = False
