@@ -44,15 +44,17 @@ Public Class frm_logos
                     Dim pathLogoSAT = System.AppDomain.CurrentDomain.BaseDirectory + "\LOGO\logo_cupom_sat.jpg"
                     ' Only ArgumentException is caught, which the Bitmap constructor throws for a
                     ' file that is not a readable image; other errors propagate.
-                    Dim bmp As Bitmap = New Bitmap(txl)
-                    bmp.Save(pathLogoSAT)
+                    Using bmp As Bitmap = New Bitmap(txl)
+                        bmp.Save(pathLogoSAT)
+                    End Using
 
                 ElseIf tipologo = "COMANDA" Then
 
                     'nome da logo de comanda
                     Dim pathLogo = System.AppDomain.CurrentDomain.BaseDirectory + "\LOGO\logo.jpg"
-                    Dim bmp As Bitmap = New Bitmap(txl)
-                    bmp.Save(pathLogo)
+                    Using bmp As Bitmap = New Bitmap(txl)
+                        bmp.Save(pathLogo)
+                    End Using
 
                 End If
 
@@ -74,6 +76,7 @@ Public Class frm_logos
         Dim pathLogoCmd = System.AppDomain.CurrentDomain.BaseDirectory + "\LOGO\logo.jpg"
 
         'carrega logo sat
+        Dim antigaSAT As Image = PictureBoxLOGOSAT.Image
         If File.Exists(pathLogoSat) Then
             Dim logoSAT As New Bitmap(pathLogoSat)
             ' Copying into a new bitmap lets the file-backed one be disposed, so the logo file is
@@ -87,8 +90,10 @@ Public Class frm_logos
             ' Clearing the preview when the file is absent keeps the boxes in step after removal.
             PictureBoxLOGOSAT.Image = Nothing
         End If
+        If antigaSAT IsNot Nothing Then antigaSAT.Dispose()
 
         'carrega logo comanda
+        Dim antigaCmd As Image = PictureBoxLOGOCOMANDAS.Image
         If File.Exists(pathLogoCmd) Then
             Dim logo As New Bitmap(pathLogoCmd)
             Dim bt As New Bitmap(logo)
@@ -99,6 +104,7 @@ Public Class frm_logos
         Else
             PictureBoxLOGOCOMANDAS.Image = Nothing
         End If
+        If antigaCmd IsNot Nothing Then antigaCmd.Dispose()
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
