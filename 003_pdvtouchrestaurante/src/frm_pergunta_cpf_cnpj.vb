@@ -118,6 +118,10 @@ Public Class frm_pergunta_cpf_cnpj
     Private Sub textCPFouCNPJ_TextChanged(sender As Object, e As EventArgs) Handles textCPFouCNPJ.TextChanged
         ' Strips the box to digits on every change, whether typed or from the keypad; the 11 and
         ' 14 length checks in efetuaSim depend on only digits being left.
-        textCPFouCNPJ.Text = ClassLibrarySelleRioEvviVo.configSistemaPDVSelleRioEvviVo.ExtractNumbers(textCPFouCNPJ.Text)
+        Dim somenteNumeros As String = ClassLibrarySelleRioEvviVo.configSistemaPDVSelleRioEvviVo.ExtractNumbers(textCPFouCNPJ.Text)
+        If textCPFouCNPJ.Text <> somenteNumeros Then
+            textCPFouCNPJ.Text = somenteNumeros
+            textCPFouCNPJ.SelectionStart = textCPFouCNPJ.Text.Length
+        End If
     End Sub
 End Class
