@@ -30,15 +30,16 @@ Public Class frm_pizza_seleciona_meio_meio
     Private Sub addItem()
         Dim i As Integer = 0
         Dim qtdZerado As Double = 0
-        For Each row As DataGridViewRow In gdvItens.Rows
+        atualizaColecao()
+        For Each row As DataRow In dataItens.Rows
             Dim qtd As String
             Dim codigoProduto As String
             Dim nomeProduto As String
             Dim codigoBarras As String
-            qtd = row.Cells("QtdProdutoMeioMeio").Value
-            codigoProduto = row.Cells("CodigoProdutoRetaguarda").Value
-            nomeProduto = row.Cells("NomeProduto").Value
-            codigoBarras = row.Cells("CodigoBarras").Value
+            qtd = row("QtdProdutoMeioMeio")
+            codigoProduto = row("CodigoProdutoRetaguarda")
+            nomeProduto = row("NomeProduto")
+            codigoBarras = row("CodigoBarras")
 
             If IsNumeric(qtd) Then
                 If CDbl(qtd) > 0 Then
@@ -87,9 +88,10 @@ Public Class frm_pizza_seleciona_meio_meio
     End Sub
     Private Sub somaPedacos()
         Dim qtd As String = 0
-        For Each row As DataGridViewRow In gdvItens.Rows
-            If IsNumeric(row.Cells("QtdProdutoMeioMeio").Value) Then
-                qtd += Convert.ToInt32(row.Cells("QtdProdutoMeioMeio").Value)
+        atualizaColecao()
+        For Each row As DataRow In dataItens.Rows
+            If IsNumeric(row("QtdProdutoMeioMeio")) Then
+                qtd += CDbl(row("QtdProdutoMeioMeio"))
             End If
 
         Next
@@ -201,6 +203,7 @@ Public Class frm_pizza_seleciona_meio_meio
 
         ElseIf e.KeyCode = Keys.F5 Then
 
+            gdvItens.EndEdit()
             addItem()
 
         End If
