@@ -364,7 +364,10 @@ Partial Public Class frm_principal
                 ' the item just selected.
                 carregaProdutoParaADD(codigoEAN)
                 frm.ShowDialog()
+            Else
+                carregaProdutoParaADD(codigoEAN)
             End If
+            frm.Dispose()
         Else
             carregaProdutoParaADD(codigoEAN)
         End If
