@@ -10,8 +10,8 @@ Public Class frm_retorno_consulta_sat
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.gdvRetornoSAT.DataSource = dados
         Me.gdvRetornoSAT.AutoGenerateColumns = False
+        Me.gdvRetornoSAT.DataSource = dados
 
     End Sub
 
