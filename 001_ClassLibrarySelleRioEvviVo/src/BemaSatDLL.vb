@@ -2,7 +2,7 @@ Imports System.Runtime.InteropServices
 
 Public Class BemaSatDLL
     ' using windows dll
-    Declare Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As Long
+    Declare Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As IntPtr
 
     ''' <summary>
     ''' The path begins with a backslash, so Windows resolves it from the root of the current drive,

@@ -5,7 +5,7 @@ Imports System.Runtime.InteropServices
 ''' module named dllsat.dll is already loaded in the process, that one is used.
 ''' </summary>
 Public Class ElginSAT
-    Public Declare Ansi Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As Long
+    Public Declare Ansi Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As IntPtr
 
     <DllImportAttribute("dllsat.dll", SetLastError:=False, ExactSpelling:=False)> Public Overloads Shared Function EnviarDadosVenda(ByVal numeroSessao As Integer, <MarshalAs(UnmanagedType.LPStr)> ByVal codigoDeAtivacao As String, <MarshalAs(UnmanagedType.LPStr)> ByVal dadosVenda As String) As IntPtr
     End Function

@@ -3,7 +3,7 @@ Imports System.Runtime.InteropServices
 Public Class GertecSAT
     'provavelmente chamadas de funções da DLL
     Public Declare Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (
-   ByVal lpLibFileName As String) As Long
+   ByVal lpLibFileName As String) As IntPtr
 
     <DllImport("\DLL_IMPRESSORAS_FISCAIS\SAT_GERTEC\GERSAT.dll")>
     Public Shared Function EnviarDadosVenda(ByVal numeroSessao As Integer, <MarshalAs(UnmanagedType.LPStr)> ByVal codigoDeAtivacao As String, <MarshalAs(UnmanagedType.LPStr)> ByVal dadosVenda As String) As IntPtr

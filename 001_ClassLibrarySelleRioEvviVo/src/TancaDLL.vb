@@ -5,7 +5,7 @@ Imports System.Runtime.InteropServices
 ''' LoadLibrary. Strings go out as ANSI, and results come back as raw IntPtr.
 ''' </summary>
 Public Class TancaDLL
-    Public Declare Ansi Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As Long
+    Public Declare Ansi Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As IntPtr
 
     <DllImportAttribute("\DLL_IMPRESSORAS_FISCAIS\SAT_TANCA\SAT.dll", SetLastError:=False, ExactSpelling:=False)> Public Overloads Shared Function EnviarDadosVenda(ByVal numeroSessao As Integer, <MarshalAs(UnmanagedType.LPStr)> ByVal codigoDeAtivacao As String, <MarshalAs(UnmanagedType.LPStr)> ByVal dadosVenda As String) As IntPtr
     End Function
