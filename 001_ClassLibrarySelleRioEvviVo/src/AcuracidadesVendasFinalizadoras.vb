@@ -108,9 +108,8 @@ Public Class AcuracidadesVendasFinalizadoras
     End Function
     ''' <summary>
     ''' Returns one AcuraVendas per id_controle, skipping status 3. Dates are read as dd/mm/yyyy
-    ''' (style 103) in SQL and are also parsed by FormatDateTime under the current culture, so both
-    ''' must agree on the day and month order. An empty date or an idMovimento of 0 or less drops
-    ''' that filter.
+    ''' (style 103) in SQL, with their time of day. An empty date or an idMovimento of 0 or less
+    ''' drops that filter.
     ''' </summary>
     Private Function listaMesasComandas(dataDe As String, dataAte As String, idMovimento As Integer)
         Dim comm As SqlClient.SqlCommand = conn.CreateCommand
@@ -122,17 +121,11 @@ Public Class AcuracidadesVendasFinalizadoras
         SQL += "FROM mister_pedidos_mesas_comandas WHERE status <>3 "
         If dataDe <> "" Then
             comm.Parameters.AddWithValue("@dataDe", dataDe)
-            ' The time check applies to every day in the range. With 18:00 to 23:30, only orders
-            ' between those times on each day count, and an end time earlier than the start time
-            ' matches nothing. ShortTime drops the seconds of the start; LongTime keeps them for
-            ' the end.
             SQL += "AND data_pedido >=CONVERT(datetime,@dataDe,103) "
-            SQL += "AND CONVERT(time,data_pedido,108) >='" & FormatDateTime(dataDe, DateFormat.ShortTime) & "' "
         End If
         If dataAte <> "" Then
             comm.Parameters.AddWithValue("@dataAte", dataAte)
             SQL += "AND data_pedido <=CONVERT(datetime,@dataAte,103) "
-            SQL += "AND CONVERT(time,data_pedido,108) <='" & FormatDateTime(dataAte, DateFormat.LongTime) & "' "
         End If
         If idMovimento > 0 Then
             comm.Parameters.AddWithValue("@idMovimento", idMovimento)
@@ -182,12 +175,10 @@ Public Class AcuracidadesVendasFinalizadoras
         If dataDe <> "" Then
             comm.Parameters.AddWithValue("@dataDe", dataDe)
             SQL += "AND data_pagamento >=CONVERT(datetime,@dataDe,103) "
-            SQL += "AND CONVERT(time,data_pagamento,108) >='" & FormatDateTime(dataDe, DateFormat.ShortTime) & "' "
         End If
         If dataAte <> "" Then
             comm.Parameters.AddWithValue("@dataAte", dataAte)
             SQL += "AND data_pagamento <=CONVERT(datetime,@dataAte,103) "
-            SQL += "AND CONVERT(time,data_pagamento,108) <='" & FormatDateTime(dataAte, DateFormat.LongTime) & "' "
         End If
         If idMovimento > 0 Then
             comm.Parameters.AddWithValue("@idMovimento", idMovimento)

@@ -168,12 +168,10 @@ Public Class Adicionais
         If dataDe <> "" Then
             comm.Parameters.AddWithValue("@dataDe", dataDe)
             SQL += "AND tab1.data_cadastro >=CONVERT(datetime, @dataDe, 103) "
-            SQL += "AND CONVERT(time,tab1.data_cadastro,108) >='" & FormatDateTime(dataDe, DateFormat.ShortTime) & "' "
         End If
         If dataAte <> "" Then
             comm.Parameters.AddWithValue("@dataAte", dataAte)
             SQL += "AND tab1.data_cadastro <=CONVERT(datetime, @dataAte, 103) "
-            SQL += "AND CONVERT(time,tab1.data_cadastro,108) <='" & FormatDateTime(dataAte, DateFormat.LongTime) & "' "
         End If
         If tipo <> "" Then
             comm.Parameters.AddWithValue("@tipo", tipo)

@@ -155,20 +155,15 @@ Public Class vendaItem
         sql += "delivery_pedidos_itens tab1 "
         sql += "INNER JOIN delivery_pedidos deliverypedido "
         sql += "ON tab1.id_pedido_delivery = deliverypedido.id_pedido_delivery WHERE deliverypedido.status_pedido IN(" + statusParametros + ") "
-        ' These parameters serve both halves of the union. dataDe must parse in the current
-        ' culture and as SQL style 103 (dd/mm/yyyy). Date and time of day are tested apart: 18:00
-        ' to 23:00 over three days keeps only 18:00-23:00 orders on each day.
+        ' These parameters serve both halves of the union. dataDe is read as SQL style 103
+        ' (dd/mm/yyyy), with its time of day.
         If dataDe <> "" Then
             cmd.Parameters.AddWithValue("@dataDe", dataDe)
-            cmd.Parameters.AddWithValue("@horaDe", FormatDateTime(dataDe, DateFormat.ShortTime))
             sql += "AND deliverypedido.data_pedido >=CONVERT(datetime, @dataDe, 103) "
-            sql += "AND CONVERT(time,deliverypedido.data_pedido,108) >=@horaDe "
         End If
         If dataAte <> "" Then
             cmd.Parameters.AddWithValue("@dataAte", dataAte)
-            cmd.Parameters.AddWithValue("@horaAte", FormatDateTime(dataAte, DateFormat.LongTime))
             sql += "AND deliverypedido.data_pedido <=CONVERT(datetime, @dataAte, 103) "
-            sql += "AND CONVERT(time,deliverypedido.data_pedido,108) <=@horaAte "
         End If
         If idMovimento > 0 Then
             sql += "AND deliverypedido.id_movimento =@idMovimento "
@@ -182,11 +177,9 @@ Public Class vendaItem
         sql += "WHERE tab2.status IN(" + statusParametros + ") "
         If dataDe <> "" Then
             sql += "AND tab2.data_pedido >= CONVERT(datetime, @dataDe, 103) "
-            sql += "AND CONVERT(time,tab2.data_pedido,108) >=@horaDe "
         End If
         If dataAte <> "" Then
             sql += "AND tab2.data_pedido <=CONVERT(datetime, @dataAte, 103) "
-            sql += "AND CONVERT(time,tab2.data_pedido,108) <=@horaAte "
         End If
         If idMovimento > 0 Then
             sql += "AND tab2.id_movimento =@idMovimento "
