@@ -267,6 +267,7 @@ Public Class OperadorCaixa
         Try
             Dim ws As New ServiceReferenceOperadores.operadoresSoapClient
             operadores = JsonConvert.DeserializeObject(Of List(Of OperadorCaixa))(ws.listaOperadores(cfg.IdOrganizacao, cfg.IdFilial, cfg.UsuarioWS, cfg.SenhaWS).ToString)
+            ws.Close()
             conn.Open()
             For Each op In operadores
                 cmd.Parameters.Clear()
@@ -325,6 +326,7 @@ Public Class OperadorCaixa
                 enviados += marcaIntegrado("UPDATE mister_sangrias SET status_integrado =1 WHERE IdSangria =@id", sg.IdSangria)
             End If
         Next
+        ws.Close()
         Return "OK#" & enviados
     End Function
 

@@ -260,6 +260,7 @@ Public Class TabelaIBPT
         Try
             Dim ws As New ServiceReferenceProdutos.produtosSoapClient
             Dim lista = JsonConvert.DeserializeObject(Of List(Of TabelaIBPT))(ws.listaNCMTabelaIBPT(cfg.IdOrganizacao, cfg.UsuarioWS, cfg.SenhaWS))
+            ws.Close()
             For Each t In lista
                 ' The rates are written into the SQL as text in the current culture, as the code
                 ' has always read them (e.g. '4,20').

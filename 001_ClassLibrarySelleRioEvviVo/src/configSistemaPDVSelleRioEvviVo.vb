@@ -2222,6 +2222,7 @@ Public Class configSistemaPDVSelleRioEvviVo
                 ' throws.
                 Dim svcBucket As New ServiceReferenceIntegracaoBucket.IntegracaoBucketAWSSoapClient("IntegracaoBucketAWSSoap")
                 svcBucket.SalvarBKSelleRio(cfg.IdOrganizacao, cfg.IdFilial, nomeArquivo, stringArquivoBackupBase64)
+                svcBucket.Close()
 
                 IO.File.Delete(retArrBk(0))
 

@@ -1342,6 +1342,7 @@ Public Class integracaoWS
                     If confWS.IdOrganizacao > 0 And confWS.IdFilial > 0 Then
 
                         RetornoWS = mc.integraVendaSelleRioItensDelivery(confWS.IdOrganizacao, confWS.IdFilial, confWS.UsuarioWS, confWS.SenhaWS, strJsonProdutos)
+                        mc.Close()
 
                         If Mid(RetornoWS, 1, 2) = "OK" Then
 
@@ -1486,6 +1487,7 @@ Public Class integracaoWS
                 If confWS.IdOrganizacao > 0 And confWS.IdFilial > 0 Then
 
                     RetornoWS = mc.integraFinalizadorasCHEFItens(confWS.IdOrganizacao, confWS.IdFilial, confWS.UsuarioWS, confWS.SenhaWS, strJson)
+                    mc.Close()
 
                     If Mid(RetornoWS, 1, 2) = "OK" Then
                         If Mid(RetornoWS, 1, 2) = "OK" Then
@@ -1577,6 +1579,7 @@ Public Class integracaoWS
                     retorno = "ERRO NA INTEGRAÇÃO, VER LOG"
                 End If
             Next
+            web.Close()
         End If
 
         Return retorno
@@ -1627,6 +1630,7 @@ Public Class integracaoWS
                 End If
 
             Next
+            mc.Close()
 
         End If
 

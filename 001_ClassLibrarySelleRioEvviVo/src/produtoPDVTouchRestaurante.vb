@@ -242,6 +242,7 @@ Public Class produtoPDVTouchRestaurante
             Dim ws As New ServiceReferenceProdutos.produtosSoapClient
             produtos = JsonConvert.DeserializeObject(Of List(Of produtoPDVTouchRestaurante))(ws.listaProdtoPdvRestauranteTouch(cfg.IdOrganizacao, cfg.IdFilial, cfg.UsuarioWS, cfg.SenhaWS, cfg.NumeroCaixa.ToString, "0", 0, 0, 0))
             departamentos = JsonConvert.DeserializeObject(Of List(Of Departamento))(ws.listaDepartamentos(cfg.IdOrganizacao, cfg.IdFilial, cfg.UsuarioWS, cfg.SenhaWS))
+            ws.Close()
         Catch ex As Exception
             configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO BAIXAR PRODUTOS DO WEB SERVICE: " & ex.ToString)
             Return -1
@@ -326,6 +327,7 @@ Public Class produtoPDVTouchRestaurante
             Next
             conn.Close()
             If aplicados.Count > 0 Then ws.atualizaRetornoIntegracaoEstoque(cfg.IdOrganizacao, cfg.IdFilial, JsonConvert.SerializeObject(aplicados), cfg.UsuarioWS, cfg.SenhaWS)
+            ws.Close()
         Catch ex As Exception
             configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO INTEGRAR ESTOQUE: " & ex.ToString)
             Return -1
