@@ -317,6 +317,19 @@ Public Class AdministracaoTests
             Dim pagina = Impressao.impresso(inicio, "Entregador: " & nome)
             Assert.Contains("Nº " & idPedido & " Cliente: " & nome, pagina)
             Assert.Contains("Total em Taxas R$ 6,50", pagina)
+
+            ' From yesterday at 23:00: an order of yesterday at 22:00 that went out with the
+            ' driver today is listed with today's, on the screen and on the printed report.
+            Dim idOntem = ped.insereEditaPedido(ped, 1, 1, 0, Nothing, 1, 0, 0, "")
+            Assert.Equal(1, New pedidoDelivery().atualizaEntregadorDelivery(idOntem, idEntregador))
+            DeliveryTests.executa("UPDATE delivery_pedidos SET data_pedido = @p0 WHERE id_pedido_delivery = @p1", Date.Today.AddDays(-1).AddHours(22), idOntem)
+            Tela.controle(Of DateTimePicker)(f, "DateTimePickerEmissaoDE").Value = Date.Today.AddDays(-1)
+            Tela.controle(Of MaskedTextBox)(f, "textHoraEMISSAODe").Text = "23:00"
+            Passos.aperta(Tela.controle(Of Button)(f, "btGeraRelatorio"))
+            Assert.Equal({idPedido, idOntem}, Tela.controle(Of ReportViewer)(f, "reportDeliveryEntregador").Linhas.Select(Function(l) CInt(l(0))).OrderBy(Function(n) n))
+            inicio = Date.Now
+            Passos.aperta(Tela.controle(Of Button)(f, "btImprimirTermica"))
+            Assert.Contains("Nº " & idPedido & " Cliente: " & nome, Impressao.impresso(inicio, "Nº " & idOntem & " Cliente: " & nome))
         End Using
     End Sub
 
