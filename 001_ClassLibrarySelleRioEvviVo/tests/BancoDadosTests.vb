@@ -2,7 +2,7 @@ Imports ClassLibrarySelleRioEvviVo
 
 Public Class BancoDadosTests
 
-    ' J3 at the library's level: the database is created, its tables created and updated, again
+    ' At the library's level, the database is created, its tables created and updated, again
     ' without harm, and the connection test passes; a server that isn't there is reported.
     <Fact>
     Public Sub CriaBancoETabelasETestaConexao()

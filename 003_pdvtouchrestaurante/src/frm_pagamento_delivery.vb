@@ -146,7 +146,7 @@ Public Class frm_pagamento_delivery
     End Sub
 
     ''' <summary>
-    ''' The CF-e SAT coupon of the paid order (J11), none without a SAT, for the CPF/CNPJ asked:
+    ''' The CF-e SAT coupon of the paid order, none without a SAT, for the CPF/CNPJ asked:
     ''' CFeSatFiscal's sale XML from the order's items, its fee and its payments (looked up by
     ''' IdPedido, tipo "DL"), the send to the SAT, gravaRetornoEnviaVenda and imprimeExtratoVenda.
     ''' The SAT's error is shown.

@@ -17,7 +17,7 @@ Public Class AdministracaoTests
         Return prefixo & " " & Date.Now.ToString("HHmmssfff")
     End Function
 
-    ' J3: a double click on the clock asks the system password; a wrong one is refused, the day's
+    ' A double click on the clock asks the system password; a wrong one is refused, the day's
     ' (ddMMyyyy and the organization) opens the settings, whose connection test passes against
     ' the database and whose SQL runner shows what the query returns.
     <Fact>
@@ -54,7 +54,7 @@ Public Class AdministracaoTests
         End Using
     End Sub
 
-    ' J15: the registers save, change and delete their rows and refuse an empty name; closing the
+    ' The registers save, change and delete their rows and refuse an empty name; closing the
     ' waiters' register refreshes the main screen's waiters; a refusal's message reads whole.
     <Fact>
     Public Sub CadastrosGravamAlteramExcluemERecusamNomeVazio()
@@ -211,7 +211,7 @@ Public Class AdministracaoTests
         Application.OpenForms.Cast(Of Form).Where(Function(f) f.Name = "frm_funcoes").ToList().ForEach(Sub(f) f.Close())
     End Sub
 
-    ' J18: REENVIAR VENDAS AO SERVIDOR, from the menu, with a date: "CONCLUIDO"; the dialog is
+    ' REENVIAR VENDAS AO SERVIDOR, from the menu, with a date: "CONCLUIDO"; the dialog is
     ' disposed when it closes, as under Mono its finalizer, laying out the message it owned after
     ' its fonts were gone, ended the program.
     <Fact>
@@ -286,7 +286,7 @@ Public Class AdministracaoTests
         End Using
     End Sub
 
-    ' J17: the customers' report lists the customers; the deliveries-by-driver report lists the
+    ' The customers' report lists the customers; the deliveries-by-driver report lists the
     ' driver's orders of the day, and its thermal version prints them.
     <Fact>
     Public Sub RelatoriosMostramLinhasEImprimemEntregas()
@@ -333,7 +333,7 @@ Public Class AdministracaoTests
         End Using
     End Sub
 
-    ' J19: "Baixar Backups" saves the backups kept at the web services as backups.zip in the
+    ' "Baixar Backups" saves the backups kept at the web services as backups.zip in the
     ' folder chosen.
     <Fact>
     Public Sub BaixarBackupsSalvaZipDoServidor()
@@ -353,7 +353,7 @@ Public Class AdministracaoTests
         Directory.Delete(pasta, True)
     End Sub
 
-    ' J20: "Testar Balança" reads this PC's scale (the stand-in answering on the port the
+    ' "Testar Balança" reads this PC's scale (the stand-in answering on the port the
     ' configuration names) and shows the weight; it lands in the item's quantity.
     <Fact>
     Public Sub TestarBalancaMostraPesoLido()

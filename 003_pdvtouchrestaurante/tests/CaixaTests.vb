@@ -2,7 +2,7 @@ Imports ClassLibrarySelleRioEvviVo
 
 Public Class CaixaTests
 
-    ' J4: with the business day required and none open, the start warns; a manager opens it from the
+    ' With the business day required and none open, the start warns; a manager opens it from the
     ' administrative menu with the password (a wrong one is refused first).
     <Fact>
     Public Sub GerenteAbreMovimentoPeloMenu()
@@ -34,7 +34,7 @@ Public Class CaixaTests
         End Try
     End Sub
 
-    ' J5 and J6: an operator (from the catalogue sync) opens the till with a float, after a wrong
+    ' An operator (from the catalogue sync) opens the till with a float, after a wrong
     ' password and an empty float are refused; a sangria is made from the closing screen, which
     ' shows it at once, and its receipt printed; the till is closed leaving cash for the next
     ' opening, its summary printed, and the row shows in the list; the next opening starts with

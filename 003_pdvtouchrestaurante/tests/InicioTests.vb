@@ -2,7 +2,7 @@ Imports ClassLibrarySelleRioEvviVo
 
 Public Class InicioTests
 
-    ' J1: the program starts on this PC (PDV01): the footer tells the till number, the version and
+    ' The program starts on this PC (PDV01): the footer tells the till number, the version and
     ' database, that this PC has the till and the fiscal printer, and that the web service answers;
     ' the open tables show on the right.
     <Fact>
@@ -43,7 +43,7 @@ Public Class InicioTests
         End Try
     End Sub
 
-    ' J2: closing asks first; No keeps the program open, Yes closes it.
+    ' Closing asks first; No keeps the program open, Yes closes it.
     <Fact>
     Public Sub FecharPerguntaAntes()
         Tela.configura(Sub(c) c.AtivaMovimento = "0")

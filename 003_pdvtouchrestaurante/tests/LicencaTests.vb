@@ -1,6 +1,6 @@
 Public Class LicencaTests
 
-    ' J1 with the licence server answering that the organization is blocked: the program says so,
+    ' With the licence server answering that the organization is blocked: the program says so,
     ' the message stays past the designer's timers' first ticks (10 s) until OK, and the program
     ' ends with no exception.
     <Fact>

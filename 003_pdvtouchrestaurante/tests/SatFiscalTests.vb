@@ -1,11 +1,11 @@
 Imports ClassLibrarySelleRioEvviVo
 Imports ZXing
 
-' J11 (the SAT coupon of a paid table) and J12 (the fiscal functions: the coupons from the server,
+' The SAT coupon of a paid table, and the fiscal functions (the coupons from the server,
 ' cancelled within 30 minutes), against the SAT device's stand-in (libsatstub.so beside the tests).
 Public Class SatFiscalTests
 
-    ' J11: table 43 is paid with the coupon asked for and the customer's CPF: the SAT's coupon is
+    ' Table 43 is paid with the coupon asked for and the customer's CPF: the SAT's coupon is
     ' kept for the control, with the fee and the change, and its receipt printed; the receipt's QR
     ' code holds the coupon's data.
     <Fact>
@@ -41,7 +41,7 @@ Public Class SatFiscalTests
         End Try
     End Sub
 
-    ' J11 for a delivery: the order paid with the coupon asked for, no CPF, gets the SAT's coupon,
+    ' For a delivery, the order paid with the coupon asked for, no CPF, gets the SAT's coupon,
     ' with its fee.
     <Fact>
     Public Sub DeliveryPagoComCupomFiscal()
@@ -70,7 +70,7 @@ Public Class SatFiscalTests
         End Try
     End Sub
 
-    ' J12: a manager opens the fiscal functions and the coupons the server received: the one of
+    ' A manager opens the fiscal functions and the coupons the server received: the one of
     ' today is cancelled there (the SAT's cancellation kept, the coupon marked, its receipt
     ' printed); one issued over 30 minutes ago is refused.
     <Fact>
