@@ -30,12 +30,12 @@ Partial Public Class CFeSatFiscal
 
             Cfe.LoadXml(cupomDecritografado)
 
-            sqlComm.Parameters.AddWithValue("@Cupom", CType(Cfe.SelectSingleNode("/CFe/infCFe/ide/nCFe").InnerText, String))
+            sqlComm.Parameters.AddWithValue("@Cupom", Cfe.SelectSingleNode("/CFe/infCFe/ide/nCFe").InnerText)
             ' Pipe fields used are 0 session, 1 status, 3 status text and 11 QR code, so a
             ' successful reply needs at least 12 fields.
-            sqlComm.Parameters.AddWithValue("@Sessao", CType(retornoCompleto.Split("|")(0), String))
-            sqlComm.Parameters.AddWithValue("@Status", CType(retornoCompleto.Split("|")(1), String))
-            sqlComm.Parameters.AddWithValue("@LiteralStatus", CType(retornoCompleto.Split("|")(3), String))
+            sqlComm.Parameters.AddWithValue("@Sessao", retornoCompleto.Split("|")(0))
+            sqlComm.Parameters.AddWithValue("@Status", retornoCompleto.Split("|")(1))
+            sqlComm.Parameters.AddWithValue("@LiteralStatus", retornoCompleto.Split("|")(3))
             sqlComm.Parameters.AddWithValue("@CupomCriptografado", cupomCriptografado)
 
             ' Raw date and time are joined with no separator, giving 14 digits.
@@ -61,14 +61,14 @@ Partial Public Class CFeSatFiscal
             ' the coupon record.
             _total = configSistemaPDVSelleRioEvviVo.formataDoubleToDecimalPTBR(Cfe.GetElementsByTagName("total")(0)("vCFe").InnerText, 2)
 
-            sqlComm.Parameters.AddWithValue("@Chave", CType(Chave, String))
+            sqlComm.Parameters.AddWithValue("@Chave", Chave)
             sqlComm.Parameters.AddWithValue("@ValorTotal", _total)
-            sqlComm.Parameters.AddWithValue("@CPFCNPJ", CType(CPFCNPJ, String))
-            sqlComm.Parameters.AddWithValue("@Equipamento", CType(Me.NomeImpressoraFiscal, String))
-            sqlComm.Parameters.AddWithValue("@NumeroSerieEquipamentoSat", CType(Me.SatFiscalNumeroSerieEquipamento, String))
-            sqlComm.Parameters.AddWithValue("@CupomDecriptografado", CType(cupomDecritografado, String))
-            sqlComm.Parameters.AddWithValue("@DataHoraTimeStamp", CType(DataHoraTimeStamp, String))
-            sqlComm.Parameters.AddWithValue("@DataRegistro", CType(DateTime.Now, Date))
+            sqlComm.Parameters.AddWithValue("@CPFCNPJ", CPFCNPJ)
+            sqlComm.Parameters.AddWithValue("@Equipamento", Me.NomeImpressoraFiscal)
+            sqlComm.Parameters.AddWithValue("@NumeroSerieEquipamentoSat", Me.SatFiscalNumeroSerieEquipamento)
+            sqlComm.Parameters.AddWithValue("@CupomDecriptografado", cupomDecritografado)
+            sqlComm.Parameters.AddWithValue("@DataHoraTimeStamp", DataHoraTimeStamp)
+            sqlComm.Parameters.AddWithValue("@DataRegistro", DateTime.Now)
 
             Dim _dataCFe = Cfe.SelectSingleNode("/CFe/infCFe/ide/dEmi").InnerText
             Dim _horaCFe = Cfe.SelectSingleNode("/CFe/infCFe/ide/hEmi").InnerText
@@ -77,9 +77,9 @@ Partial Public Class CFeSatFiscal
             Dim dataCfeFormatada = Mid(_dataCFe, 7, 2) + "/" + Mid(_dataCFe, 5, 2) + "/" + Mid(_dataCFe, 1, 4)
             Dim horaCFeFormatada = Mid(_horaCFe, 1, 2) + ":" + Mid(_horaCFe, 3, 2) + ":" + Mid(_horaCFe, 5, 2)
 
-            sqlComm.Parameters.AddWithValue("@DataCFeFormatada", CType(dataCfeFormatada + " " + horaCFeFormatada, String))
+            sqlComm.Parameters.AddWithValue("@DataCFeFormatada", dataCfeFormatada + " " + horaCFeFormatada)
 
-            sqlComm.Parameters.AddWithValue("@QRCodeCriptografado", CType(retornoCompleto.Split("|")(11), String))
+            sqlComm.Parameters.AddWithValue("@QRCodeCriptografado", retornoCompleto.Split("|")(11))
             ' A field 11 that is not valid Base64 throws here, outside the Try, so the exception
             ' reaches the caller and nothing is inserted.
             Dim qrCodeBytes = Convert.FromBase64String(retornoCompleto.Split("|")(11))
@@ -105,9 +105,9 @@ Partial Public Class CFeSatFiscal
         Else
 
             sqlComm.Parameters.AddWithValue("@Cupom", 0)
-            sqlComm.Parameters.AddWithValue("@Sessao", CType(retornoCompleto.Split("|")(0), String))
-            sqlComm.Parameters.AddWithValue("@Status", CType(retornoCompleto.Split("|")(1), String))
-            sqlComm.Parameters.AddWithValue("@LiteralStatus", CType(retornoCompleto.Split("|")(3), String))
+            sqlComm.Parameters.AddWithValue("@Sessao", retornoCompleto.Split("|")(0))
+            sqlComm.Parameters.AddWithValue("@Status", retornoCompleto.Split("|")(1))
+            sqlComm.Parameters.AddWithValue("@LiteralStatus", retornoCompleto.Split("|")(3))
 
         End If
 
