@@ -14,7 +14,6 @@ Public Class TabelaIBPT
     Private _AliquotaEstadual As String
     Private _AliquotaImportado As String
     Private _AliquotaMunicipal As String
-    Private _transacao As SqlTransaction
 
     Public Sub New()
 
@@ -95,20 +94,21 @@ Public Class TabelaIBPT
     Private Function atualizaTabelaIBTPPrivate(listaIBTP As List(Of TabelaIBPT)) As Integer
 
         Dim qtRegistrosAfetados As Integer
+        Dim transacao As SqlTransaction = Nothing
         ' The delete and the inserts share one open connection and one transaction. If an insert
         ' throws, the transaction is rolled back and the previous rows remain.
         Try
             ' One open connection serves all inserts, with a fresh command for each row so
             ' parameters do not accumulate.
             conn.Open()
-            _transacao = conn.BeginTransaction()
-            If deletaTabelaIBTP() >= 0 Then
+            transacao = conn.BeginTransaction()
+            If deletaTabelaIBTP(transacao) >= 0 Then
 
                 For Each tab As TabelaIBPT In listaIBTP
 
 
                     Dim sqlcmd As SqlCommand = conn.CreateCommand
-                    sqlcmd.Transaction = _transacao
+                    sqlcmd.Transaction = transacao
 
                     sqlcmd.Parameters.AddWithValue("@ncm", tab.NCM)
 
@@ -150,16 +150,15 @@ Public Class TabelaIBPT
                     ' Overwritten on each row, so only the last insert's count is returned.
                     qtRegistrosAfetados = sqlcmd.ExecuteNonQuery()
                 Next
-                _transacao.Commit()
+                transacao.Commit()
             End If
         Catch ex As Exception
             qtRegistrosAfetados = -1
             Try
-                If _transacao IsNot Nothing Then _transacao.Rollback()
+                If transacao IsNot Nothing Then transacao.Rollback()
             Catch
             End Try
         Finally
-            _transacao = Nothing
             conn.Close()
         End Try
 
@@ -169,9 +168,10 @@ Public Class TabelaIBPT
     End Function
     ''' <summary>
     ''' Returns the number of rows deleted, or -1 on failure. Zero, meaning the table was already
-    ''' empty, still counts as success for the caller.
+    ''' empty, still counts as success for the caller. It runs in the caller's transaction, on its
+    ''' open connection.
     ''' </summary>
-    Private Function deletaTabelaIBTP()
+    Private Function deletaTabelaIBTP(transacao As SqlTransaction)
 
 
         Dim qtRegistrosAfetados As Integer
@@ -181,14 +181,11 @@ Public Class TabelaIBPT
         strDeleta = "DELETE FROM TabelaIBPT"
 
         Try
-            If _transacao Is Nothing Then conn.Open()
-            sqlcmd.Transaction = _transacao
+            sqlcmd.Transaction = transacao
             sqlcmd.CommandText = strDeleta
             qtRegistrosAfetados = sqlcmd.ExecuteNonQuery()
         Catch ex As Exception
             qtRegistrosAfetados = -1
-        Finally
-            If _transacao Is Nothing Then conn.Close()
         End Try
 
         Return qtRegistrosAfetados

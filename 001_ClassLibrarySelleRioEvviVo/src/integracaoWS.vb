@@ -1142,75 +1142,68 @@ Public Class integracaoWS
                     ' the web service receives.
                     Dim strJsonProdutos As String = Newtonsoft.Json.JsonConvert.SerializeObject(objList)
                     Dim mc As New ServiceReferenceSelleRio.mister_chefSoapClient
-                    Try
 
-                        ' Both ids must be positive or no web call is made. The JSON and the client
-                        ' are already built by this point. VB's And evaluates both sides.
-                        If confWS.IdOrganizacao > 0 And confWS.IdFilial > 0 Then
+                    ' Both ids must be positive or no web call is made. The JSON and the client
+                    ' are already built by this point. VB's And evaluates both sides.
+                    If confWS.IdOrganizacao > 0 And confWS.IdFilial > 0 Then
 
-                            RetornoWS = mc.integraVendaSelleRioMesaComanda(confWS.IdOrganizacao, confWS.IdFilial, confWS.UsuarioWS, confWS.SenhaWS, strJsonProdutos)
+                        RetornoWS = mc.integraVendaSelleRioMesaComanda(confWS.IdOrganizacao, confWS.IdFilial, confWS.UsuarioWS, confWS.SenhaWS, strJsonProdutos)
+                        mc.Close()
 
-                            ' A successful response starts with "OK" and carries the ids to mark after
-                            ' a '#'.
+                        ' A successful response starts with "OK" and carries the ids to mark after
+                        ' a '#'.
+                        If Mid(RetornoWS, 1, 2) = "OK" Then
+
+                            'Exemplo de retorno idLocal#idOnline
                             If Mid(RetornoWS, 1, 2) = "OK" Then
-
-                                'Exemplo de retorno idLocal#idOnline
-                                If Mid(RetornoWS, 1, 2) = "OK" Then
-                                    ' Split("#")(1) passes on only the text between the first and
-                                    ' second '#'. If that part is empty, setaIntegracoes is skipped
-                                    ' and RetornoSetIntegracoes stays 0, which is reported below as
-                                    ' "Não foi setado integração local".
-                                    If RetornoWS.Split("#")(1) <> "" Then
-                                        RetornoSetIntegracoes = pedMC.setaIntegracoes(RetornoWS.Split("#")(1))
-                                    End If
-
+                                ' Split("#")(1) passes on only the text between the first and
+                                ' second '#'. If that part is empty, setaIntegracoes is skipped
+                                ' and RetornoSetIntegracoes stays 0, which is reported below as
+                                ' "Não foi setado integração local".
+                                If RetornoWS.Split("#")(1) <> "" Then
+                                    RetornoSetIntegracoes = pedMC.setaIntegracoes(RetornoWS.Split("#")(1))
                                 End If
 
-                                ' The result of the local marking decides the message: above 0 means
-                                ' rows were marked, below 0 means an error inside setaIntegracoes, and
-                                ' 0 means nothing was marked. The > 0 test comes first.
-                                If Mid(RetornoWS, 1, 2) = "OK" And RetornoSetIntegracoes > 0 Then
-                                    RetornoWS = "Integração OK"
-                                ElseIf (RetornoSetIntegracoes < 0 And Mid(RetornoWS, 1, 2) = "OK") Then
-                                    RetornoWS = "Erro para setar retorno da Integração"
-                                ElseIf RetornoSetIntegracoes = 0 And Mid(RetornoWS, 1, 2) = "OK" Then
-                                    RetornoWS = "Não foi setado integração local"
-                                Else
-                                    ' The Trim test keeps an empty payload from adding a blank line to
-                                    ' the log entry.
-                                    If strJsonProdutos.Trim <> "" Then
-                                        RetornoWS += vbNewLine
-                                        RetornoWS += strJsonProdutos
-                                    End If
-                                    configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO INTEGRAR WS " & RetornoWS)
-                                    ' Callers only see this fixed text. The service response and the
-                                    ' payload are in the log.
-                                    RetornoWS = "ERRO NA INTEGRAÇÃO, VER LOG"
-                                End If
+                            End If
 
+                            ' The result of the local marking decides the message: above 0 means
+                            ' rows were marked, below 0 means an error inside setaIntegracoes, and
+                            ' 0 means nothing was marked. The > 0 test comes first.
+                            If Mid(RetornoWS, 1, 2) = "OK" And RetornoSetIntegracoes > 0 Then
+                                RetornoWS = "Integração OK"
+                            ElseIf (RetornoSetIntegracoes < 0 And Mid(RetornoWS, 1, 2) = "OK") Then
+                                RetornoWS = "Erro para setar retorno da Integração"
+                            ElseIf RetornoSetIntegracoes = 0 And Mid(RetornoWS, 1, 2) = "OK" Then
+                                RetornoWS = "Não foi setado integração local"
                             Else
-
-                                ' A response that does not start with "OK" is logged together with the
-                                ' full JSON that was sent, so the rejected batch can be looked at
-                                ' later. The caller only gets the generic message set below.
+                                ' The Trim test keeps an empty payload from adding a blank line to
+                                ' the log entry.
                                 If strJsonProdutos.Trim <> "" Then
                                     RetornoWS += vbNewLine
                                     RetornoWS += strJsonProdutos
                                 End If
                                 configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO INTEGRAR WS " & RetornoWS)
+                                ' Callers only see this fixed text. The service response and the
+                                ' payload are in the log.
                                 RetornoWS = "ERRO NA INTEGRAÇÃO, VER LOG"
                             End If
 
                         Else
-                            RetornoWS = "Organização e filial incorretas!"
+
+                            ' A response that does not start with "OK" is logged together with the
+                            ' full JSON that was sent, so the rejected batch can be looked at
+                            ' later. The caller only gets the generic message set below.
+                            If strJsonProdutos.Trim <> "" Then
+                                RetornoWS += vbNewLine
+                                RetornoWS += strJsonProdutos
+                            End If
+                            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO INTEGRAR WS " & RetornoWS)
+                            RetornoWS = "ERRO NA INTEGRAÇÃO, VER LOG"
                         End If
-                    Finally
-                        If mc.State = System.ServiceModel.CommunicationState.Faulted Then
-                            mc.Abort()
-                        Else
-                            mc.Close()
-                        End If
-                    End Try
+
+                    Else
+                        RetornoWS = "Organização e filial incorretas!"
+                    End If
 
                 End If
             Else

@@ -110,10 +110,10 @@ Public Class frm_lista_cupom_sat_fiscal
                 MsgBox("Sua busca não retornou registros!", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
+            If objConsCFeSatFiscal IsNot Nothing Then objConsCFeSatFiscal.Abort()
             configSistemaPDVSelleRioEvviVo.gravaLogLocal(ex.ToString)
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
         Finally
-            If objConsCFeSatFiscal IsNot Nothing Then objConsCFeSatFiscal.Abort()
             gdvCupons.Enabled = True
             btBuscar.Enabled = True
         End Try

@@ -359,14 +359,10 @@ Partial Public Class frm_principal
         naoCobraAdicional = bt.Name.Split("#")(8)
         If ativaAdicional = 1 Then
             Dim frm As New frm_adicionais_segunda_tela(codProduto, nomeProduto)
-            If frm.qtdAdicionais > 0 Then
-                ' The product is loaded before the add-on dialog is shown, so the dialog works on
-                ' the item just selected.
-                carregaProdutoParaADD(codigoEAN)
-                frm.ShowDialog()
-            Else
-                carregaProdutoParaADD(codigoEAN)
-            End If
+            ' The product is loaded before the add-on dialog is shown, so the dialog works on the
+            ' item just selected; a product with no add-ons available is loaded all the same.
+            carregaProdutoParaADD(codigoEAN)
+            If frm.qtdAdicionais > 0 Then frm.ShowDialog()
             frm.Dispose()
         Else
             carregaProdutoParaADD(codigoEAN)
