@@ -71,9 +71,8 @@ Partial Public Class CFeSatFiscal
         Dim cnpjNumerico As Long = rootXML("CNPJ").InnerText
         cnpjCPF = String.Format("{0:00\.000\.000\/0000\-00}", cnpjNumerico)
 
-        Dim ieNumerico As Long = rootXML("IE").InnerText
-
         If rootXML("IE").InnerText <> "" Then
+            Dim ieNumerico As Long = rootXML("IE").InnerText
             inscEstadual = String.Format("{0:000\.000\.000\.000}", ieNumerico)
         Else
             inscEstadual = ""

@@ -44,10 +44,10 @@ Partial Public Class CFeSatFiscal
         emitenteCNPJFormatado = String.Format("{0:00\.000\.000\/0000\-00}", emitenteCNPJ)
 
         Dim emitenteIE As Int64
-        emitenteIE = bodyEmitente("IE").InnerText
 
         Dim emitenteIEFormatado As String = ""
         If Not bodyEmitente("IE").InnerText = "" Then
+            emitenteIE = bodyEmitente("IE").InnerText
             emitenteIEFormatado = String.Format("{0:000\.000\.000\.000}", emitenteIE)
         End If
 
