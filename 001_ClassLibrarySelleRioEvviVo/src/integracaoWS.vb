@@ -819,7 +819,7 @@ Public Class integracaoWS
         Private _DataPagamento As String
         Private _TotalPagamento As Decimal
         Private _IdControle As Integer
-        Private _TaxaServico As Integer
+        Private _TaxaServico As Decimal
         Private _ValorInformadoNaFinalizadora As Decimal
         Private _IdPedido As Integer
         Private _TipoPedido As String
@@ -928,11 +928,11 @@ Public Class integracaoWS
                 Me._IdControle = Value
             End Set
         End Property
-        Public Property TaxaServico() As Integer
+        Public Property TaxaServico() As Decimal
             Get
                 Return Me._TaxaServico
             End Get
-            Set(ByVal Value As Integer)
+            Set(ByVal Value As Decimal)
                 Me._TaxaServico = Value
             End Set
         End Property
