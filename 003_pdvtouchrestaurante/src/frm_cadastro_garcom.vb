@@ -128,8 +128,7 @@ Public Class frm_cadastro_garcom
         If confirmExcluirGarcom = True Then
 
             Dim _garcom As New garcom()
-            ' The code is taken from the grid's current row, not from the waiter being edited.
-            idGarcom = gdvGarcom.CurrentRow.Cells("CodigoGarcom").Value
+            ' The waiter being edited is deleted, whichever row the list shows as current.
             Dim rowsAffected As Integer = _garcom.excluiGarcon(idGarcom)
 
             If rowsAffected > 0 Then

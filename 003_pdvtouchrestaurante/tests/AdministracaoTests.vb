@@ -90,15 +90,19 @@ Public Class AdministracaoTests
                 Tela.controle(Of Button)(f, "btFechar").PerformClick()
                 Assert.Contains(Tela.controle(Of ComboBox)(principal, "dropGargons").Items.Cast(Of garcom), Function(g) g.NomeGarcom = nome & " 2")
             End Using
+            Call New garcom().insereEditaGarcom(New garcom With {.NomeGarcom = nome & " 3", .AtivoMobile = "False", .SenhaMobile = ""})
             Using f As New frm_cadastro_garcom
                 f.Show()
                 Tela.processa()
                 Dim cod = New garcom().listaGarcons(0).Single(Function(x) x.NomeGarcom = nome & " 2").CodigoGarcom
                 Passos.escolheLinha(Tela.controle(Of DataGridView)(f, "gdvGarcom"), "CodigoGarcom", cod)
                 Passos.dispara(Tela.controle(Of DataGridView)(f, "gdvGarcom"), "DoubleClick", EventArgs.Empty)
+                ' Another row picked in the list after the waiter was opened leaves that one to delete.
+                Passos.escolheLinha(Tela.controle(Of DataGridView)(f, "gdvGarcom"), "CodigoGarcom", New garcom().listaGarcons(0).Single(Function(x) x.NomeGarcom = nome & " 3").CodigoGarcom)
                 Tela.responde("frm_confirm_padrao_geral_mc", "btSim")
                 Assert.Contains("excluído com sucesso!", aperta(f, "btExcluir"))
                 Assert.Empty(New garcom().listaGarcons(cod))
+                Assert.Single(New garcom().listaGarcons(0), Function(x) x.NomeGarcom = nome & " 3")
             End Using
 
             Dim idCidade As Integer
