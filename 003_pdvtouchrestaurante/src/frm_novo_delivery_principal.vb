@@ -781,6 +781,7 @@ Public Class frm_novo_delivery_principal
         Else
             clienteDelivery = Nothing
 
+            textCPF.Text = ""
             textNome.Text = ""
             textEndereco.Text = ""
             textNumero.Text = ""
@@ -1025,11 +1026,12 @@ Public Class frm_novo_delivery_principal
     End Sub
 
     Private Sub calculaDesconto()
-        ' Refreshes totalBrutoPedido first, the base for the percentage below.
-        somaPedido()
-
         lblDesconto.Text = ""
         totalDesconto = 0
+
+        ' Refreshes totalBrutoPedido first, the base for the percentage below, and the totals
+        ' without a discount when the box holds none.
+        somaPedido()
 
         Dim auxDesconto As String = textValorDesconto.Text
         Dim descontoPercentual As Integer = 0
