@@ -176,9 +176,10 @@ Public Class cupomEmite
                 lista.Add(New cupomEmite(ce))
             End While
         Catch ex As Exception
-            ' Any failure, even one in the middle of reading, yields an empty list. Callers cannot
-            ' tell this apart from a range with no receipts.
+            ' Any failure, even one in the middle of reading, yields an empty list, and the error
+            ' goes to the local log.
             lista.Clear()
+            configSistemaPDVSelleRioEvviVo.gravaLogLocal("ERRO AO LISTAR CUPONS FISCAIS EMITIDOS: " & ex.ToString)
         Finally
             conn.Close()
         End Try
