@@ -43,11 +43,9 @@ Partial Public Class CFeSatFiscal
         Dim emitenteCNPJFormatado As String
         emitenteCNPJFormatado = String.Format("{0:00\.000\.000\/0000\-00}", emitenteCNPJ)
 
-        Dim emitenteIE As Int64
-
         Dim emitenteIEFormatado As String = ""
         If Not bodyEmitente("IE").InnerText = "" Then
-            emitenteIE = bodyEmitente("IE").InnerText
+            Dim emitenteIE As Int64 = bodyEmitente("IE").InnerText
             emitenteIEFormatado = String.Format("{0:000\.000\.000\.000}", emitenteIE)
         End If
 
